@@ -10,7 +10,9 @@ Module Comm
     ''' <summary>
     ''' Blocks the calling thread, so the window does not repaint during the wait.
     ''' </summary>
-    Public Declare Sub Sleep Lib "kernel32.dll" (ByVal dwMilliseconds As Integer)
+    Public Sub Sleep(ByVal dwMilliseconds As Integer)
+        Threading.Thread.Sleep(dwMilliseconds)
+    End Sub
 
     ''' <summary>
     ''' Sends "?" and needs four consecutive "??" echoes within a 4-second window. A "!!" echo means

@@ -1145,12 +1145,12 @@ Module Flashing_Firmware
 
 
                 btlen = 0
-                time = Timer
+                time = DateAndTime.Timer
                 ' Busy-waits up to 5 seconds on Timer. On timeout, whatever has arrived, possibly
                 ' nothing, is read, and the caller's check on Echo decides.
                 Do Until btlen >= 7 Or ptime > time + 5
                     btlen = FrmMain.SerialPort1.BytesToRead
-                    ptime = Timer
+                    ptime = DateAndTime.Timer
                 Loop
                 ' byteBuff has btlen + 1 slots, so Echo ends with an extra Chr(0). The InStr
                 ' checks are not affected.
@@ -1181,10 +1181,10 @@ Module Flashing_Firmware
 
 
                 btlen = 0
-                time = Timer
+                time = DateAndTime.Timer
                 Do Until btlen >= 4 Or ptime > time + 5
                     btlen = FrmMain.SerialPort1.BytesToRead
-                    ptime = Timer
+                    ptime = DateAndTime.Timer
                 Loop
                 ReDim byteBuff(btlen)
                 FrmMain.SerialPort1.Read(byteBuff, 0, btlen)

@@ -44,7 +44,7 @@ Partial Public Class FrmMain
             e.KeyChar = vbNullChar
             ' Enter saves the text at once, as Leave does, so the customer ID is stored without
             ' moving focus.
-            UserPrefs.EECust = rtbCustID.Text
+            RadioData.UserPrefs.EECust = rtbCustID.Text
         End If
     End Sub
 
@@ -55,7 +55,7 @@ Partial Public Class FrmMain
     End Sub
 
     Private Sub rtbCustID_Leave(ByVal sender As Object, ByVal e As System.EventArgs) Handles rtbCustID.Leave
-        UserPrefs.EECust = rtbCustID.Text
+        RadioData.UserPrefs.EECust = rtbCustID.Text
         ' Cleared on Leave so a later Escape in another box cannot bring back this box's text.
         OldValue = ""
     End Sub
@@ -163,7 +163,7 @@ Partial Public Class FrmMain
         If InStr("0123456789", e.KeyChar) > 0 Then
             Sender.SelectionAlignment = HorizontalAlignment.Center
         ElseIf e.KeyChar = vbBack Then
-        ElseIf e.KeyChar = vbEscape Then
+        ElseIf e.KeyChar = Chr(27) Then
             e.KeyChar = vbNullChar
             Sender.Text = OldValue
             Sender.SelectionAlignment = HorizontalAlignment.Center
@@ -255,7 +255,7 @@ Partial Public Class FrmMain
         ElseIf e.KeyChar >= "a"c And e.KeyChar <= "d"c Then
             e.KeyChar = UCase(e.KeyChar)
         ElseIf e.KeyChar = vbBack Then
-        ElseIf e.KeyChar = vbEscape Then
+        ElseIf e.KeyChar = Chr(27) Then
             e.KeyChar = vbNullChar
             rtbDTMF_1op.Text = OldValue
             rtbDTMF_1op.SelectionAlignment = HorizontalAlignment.Center
@@ -277,7 +277,7 @@ Partial Public Class FrmMain
         ElseIf e.KeyChar >= "a"c And e.KeyChar <= "d"c Then
             e.KeyChar = UCase(e.KeyChar)
         ElseIf e.KeyChar = vbBack Then
-        ElseIf e.KeyChar = vbEscape Then
+        ElseIf e.KeyChar = Chr(27) Then
             e.KeyChar = vbNullChar
             rtbDTMF_1cl.Text = OldValue
             rtbDTMF_1cl.SelectionAlignment = HorizontalAlignment.Center
@@ -299,7 +299,7 @@ Partial Public Class FrmMain
         ElseIf e.KeyChar >= "a"c And e.KeyChar <= "d"c Then
             e.KeyChar = UCase(e.KeyChar)
         ElseIf e.KeyChar = vbBack Then
-        ElseIf e.KeyChar = vbEscape Then
+        ElseIf e.KeyChar = Chr(27) Then
             e.KeyChar = vbNullChar
             rtbDTMF_1cl_2.Text = OldValue
             rtbDTMF_1cl_2.SelectionAlignment = HorizontalAlignment.Center
@@ -321,7 +321,7 @@ Partial Public Class FrmMain
         ElseIf e.KeyChar >= "a"c And e.KeyChar <= "d"c Then
             e.KeyChar = UCase(e.KeyChar)
         ElseIf e.KeyChar = vbBack Then
-        ElseIf e.KeyChar = vbEscape Then
+        ElseIf e.KeyChar = Chr(27) Then
             e.KeyChar = vbNullChar
             rtbDTMF_ESC.Text = OldValue
             rtbDTMF_ESC.SelectionAlignment = HorizontalAlignment.Center
@@ -342,7 +342,7 @@ Partial Public Class FrmMain
         ' Selcall digits are numeric only; letters and symbols are swallowed.
         If InStr("0123456789", e.KeyChar) > 0 Then
         ElseIf e.KeyChar = vbBack Then
-        ElseIf e.KeyChar = vbEscape Then
+        ElseIf e.KeyChar = Chr(27) Then
             e.KeyChar = vbNullChar
             rtbSelcall_1op.Text = OldValue
             rtbSelcall_1op.SelectionAlignment = HorizontalAlignment.Center
@@ -362,7 +362,7 @@ Partial Public Class FrmMain
     Private Sub rtbSelcall_1cl_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles rtbSelcall_1cl.KeyPress
         If InStr("0123456789", e.KeyChar) > 0 Then
         ElseIf e.KeyChar = vbBack Then
-        ElseIf e.KeyChar = vbEscape Then
+        ElseIf e.KeyChar = Chr(27) Then
             e.KeyChar = vbNullChar
             rtbSelcall_1cl.Text = OldValue
             rtbSelcall_1cl.SelectionAlignment = HorizontalAlignment.Center
@@ -382,7 +382,7 @@ Partial Public Class FrmMain
     Private Sub rtbSelcall_1cl_2_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles rtbSelcall_1cl_2.KeyPress
         If InStr("0123456789", e.KeyChar) > 0 Then
         ElseIf e.KeyChar = vbBack Then
-        ElseIf e.KeyChar = vbEscape Then
+        ElseIf e.KeyChar = Chr(27) Then
             e.KeyChar = vbNullChar
             rtbSelcall_1cl_2.Text = OldValue
             rtbSelcall_1cl_2.SelectionAlignment = HorizontalAlignment.Center
@@ -402,7 +402,7 @@ Partial Public Class FrmMain
     Private Sub rtbSelcall_ESC_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles rtbSelcall_ESC.KeyPress
         If InStr("0123456789", e.KeyChar) > 0 Then
         ElseIf e.KeyChar = vbBack Then
-        ElseIf e.KeyChar = vbEscape Then
+        ElseIf e.KeyChar = Chr(27) Then
             e.KeyChar = vbNullChar
             rtbSelcall_ESC.Text = OldValue
             rtbSelcall_ESC.SelectionAlignment = HorizontalAlignment.Center

@@ -22,7 +22,7 @@ Partial Public Class FrmMain
         Dim hwnd, ret As Integer
         hwnd = GetDesktopWindow
         ' The desktop window is the owner. Per Win32, a result above 32 means the document opened.
-        ret = ShellExecute(hwnd, "Open", DocName, "", "", SW_NORMAL)
+        ret = ShellExecute(hwnd, "Open", DocName, "", "", SW_SHOWNORMAL)
         Return ret
     End Function
 
@@ -404,7 +404,7 @@ Partial Public Class FrmMain
         ' This runs on whichever thread raises FoundUSB.
         EnableMenus_wComm()
     End Sub
-    Public Function FindPorts(ByVal sender As Object) As Boolean
+    Public Function FindPorts(Optional ByVal sender As Object = Nothing) As Boolean
         Dim i As Short
         Dim PortName As String
 

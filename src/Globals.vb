@@ -417,6 +417,13 @@ Module Globals
         REALTIME_PRIORITY_CLASS = &H100
     End Enum
 
+    ''' <summary>
+    ''' Passed as SendCommandToRadio's wait, in seconds.
+    ''' </summary>
+    Public Enum DebugLevels As Integer
+        Redundant = 6
+    End Enum
+
     Public P_Data As Print_Data
     Public Structure Print_Data
         Public P_data() As String
