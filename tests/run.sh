@@ -1,0 +1,20 @@
+#!/bin/bash
+# Builds the program, its stand-ins and its tests, runs the tests under Xvfb and prints the totals
+# as "N passed, N failed". Exits non-zero when a test fails.
+set -e
+cd "$(dirname "$0")/.."
+root=$PWD
+dotnet build tests -nologo -v q
+runner=$(dotnet msbuild tests -getProperty:NuGetPackageRoot)xunit.runner.console/2.9.3/tools/net48/xunit.console.exe
+cd tests/bin/Debug/net48
+rm -f devices.txt results.xml
+set +e
+MONO_IOMAP=all xvfb-run -a -s "-screen 0 1280x1024x24" mono "$runner" FENMERIA.Tests.dll -noshadow -xml results.xml
+status=$?
+set -e
+python3 - <<'PY'
+import xml.etree.ElementTree as ET
+a = ET.parse("results.xml").getroot().find("assembly")
+print(f"{int(a.get('passed'))} passed, {int(a.get('failed')) + int(a.get('errors', 0))} failed, {a.get('skipped')} skipped")
+PY
+exit $status
