@@ -252,6 +252,23 @@ Partial Public Class FrmMain
     End Sub
 
 #Region "ComboBoxes"
+    ''' <summary>
+    ''' Fills the three table-channel combos. Entry 0 is typed entry; entry n is the model's table
+    ''' value n - 1 (VHF_Freq_Table or UHF_Freq_Table), shown from FreqTable(n - 1), as the
+    ''' commits and the change handlers index them.
+    ''' </summary>
+    Public Sub LoadTableFreq()
+        Dim i As Integer
+        loading = True
+        For Each Cmb As ComboBox In New ComboBox() {cmbTxFrqTable1, cmbTxFrqTable1_2, cmbTxFrqTable1_3}
+            Cmb.Items.Clear()
+            Cmb.Items.Add("Typed Entry")
+            For i = 0 To IIf(VHFmodel, VHF_Freq_Table.Count, UHF_Freq_Table.Count) - 1
+                Cmb.Items.Add(dot_star_tag(RadioData.FreqTable(i), RadioData.BWTable(i)))
+            Next
+        Next
+        loading = False
+    End Sub
     Private Sub cmbTxFrqTable1_Enter(ByVal sender As Object, ByVal e As EventArgs) Handles cmbTxFrqTable1.Enter
         If cmbTxFrqTable1.SelectedIndex < 0 Then Exit Sub
         freqset = CByte(cmbTxFrqTable1.SelectedIndex)

@@ -479,5 +479,58 @@ Warn:   'Catch invalid input data. See last line of Function.
         cmdSelect_Click(cmdFreq, New System.EventArgs)
         NowTuning = 1   '1=Rx, 2=Tx
     End Sub
+
+    'Define tips for the main screen's fields, after the model is known
+    Public Sub Load_Tool_Tips()
+        Dim tip As String
+
+        tip = "Frequency table channel. ""Typed Entry"" uses the Transmit Frequency typed below."
+        ToolTip1.SetToolTip(cmbTxFrqTable1_2, tip)
+        ToolTip1.SetToolTip(cmbTxFrqTable1_3, tip)
+        If VHFmodel Then
+            tip = "Transmit frequency in MHz, on a 2.5 kHz or 3.125 kHz step and within the radio's range."
+        Else
+            tip = "Transmit frequency in MHz, on a 6.25 kHz or 3.125 kHz step and within the radio's range."
+        End If
+        ToolTip1.SetToolTip(rtbTxFreq1_2, tip & vbNewLine & "Enter accepts it, Esc restores the last value.")
+        ToolTip1.SetToolTip(rtbTxFreq1_3, tip & vbNewLine & "Enter accepts it, Esc restores the last value.")
+        tip = "QC tone or DQC code of the channel, or None."
+        ToolTip1.SetToolTip(cmbTxScc1_2, tip)
+        ToolTip1.SetToolTip(cmbTxScc1_3, tip)
+        tip = "Inverts the DQC code; only available with a DQC code."
+        ToolTip1.SetToolTip(chkQCEncodePol1_2, tip)
+        ToolTip1.SetToolTip(chkQCEncodePol1_3, tip)
+        tip = "Transmits wide band instead of narrow band."
+        ToolTip1.SetToolTip(chkWidebandINPUT_2, tip)
+        ToolTip1.SetToolTip(chkWidebandINPUT_3, tip)
+        ToolTip1.SetToolTip(chkTXAlertTone1_2, "Sounds an alert tone when the radio transmits; enables the Low/High choice.")
+        ToolTip1.SetToolTip(pnlAlertTone_2, "Pitch of the TX alert tone.")
+        ToolTip1.SetToolTip(chkShortAlertTone1_2, "Uses a short TX alert tone.")
+        ToolTip1.SetToolTip(chkLBFAFB_2, "Enables the Low Battery message.")
+        ToolTip1.SetToolTip(chkPressNHoldRes_2, "Enables the press and hold reset.")
+        ToolTip1.SetToolTip(chkPTTProgEn, "Enables field programming of the radio.")
+        ToolTip1.SetToolTip(rtbMsgDlyTX_2, "Delay before the message on transmit, 0.25 to 5 seconds in quarter seconds." & vbNewLine & _
+            "Enter accepts it, Esc restores the last value.")
+        ToolTip1.SetToolTip(chkEscalateEn, "Sends the Escalate message on the 2nd Escalate Channel below.")
+
+        tip = "ID sent with the message: DTMF, Selcall or none."
+        ToolTip1.SetToolTip(GroupBox2, tip)
+        ToolTip1.SetToolTip(pnlANISecondChannel, tip)
+        tip = "DTMF ID of 3 to 9 keypad characters (0-9, *, #, A-D). Esc restores the last value."
+        ToolTip1.SetToolTip(rtbDTMF_1cl_2, tip)
+        ToolTip1.SetToolTip(rtbDTMF_ESC, tip)
+        tip = "Selcall ID of 3 to 7 digits (0-9). Esc restores the last value."
+        ToolTip1.SetToolTip(rtbSelcall_1cl_2, tip)
+        ToolTip1.SetToolTip(rtbSelcall_ESC, tip)
+
+        ToolTip1.SetToolTip(cmbRepeatMsgCL1_2, "Number of message transmissions, 1 to 15 or forever.")
+        ToolTip1.SetToolTip(cmbTimeBetweenMsgCL1_2, "Time between message transmissions: on changes only, or 15 seconds to 10 minutes.")
+        ToolTip1.SetToolTip(cmbRepeatPhraseCL1_2, "Times the Assist message is played on each transmission, 1 to 9.")
+        ToolTip1.SetToolTip(cmbRepeatPhraseOP1_2, "Times the Reset message is played on each transmission, 1 to 9.")
+        ToolTip1.SetToolTip(cmbEscMsgOn, "When the Escalate message is sent: never, always, or from the 2nd to the 15th transmission," & vbNewLine & _
+            "but not later than the number of message transmissions.")
+        ToolTip1.SetToolTip(cmbTimeBetweenMsgESC, "Time between Escalate transmissions, the same as above or 15 seconds to 10 minutes.")
+        ToolTip1.SetToolTip(rtbCustID, "Customer information stored in the radio, up to 34 characters. Esc restores the last value.")
+    End Sub
 #End Region
 End Class

@@ -529,6 +529,115 @@ Partial Public Class FrmMain
     LoadMainFormDataRetVal = True
     Return LoadMainFormDataRetVal
   End Function
+
+  ''' <summary>
+  ''' Fills the main screen from RadioData, the inverse of ComitExpandData3: channel index 0, and
+  ''' index 1 when EscalatePlus. loading keeps the table handlers quiet. The QC/DQC combos are set
+  ''' before their invert boxes and cmbEscMsgOn before chkEscalateEn, whose handlers clear them.
+  ''' </summary>
+  Public Sub Load_Expanded_Data()
+    loading = True
+    rtbCustID.Text = RadioData.UserPrefs.EECust
+
+    ' A table channel has byte 0 = 0 and its table value in byte 1; a typed one its frequency code.
+    If RadioData.ChanStruct(0, 0) = 0 Then
+      cmbTxFrqTable1_2.SelectedIndex = TableFreqStr(RadioData.ChanStruct(0, 1)) + 1
+      rtbTxFreq1_2.Text = FormatFreq(RadioData.FreqTable(cmbTxFrqTable1_2.SelectedIndex - 1))
+      chkWidebandINPUT_2.Enabled = False
+    Else
+      cmbTxFrqTable1_2.SelectedIndex = 0
+      rtbTxFreq1_2.Text = freqToStr(RadioData.ChanStruct(0, 0) * 256 + RadioData.ChanStruct(0, 1))
+      chkWidebandINPUT_2.Enabled = Not (MURS Or CAN_GMRS)
+    End If
+    rtbTxFreq1_2.SelectionAlignment = HorizontalAlignment.Center
+    ' Bit 7 of byte 2 marks a DQC code (bit 0 of byte 2 and byte 3); otherwise byte 3 is the BCD QC index.
+    If (RadioData.ChanStruct(0, 2) And &H80) <> 0 Then
+      cmbTxScc1_2.SelectedIndex = DQCIndexFromCode(RadioData.ChanStruct(0, 2) * 256 + RadioData.ChanStruct(0, 3))
+    Else
+      cmbTxScc1_2.SelectedIndex = BcdToBin(RadioData.ChanStruct(0, 3))
+    End If
+    chkQCEncodePol1_2.Checked = (RadioData.ChanStruct(0, 2) And &H40) <> 0
+    chkWidebandINPUT_2.Checked = (RadioData.ChanStruct(0, 2) And &H4) <> 0
+    chkTXAlertTone1_2.Checked = (RadioData.ChanStruct(0, 2) And &H20) <> 0
+    rbAlertToneLow_2.Checked = (RadioData.ChanStruct(0, 2) And &H8) <> 0
+    rbAlertToneHigh_2.Checked = Not rbAlertToneLow_2.Checked
+    pnlAlertTone_2.Enabled = chkTXAlertTone1_2.Checked
+    chkShortAlertTone1_2.Checked = (RadioData.ChanStruct(0, 2) And &H10) <> 0
+    chkLBFAFB_2.Checked = RadioData.UserPrefs.LBFAFB
+    chkPressNHoldRes_2.Checked = RadioData.MessageRepeatData.PressNHoldRes(0, 8)
+    chkPTTProgEn.Checked = Not RadioData.UserPrefs.PTTProgEn
+    rtbMsgDlyTX_2.Text = RadioData.UserPrefs.DelBeforeBeep / 4
+    rtbMsgDlyTX_2.SelectionAlignment = HorizontalAlignment.Center
+
+    ' The channel's ID is in the transmit halves: DTMF from slot 11, Selcall from slot 8.
+    rtbDTMF_1cl_2.Text = DTMFCodeStr(0, 11, RadioData.DTMFCodeTable.DTMFLen(0, 1))
+    rtbSelcall_1cl_2.Text = SelcallCodeStr(0, 8, RadioData.IDCodeTable.IDCodeLen(0, 1))
+    rbDTMF1_2.Checked = rtbDTMF_1cl_2.TextLength > 0
+    rbSelcall1_2.Checked = Not rbDTMF1_2.Checked And rtbSelcall_1cl_2.TextLength > 0
+    rbANINone1_2.Checked = Not (rbDTMF1_2.Checked Or rbSelcall1_2.Checked)
+    pnlDTMF_1cl_2.Visible = rbDTMF1_2.Checked
+    pnllSelcall_1cl_2.Visible = rbSelcall1_2.Checked
+    pnlANINone1_2.Visible = rbANINone1_2.Checked
+
+    cmbRepeatMsgCL1_2.SelectedIndex = RadioData.MessageRepeatData.RepeatMsg(0, 0)
+    cmbTimeBetweenMsgCL1_2.SelectedIndex = RadioData.MessageRepeatData.TimeBetweenMsg(0, 0) - 1
+    cmbRepeatPhraseCL1_2.SelectedIndex = RadioData.MessageRepeatData.RepeatPhrase(0, 0)
+    cmbRepeatPhraseOP1_2.SelectedIndex = RadioData.MessageRepeatData.RepeatPhrase(0, 1)
+    cmbEscMsgOn.SelectedIndex = RadioData.MessageRepeatData.EscMsgOn(0)
+
+    If EscalatePlus Then
+      If RadioData.ChanStruct(1, 0) = 0 Then
+        cmbTxFrqTable1_3.SelectedIndex = TableFreqStr(RadioData.ChanStruct(1, 1)) + 1
+        rtbTxFreq1_3.Text = FormatFreq(RadioData.FreqTable(cmbTxFrqTable1_3.SelectedIndex - 1))
+        chkWidebandINPUT_3.Checked = Not RadioData.BWTable(cmbTxFrqTable1_3.SelectedIndex - 1)
+        chkWidebandINPUT_3.Enabled = False
+      Else
+        ' On this channel bit 7 of byte 0 is the wideband flag, the rest the frequency code.
+        cmbTxFrqTable1_3.SelectedIndex = 0
+        rtbTxFreq1_3.Text = freqToStr((RadioData.ChanStruct(1, 0) And &H7F) * 256 + RadioData.ChanStruct(1, 1))
+        chkWidebandINPUT_3.Checked = (RadioData.ChanStruct(1, 0) And &H80) <> 0
+        chkWidebandINPUT_3.Enabled = Not (MURS Or CAN_GMRS)
+      End If
+      If (RadioData.ChanStruct(1, 2) And &H80) <> 0 Then
+        cmbTxScc1_3.SelectedIndex = DQCIndexFromCode(RadioData.ChanStruct(1, 2) * 256 + RadioData.ChanStruct(1, 3))
+      Else
+        cmbTxScc1_3.SelectedIndex = BcdToBin(RadioData.ChanStruct(1, 3))
+      End If
+      chkQCEncodePol1_3.Checked = (RadioData.ChanStruct(1, 2) And &H40) <> 0
+      ' 0 is "Same"; other times are stored one above their index.
+      cmbTimeBetweenMsgESC.SelectedIndex = IIf(RadioData.MessageRepeatData.TimeBetweenMsg(1, 0) = 0, 0, RadioData.MessageRepeatData.TimeBetweenMsg(1, 0) - 1)
+
+      ' The escalate channel's ID is in the receive halves, from slot 1.
+      rtbDTMF_ESC.Text = DTMFCodeStr(1, 1, RadioData.DTMFCodeTable.DTMFLen(1, 0))
+      rtbSelcall_ESC.Text = SelcallCodeStr(1, 1, RadioData.IDCodeTable.IDCodeLen(1, 0))
+      rbDTMF_ESC.Checked = rtbDTMF_ESC.TextLength > 0
+      rbSelcall_ESC.Checked = Not rbDTMF_ESC.Checked And rtbSelcall_ESC.TextLength > 0
+      rbANINoneESC.Checked = Not (rbDTMF_ESC.Checked Or rbSelcall_ESC.Checked)
+      pnlDTMF_ESC.Visible = rbDTMF_ESC.Checked
+      pnllSelcall_ESC.Visible = rbSelcall_ESC.Checked
+      pnlANINoneESC.Visible = rbANINoneESC.Checked
+      chkEscalateEn.Checked = RadioData.UserPrefs.EnEscalateChan
+    End If
+    loading = False
+  End Sub
+
+  ''' <summary>N DTMF digits of channel Indx from slot First, each stored as its place in the keypad list.</summary>
+  Private Function DTMFCodeStr(ByVal Indx As Integer, ByVal First As Integer, ByVal N As Integer) As String
+    Dim k As Integer
+    DTMFCodeStr = ""
+    For k = First To First + N - 1
+      DTMFCodeStr = DTMFCodeStr & Mid("0123456789*#ABCD", RadioData.DTMFCodeTable.DTMFData(Indx, k) + 1, 1)
+    Next
+  End Function
+
+  ''' <summary>N Selcall digits of channel Indx from slot First; 14 stands for the digit before it.</summary>
+  Private Function SelcallCodeStr(ByVal Indx As Integer, ByVal First As Integer, ByVal N As Integer) As String
+    Dim k As Integer
+    SelcallCodeStr = ""
+    For k = First To First + N - 1
+      SelcallCodeStr = SelcallCodeStr & IIf(RadioData.IDCodeTable.IDCodeData(Indx, k) = 14, Strings.Right(SelcallCodeStr, 1), RadioData.IDCodeTable.IDCodeData(Indx, k))
+    Next
+  End Function
 #End Region
 
 #Region "Generation 2 Changes"
