@@ -443,6 +443,12 @@ Partial Public Class FrmMain
         End If
     End Sub
 
+    Private Sub chkTXAlertTone1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles chkTXAlertTone1.Click, chkTXAlertTone1_2.Click
+        ' The Low/High alert tone choice is live only while its TX alert box is checked.
+        pnlAlertTone.Enabled = chkTXAlertTone1.Checked
+        pnlAlertTone_2.Enabled = chkTXAlertTone1_2.Checked
+    End Sub
+
 #End Region
 
 #Region " Monitor "
