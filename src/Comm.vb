@@ -963,7 +963,8 @@ ID_2Tone_Scale_Error:
         RadioData.UserPrefs.EnEscalateChan = IIf((inbuf(134) And 4) <> 0, 1, 0)
         'Reversed logic: a 1 NOT 0 in this bit means DISABLED
         'This is to ensure legacy NG radios are disabled by this function in their factory state
-        RadioData.UserPrefs.PTTProgEn = IIf((inbuf(134) And &H2) <> 0, 0, 1)
+        ' PTTProgEn keeps the bit as ExpRadioDataToOutbuf writes it; ComitExpandData3 inverts it.
+        RadioData.UserPrefs.PTTProgEn = IIf((inbuf(134) And &H2) <> 0, 1, 0)
         RadioData.UserPrefs.LBFAFB = IIf((inbuf(134) And &H1) <> 0, 1, 0)
 
         ' Delay before beep delay

@@ -311,8 +311,8 @@ Partial Public Class FrmMain
         Else
             rtbTxFreq1_2.Text = FormatFreq(RadioData.FreqTable(cmbTxFrqTable1_2.SelectedIndex - 1))
             rtbTxFreq1_2.SelectionAlignment = HorizontalAlignment.Center   ' Center select with channel number
-            ' If yes check, if not, see if it should be checked
-            chkWidebandINPUT_2.Checked = CBool(IIf((RadioData.BWTable(cmbTxFrqTable1_2.SelectedIndex - 1) = Narrow), True, False))
+            ' Wideband follows the table entry: checked when its BWTable entry is False (wide)
+            chkWidebandINPUT_2.Checked = CBool(IIf((RadioData.BWTable(cmbTxFrqTable1_2.SelectedIndex - 1) = False), True, False))
             chkWidebandINPUT_2.Enabled = False
         End If
     End Sub
@@ -441,9 +441,11 @@ Partial Public Class FrmMain
                 End If
             End If
 
-            ' To check in range
+            ' To check in range; a frequency refused there goes back to the last accepted one
             If FreqRangeCheck(sender, RadioData) = True Then
                 OldValue = sender.Text
+            Else
+                sender.Text = OldValue
             End If
 
         Else

@@ -8,6 +8,9 @@ Partial Public Class FrmMain
         If MURS Or CAN_GMRS Then
             ' In MURS or CAN_GMRS mode every key is swallowed, so this field cannot be edited.
             e.Handled = True
+        ElseIf e.KeyChar = ChrW(Keys.Escape) Then
+            ' Esc puts back the frequency saved when the field was entered.
+            sender.Text = OldValue
         Else
             'Don't beep and stop
             Dim Kc As Short
@@ -204,14 +207,14 @@ Partial Public Class FrmMain
             cmbTxFrqTable1_3.SelectedIndex = 0
             sender.Text = OldValue
             sender.Select(0, sender.Text.Length)
-            chkWidebandINPUT_2.Enabled = True
+            chkWidebandINPUT_3.Enabled = True
         Else
             'Save value in case of error
             OldValue = sender.Text
             cmbTxFrqTable1_3.SelectedIndex = 0
             sender.Text = OldValue
             sender.Select(0, sender.Text.Length)
-            chkWidebandINPUT_2.Enabled = False
+            chkWidebandINPUT_3.Enabled = False
 
         End If
 
