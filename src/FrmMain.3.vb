@@ -76,6 +76,15 @@ Partial Public Class FrmMain
         End If
     End Sub
 
+    Private Sub Print_Preview(ByVal sender As Object, ByVal e As System.EventArgs)
+        ' Under Mono the preview leaves its own controller on the document and reuses the pages
+        ' drawn before, so each preview and print sets the controller it needs and draws anew.
+        PrintDocument1.PrintController = New System.Drawing.Printing.StandardPrintController
+        PrintPreviewDialog1.Document = PrintDocument1
+        PrintPreviewDialog1.PrintPreviewControl.InvalidatePreview()
+        PrintPreviewDialog1.ShowDialog()
+    End Sub
+
 #End Region
 
 #Region "Printing Code; Print Menu Selected"
@@ -92,6 +101,94 @@ Partial Public Class FrmMain
                 file_Print(sender, e)
             End If
         End If
+    End Sub
+
+    Private Sub file_Print(ByVal sender As Object, ByVal e As System.EventArgs)
+        PrintDocument1.PrintController = New System.Drawing.Printing.StandardPrintController
+        PrintDialog1.Document = PrintDocument1
+        If PrintDialog1.ShowDialog() = DialogResult.OK Then PrintDocument1.Print()
+    End Sub
+
+#End Region
+
+#Region "Printing Code; Print Page"
+
+    ''' <summary>
+    ''' Draws RadioData as the main screen shows it, a label and its value on each line; P_Data
+    ''' keeps the lines drawn. As in MakeConvString, a value that fails to convert leaves its line out.
+    ''' </summary>
+    Private Sub PrintDocument1_PrintPage(ByVal sender As Object, ByVal e As System.Drawing.Printing.PrintPageEventArgs) Handles PrintDocument1.PrintPage
+        Dim Lines As New List(Of String)
+        Dim C, K As Integer
+        Dim Code As String
+        Dim Bold As New Font("Arial", 10, FontStyle.Bold), Plain As New Font("Arial", 10)
+        On Error Resume Next
+
+        Lines.AddRange({"Model:", ModelDescription, "Customer ID:", RadioData.UserPrefs.EECust, "Firmware Version:", fwrev})
+        ' Channel 0 is the radio's channel, channel 1 the 2nd escalate channel of EscalatePlus models.
+        For C = 0 To IIf(EscalatePlus, 1, 0)
+            If C = 1 Then Lines.AddRange({"2nd Escalate Channel:", IIf(RadioData.UserPrefs.EnEscalateChan, "Yes", "No")})
+            ' Byte 0 is zero for a table frequency, whose table value is in byte 1.
+            If RadioData.ChanStruct(C, 0) = 0 Then
+                K = TableFreqStr(RadioData.ChanStruct(C, 1))
+                Lines.AddRange({"Frequency Table #:", dot_star_tag(RadioData.FreqTable(K), RadioData.BWTable(K))})
+            Else
+                Lines.AddRange({"Transmit Frequency:", freqToStr(RadioData.ChanStruct(C, 0) * 256 + RadioData.ChanStruct(C, 1)) & " MHz"})
+            End If
+            ' Bit 7 of byte 2 marks a DQC code, whose 9 bits end in byte 3; otherwise byte 3 is the QC
+            ' index in BCD.
+            If RadioData.ChanStruct(C, 2) And &H80 Then
+                K = DQCIndexFromCode((RadioData.ChanStruct(C, 2) And 1) * 256 + RadioData.ChanStruct(C, 3))
+            Else
+                K = BcdToBin(RadioData.ChanStruct(C, 3))
+            End If
+            Lines.AddRange({"QC or DQC Code:", RadioData.QCTable(K) & IIf(RadioData.ChanStruct(C, 2) And &H40, "   DQC Invert", "")})
+            If C = 0 Then
+                Lines.AddRange({"Wideband:", IIf(RadioData.ChanStruct(C, 2) And &H4, "Yes", "No"),
+                                "TX Alert Tone:", IIf(RadioData.ChanStruct(C, 2) And &H20, IIf(RadioData.ChanStruct(C, 2) And &H8, "Low", "High"), "No"),
+                                "Short Alert Tone:", IIf(RadioData.ChanStruct(C, 2) And &H10, "Yes", "No")})
+            End If
+            ' The ANI code of channel 0 is in the transmit half of the code tables (DTMF from slot 11,
+            ' Selcall from slot 8), that of channel 1 in the receive half (from slot 1).
+            Code = ""
+            If RadioData.DTMFCodeTable.DTMFLen(C, 1 - C) > 0 Then
+                For K = 1 To RadioData.DTMFCodeTable.DTMFLen(C, 1 - C)
+                    Code = Code & Mid(DTMFstr, RadioData.DTMFCodeTable.DTMFData(C, K + 10 - 10 * C) + 1, 1)
+                Next
+                Lines.AddRange({"ANI:", "DTMF " & Code})
+            ElseIf RadioData.IDCodeTable.IDCodeLen(C, 1 - C) > 0 Then
+                For K = 1 To RadioData.IDCodeTable.IDCodeLen(C, 1 - C)
+                    ' 14 stands for the digit before it, repeated.
+                    Code = Code & IIf(RadioData.IDCodeTable.IDCodeData(C, K + 7 - 7 * C) = 14, Strings.Right(Code, 1), RadioData.IDCodeTable.IDCodeData(C, K + 7 - 7 * C))
+                Next
+                Lines.AddRange({"ANI:", "Selcall " & Code})
+            Else
+                Lines.AddRange({"ANI:", "None"})
+            End If
+            If C = 0 Then
+                Lines.AddRange({"Message Delay on TX:", RadioData.UserPrefs.DelBeforeBeep / 4 & " sec.",
+                                "Low Battery Message:", IIf(RadioData.UserPrefs.LBFAFB, "Yes", "No"),
+                                "Number of message transmissions:", cmbRepeatMsgCL1_2.Items(RadioData.MessageRepeatData.RepeatMsg(0, 0)),
+                                "Time between transmissions:", cmbTimeBetweenMsgCL1_2.Items(RadioData.MessageRepeatData.TimeBetweenMsg(0, 0) - 1),
+                                "Assist Message plays:", RadioData.MessageRepeatData.RepeatPhrase(0, 0) + 1 & " times",
+                                "Reset Message plays:", RadioData.MessageRepeatData.RepeatPhrase(0, 1) + 1 & " times"})
+                If EscalatePlus Then Lines.AddRange({"Escalate message:", cmbEscMsgOn.Items(RadioData.MessageRepeatData.EscMsgOn(0))})
+            Else
+                ' 0 is stored for "Same", any other choice one above its list index.
+                Lines.AddRange({"Time between Escalate transmissions:", cmbTimeBetweenMsgESC.Items(Math.Max(RadioData.MessageRepeatData.TimeBetweenMsg(1, 0) - 1, 0))})
+            End If
+        Next
+
+        e.Graphics.DrawString(Text, New Font("Arial", 14, FontStyle.Bold), Brushes.Black, e.MarginBounds.Left, e.MarginBounds.Top)
+        ReDim P_Data.P_data(Lines.Count - 1), P_Data.P_font(Lines.Count - 1), P_Data.P_brush(Lines.Count - 1), P_Data.P_x(Lines.Count - 1), P_Data.P_y(Lines.Count - 1)
+        For K = 0 To Lines.Count - 1
+            P_Data.P_data(K) = Lines(K)
+            P_Data.P_font(K) = IIf(K Mod 2 = 0, Bold, Plain)
+            P_Data.P_brush(K) = Brushes.Black
+            P_Data.P_x(K) = e.MarginBounds.Left + (K Mod 2) * 300
+            P_Data.P_y(K) = e.MarginBounds.Top + 50 + (K \ 2) * 20
+            e.Graphics.DrawString(P_Data.P_data(K), P_Data.P_font(K), P_Data.P_brush(K), P_Data.P_x(K), P_Data.P_y(K))
+        Next
     End Sub
 
 #End Region

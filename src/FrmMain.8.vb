@@ -255,6 +255,21 @@ Partial Public Class FrmMain
         MakeConvScanString = TxFreqStr
     End Function
 
+    ''' <summary>
+    ''' Text of a two-tone frequency in Hz, rounded to 0.1 Hz as the table branch of MakeConvString
+    ''' shows it.
+    ''' </summary>
+    Private Function Conv2ToneFreq(ByVal x As Object) As String
+        Return CStr(Math.Round(CDbl(x), 1))
+    End Function
+
+    ''' <summary>
+    ''' Text in seconds of a duration stored in 1/32 s, e.g. 16 gives "0.5".
+    ''' </summary>
+    Private Function Conv2ToneDuration(ByVal x As Object) As String
+        Return CStr(Math.Round(x / 32, 2))
+    End Function
+
     Private Sub frmMain_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles Me.KeyDown
         If e.KeyValue = Keys.F1 Then
             tsmProgrammerHelp.PerformClick()

@@ -6,16 +6,6 @@ Partial Public Class FrmMain
     End Sub
     Public Sub Load_Tool_Tips()
     End Sub
-    Private Sub Print_Preview(ByVal sender As Object, ByVal e As System.EventArgs)
-    End Sub
-    Private Sub file_Print(ByVal sender As Object, ByVal e As System.EventArgs)
-    End Sub
-    Private Function Conv2ToneFreq(ByVal x As Object) As String
-        Return ""
-    End Function
-    Private Function Conv2ToneDuration(ByVal x As Object) As String
-        Return ""
-    End Function
     Private Sub tsmTerminalMode_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles tsmTerminalMode.Click
     End Sub
 End Class

@@ -1,0 +1,36 @@
+Public Class PrintTests
+    <Fact>
+    Public Sub PreviewPageHoldsTheScreensValues()
+        Ui.Run(Sub()
+                   Dim form = Ui.Program()
+                   ' The model Read Radio finds for type &H38 at firmware 56.5, and channels as it reads them.
+                   SearchResult = 12
+                   fwrev = 56.5
+                   form.ModelProperties()
+                   RadioData.ChanStruct(0, 0) = 51         ' 151.82 MHz
+                   RadioData.ChanStruct(0, 1) = 56
+                   RadioData.ChanStruct(0, 2) = &H80       ' DQC 023
+                   RadioData.ChanStruct(0, 3) = 19
+                   RadioData.ChanStruct(1, 1) = 1          ' escalate channel: table value 1
+                   RadioData.DTMFCodeTable.DTMFLen(0, 1) = 3
+                   RadioData.DTMFCodeTable.DTMFData(0, 11) = 1
+                   RadioData.DTMFCodeTable.DTMFData(0, 12) = 2
+                   RadioData.DTMFCodeTable.DTMFData(0, 13) = 11
+                   RadioData.MessageRepeatData.TimeBetweenMsg(0, 0) = 4
+                   form.rtbCustID.Text = "Dock 7"
+                   form.tsmPrintPreview.Enabled = True
+                   P_Data = Nothing
+                   Ui.Answering(Sub(f)
+                                    Ui.WaitFor(Function() P_Data.P_data IsNot Nothing)
+                                    f.DialogResult = DialogResult.Cancel
+                                End Sub, Sub() form.tsmPrintPreview.PerformClick())
+                   Dim page = String.Join("|", P_Data.P_data)
+                   Assert.Contains("Customer ID:|Dock 7|", page)
+                   Assert.Contains("Transmit Frequency:|151.820000 MHz|", page)
+                   Assert.Contains("QC or DQC Code:|DQC 23|", page)
+                   Assert.Contains("ANI:|DTMF 12#|", page)
+                   Assert.Contains("Time between transmissions:|1 minute|", page)
+                   Assert.Contains("Frequency Table #:|03  151.62500  Red Dot|", page)
+               End Sub)
+    End Sub
+End Class
