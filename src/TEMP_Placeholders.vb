@@ -1,15 +1,5 @@
 ' TEMPORARY: lets the build pass while the real members are written; removed before landing.
 Partial Public Class FrmMain
-    Private Sub Print_Preview(ByVal sender As Object, ByVal e As System.EventArgs)
-    End Sub
-    Private Sub file_Print(ByVal sender As Object, ByVal e As System.EventArgs)
-    End Sub
-    Private Function Conv2ToneFreq(ByVal x As Object) As String
-        Return ""
-    End Function
-    Private Function Conv2ToneDuration(ByVal x As Object) As String
-        Return ""
-    End Function
     Private Sub tsmTerminalMode_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles tsmTerminalMode.Click
     End Sub
 End Class
