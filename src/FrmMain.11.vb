@@ -122,7 +122,8 @@ Partial Public Class FrmMain
     End Sub
 
     ''' <summary>
-    ''' Only the customer ID is copied into RadioData here, and the function always returns True.
+    ''' The customer ID and the rest of the screen are copied into RadioData here; False when
+    ''' ComitExpandData3 refuses a field.
     ''' </summary>
     Public Function CommitMainFormData() As Boolean
 
@@ -137,7 +138,7 @@ Partial Public Class FrmMain
 
         OldValue = ""                       'Need a reset for completion.
 
-        Return True
+        Return ComitExpandData3()
     End Function
 
     Sub Load_Selcall_Data()

@@ -17,7 +17,11 @@ Public Class PrintTests
                    RadioData.DTMFCodeTable.DTMFData(0, 12) = 2
                    RadioData.DTMFCodeTable.DTMFData(0, 13) = 11
                    RadioData.MessageRepeatData.TimeBetweenMsg(0, 0) = 4
+                   form.LoadTableFreq()
+                   form.Load_Expanded_Data()
+                   ' What the screen shows when it is printed, not what was loaded.
                    form.rtbCustID.Text = "Dock 7"
+                   form.rtbTxFreq1_2.Text = "151.835000"
                    form.tsmPrintPreview.Enabled = True
                    P_Data = Nothing
                    Ui.Answering(Sub(f)
@@ -26,7 +30,7 @@ Public Class PrintTests
                                 End Sub, Sub() form.tsmPrintPreview.PerformClick())
                    Dim page = String.Join("|", P_Data.P_data)
                    Assert.Contains("Customer ID:|Dock 7|", page)
-                   Assert.Contains("Transmit Frequency:|151.820000 MHz|", page)
+                   Assert.Contains("Transmit Frequency:|151.835000 MHz|", page)
                    Assert.Contains("QC or DQC Code:|DQC 23|", page)
                    Assert.Contains("ANI:|DTMF 12#|", page)
                    Assert.Contains("Time between transmissions:|1 minute|", page)
