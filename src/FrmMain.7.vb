@@ -505,9 +505,17 @@ Partial Public Class FrmMain
   End Sub
 
   Public Sub DisableMenus()
+    ' Turns off the File, Radio and Edit menus while a job runs.
+    tsmFile.Enabled = False
+    tsmRadio.Enabled = False
+    tsmEdit.Enabled = False
   End Sub
 
   Public Sub EnableMenus()
+    ' The Radio menu comes back only while the radio is connected.
+    tsmFile.Enabled = True
+    tsmRadio.Enabled = Connected
+    tsmEdit.Enabled = True
   End Sub
 
 #End Region
