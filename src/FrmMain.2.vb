@@ -403,6 +403,8 @@ Partial Public Class FrmMain
     Public Sub FoundUSBEventHandler()
         ' This runs on whichever thread raises FoundUSB.
         EnableMenus_wComm()
+        ' With -ar the radio is read as soon as it is found, on the form's own thread.
+        If DoAutoRead Then BeginInvoke(New MethodInvoker(AddressOf ReadRadio))
     End Sub
     Public Function FindPorts(Optional ByVal sender As Object = Nothing) As Boolean
         Dim i As Short
