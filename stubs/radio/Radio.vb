@@ -85,7 +85,7 @@ Module Radio
 
     Sub Main(ByVal args As String())
         Dim com = "3"
-        For Each arg In args
+        For Each arg In args.Where(Function(a) a <> "")
             Dim eq = arg.IndexOf("="c)
             Dim value = If(eq < 0, "", arg.Substring(eq + 1))
             Select Case If(eq < 0, arg, arg.Substring(0, eq))
@@ -201,6 +201,7 @@ Module Radio
         command = ""
         If cmd = "*07" Then
             Send("77" & TypeChars() & model.ToString("X2") & CRLF)
+            Note("identity read")
         ElseIf cmd = "*06" Then
             Send("66" & rev & CRLF)
         ElseIf cmd = "*08" Then
