@@ -5,11 +5,16 @@ set -e
 cd "$(dirname "$0")/.."
 root=$PWD
 dotnet build tests -nologo -v q
+dotnet build stubs/radio -nologo -v q
+gcc -shared -fPIC -o stubs/ptyline/ptyline.so stubs/ptyline/ptyline.c -ldl
 runner=$(dotnet msbuild tests -getProperty:NuGetPackageRoot)xunit.runner.console/2.9.3/tools/net48/xunit.console.exe
 cd tests/bin/Debug/net48
 rm -f devices.txt results.xml
 set +e
-MONO_IOMAP=all xvfb-run -a -s "-screen 0 1280x1024x24" mono "$runner" FENMERIA.Tests.dll -noshadow -xml results.xml
+# The radio tests open the stand-in's pty: the pty library must be loaded into the test process.
+MONO_IOMAP=all xvfb-run -a -s "-screen 0 1280x1024x24" env LD_PRELOAD="$root/stubs/ptyline/ptyline.so" \
+    ALSA_CONFIG_PATH="$root/stubs/sound/asound.conf" SOUND_OUTPUT_FILE="$PWD/sound-output.raw" \
+    mono "$runner" FENMERIA.Tests.dll -noshadow -xml results.xml
 status=$?
 set -e
 python3 - <<'PY'
