@@ -245,7 +245,8 @@ Partial Public Class FrmMain
         rtbIDCode4.KeyDown, rtbIDCode2.KeyDown, rtbIDCode8.KeyDown, rtbIDCode7.KeyDown, rtbIDCode3.KeyDown, rtbFinger.KeyDown, _
         rtbOpen_Time1.KeyDown, rtbMsgInp_1_Op_Rec.KeyDown, rtbClosed_Time1.KeyDown, rtbMsgInp_1_Cl_Rec.KeyDown, rtbTxFreq1.KeyDown, _
         rtbHyst1.KeyDown, rtbLoAnaSetPt1.KeyDown, rtbHiAnaSetPt1.KeyDown, rtbDTMF_1op.KeyDown, rtbSelcall_1op.KeyDown, _
-        rtbDTMF_1cl.KeyDown, rtbSelcall_1cl.KeyDown, rtbTxFreq1_2.KeyDown
+        rtbDTMF_1cl.KeyDown, rtbSelcall_1cl.KeyDown, rtbTxFreq1_2.KeyDown, rtbDTMFStartDly.KeyDown, rtbDTMFOnTime.KeyDown, _
+        rtbDTMFOffTime.KeyDown, rtbTwoToneEnStartDel.KeyDown, rtbSidetoneLvl.KeyDown
         If e.KeyCode = Keys.Enter Then
             e.Handled = True
         End If

@@ -143,8 +143,8 @@ Partial Public Class FrmMain
     End Sub
 
     ''' <summary>
-    ''' One handler serves all eleven ID code boxes. Sender is used late-bound, so each box must be
-    ''' a control with SelectionAlignment.
+    ''' One handler serves all eleven ID code boxes and the tune screen's DTMF timing boxes. Sender is
+    ''' used late-bound, so each box must be a control with SelectionAlignment.
     ''' </summary>
     Private Sub rtbIDCode_KeyPress(ByVal Sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles _
     rtbIDCode0.KeyPress, _
@@ -157,7 +157,12 @@ Partial Public Class FrmMain
     rtbIDCode7.KeyPress, _
     rtbIDCode8.KeyPress, _
     rtbIDCode9.KeyPress, _
-    rtbIDCodeE.KeyPress
+    rtbIDCodeE.KeyPress, _
+    rtbDTMFStartDly.KeyPress, _
+    rtbDTMFOnTime.KeyPress, _
+    rtbDTMFOffTime.KeyPress, _
+    rtbTwoToneEnStartDel.KeyPress, _
+    rtbSidetoneLvl.KeyPress
 
 
         If InStr("0123456789", e.KeyChar) > 0 Then
@@ -180,7 +185,8 @@ Partial Public Class FrmMain
         End If
     End Sub
 
-    Private Sub rtbIDCode_Enter(ByVal sender As Object, ByVal e As System.EventArgs) Handles rtbIDCode0.Enter, rtbIDCode1.Enter, rtbIDCode2.Enter, rtbIDCode3.Enter, rtbIDCode4.Enter, rtbIDCode5.Enter, rtbIDCode6.Enter, rtbIDCode7.Enter, rtbIDCode8.Enter, rtbIDCode9.Enter, rtbIDCodeE.Enter
+    Private Sub rtbIDCode_Enter(ByVal sender As Object, ByVal e As System.EventArgs) Handles rtbIDCode0.Enter, rtbIDCode1.Enter, rtbIDCode2.Enter, rtbIDCode3.Enter, rtbIDCode4.Enter, rtbIDCode5.Enter, rtbIDCode6.Enter, rtbIDCode7.Enter, rtbIDCode8.Enter, rtbIDCode9.Enter, rtbIDCodeE.Enter, _
+        rtbDTMFStartDly.Enter, rtbDTMFOnTime.Enter, rtbDTMFOffTime.Enter, rtbTwoToneEnStartDel.Enter, rtbSidetoneLvl.Enter
         OldValue = sender.Text
     End Sub
 

@@ -99,7 +99,7 @@ Partial Public Class FrmMain
     Private Sub En_Dis_Menus(ByVal En_Dis As Boolean, ByVal tsmItem As ToolStripItem)
         ' This matches on the item's Name string. Any other name changes no menus.
         Select Case tsmItem.Name
-            Case "tmsTuneRadio"
+            Case "tsmTuneRaido"
                 tsmFileOpen.Enabled = En_Dis
                 tsmFileSave.Enabled = En_Dis
                 tsmPrintPreview.Enabled = En_Dis
