@@ -484,6 +484,36 @@ Partial Public Class FrmMain
         OK_Button.Focus()
     End Sub
 
+    Private Sub tsmProgramID_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles tsmProgramID.Click
+        Me.Refresh()
+        ChanIndex = 6
+        DisableMenus()
+        MenuStripMain.Visible = False
+        lblFWRev.Text = "Firmware Version: " & fwrev
+        lblSERIALN.Text = "Case Serial Number: " & RadioData.ReadOnlys.SERIALN
+        lblBoardSerNum.Text = "Board Serial Number: " & RadioData.ReadOnlys.Board_SERIALN
+        lblEEDOM.Text = "Date of Manufacture: " & formattedHex(RadioData.ReadOnlys.EEDOMWK) & "/" & formattedHex(RadioData.ReadOnlys.EEDOMYR)
+        lblFCCID.Text = "FCC ID: " & RadioData.ReadOnlys.FCCID
+        lblMinFreq.Text = "Minimum Frequency: " & freqToStrRange(RadioData.ReadOnlys.RADFRQL)
+        lblMaxFreq.Text = "Maximum Frequency: " & freqToStrRange(RadioData.ReadOnlys.RADFRQH)
+        lblAlignFreq.Text = "Alignment Frequency: " & freqToStrRange(RadioData.ReadOnlys.ALGNFREQ)
+        ' EEDLFW counts the days from FrmtBasedate, as the commit writes it.
+        Try
+            lblDLFW.Text = "Date Last Re-Programmed: " & CDate(FrmtBasedate()).AddDays(RadioData.Hidden.EEDLFW).ToShortDateString()
+        Catch ex As Exception
+        End Try
+        rtbFinger.Text = RadioData.Hidden.FINGER
+        rtbFinger.SelectionAlignment = HorizontalAlignment.Center
+        OldValueFinger = rtbFinger.Text
+        gbProgID.Visible = True
+        If ExpandedModel Then
+            gbMain_2.Visible = False
+        End If
+        tlpOK_Cancel.BringToFront()
+        tlpOK_Cancel.Visible = True
+        OK_Button.Focus()
+    End Sub
+
     Private Sub tsmTuneRaido_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles tsmTuneRaido.Click
 
         Dim NewModel As String = ""
