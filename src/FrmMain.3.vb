@@ -15,7 +15,7 @@ Partial Public Class FrmMain
     Public Sub OpenHelpFile()
 
         Dim Filename As String
-        Filename = Application.StartupPath & "\QUARINOR_programmer3.pdf"
+        Filename = Path.Combine(Application.StartupPath, "QUARINOR_programmer3.pdf")
 
         ' The manual is expected next to the executable. If it is missing, the user sees the full
         ' path that was searched.
@@ -25,8 +25,13 @@ Partial Public Class FrmMain
             ProcessHelpInfo.WindowStyle = ProcessWindowStyle.Normal
             ProcessHelpInfo.UseShellExecute = True
 
-            ' This opens the PDF through the shell's default handler for the file type.
-            Process.Start(Filename)
+            ' This opens the PDF through the shell's default handler for the file type. Mono's shell
+            ' open fails on Unix, so there the desktop's opener xdg-open is started with it.
+            If Environment.OSVersion.Platform = PlatformID.Unix Then
+                Process.Start("xdg-open", """" & Filename & """")
+            Else
+                Process.Start(Filename)
+            End If
         Else
             MsgBox("File Not Found.  " & Filename, MsgBoxStyle.Critical, "File Not Found")
         End If
@@ -45,7 +50,12 @@ Partial Public Class FrmMain
 
             Cursor = Cursors.AppStarting
 
-            Process.Start("https://www.radiovendor.example/user-manuals")
+            ' As in OpenHelpFile, Mono on Unix hands the address to xdg-open itself.
+            If Environment.OSVersion.Platform = PlatformID.Unix Then
+                Process.Start("xdg-open", "https://www.radiovendor.example/user-manuals")
+            Else
+                Process.Start("https://www.radiovendor.example/user-manuals")
+            End If
 
         Catch excRrror As Exception
 
@@ -109,7 +119,7 @@ Partial Public Class FrmMain
                 tsmProgramID.Enabled = En_Dis
                 tsmSelcallFrequencyTablle.Enabled = En_Dis
 
-            Case "mradioTerminal"
+            Case "tsmTerminalMode"
                 tsmFileOpen.Enabled = En_Dis
                 tsmFileSave.Enabled = En_Dis
                 tsmPrintPreview.Enabled = En_Dis
