@@ -235,6 +235,28 @@ Partial Public Class FrmMain
     Private Sub tsmQuit_Click(ByVal sender As Object, ByVal e As EventArgs) Handles tsmQuit.Click
         Me.Close()
     End Sub
+    Private Sub tsmTerminalMode_Click(ByVal sender As Object, ByVal e As EventArgs) Handles tsmTerminalMode.Click
+        ' Checked means the terminal is showing and this click returns to the main screen.
+        If tsmTerminalMode.Checked = True Then
+            Timer1.Stop()
+            En_Dis_Menus(True, tsmTerminalMode)
+            ' Save and print stay off until a radio or a file has been read, as before.
+            tsmFileSave.Enabled = RadioRead
+            tsmPrintPreview.Enabled = RadioRead
+            tsmPrint.Enabled = RadioRead
+            rtbTerminal.Visible = False
+            gbMain_2.Visible = RadioRead
+        ElseIf Connected Then
+            If Not SerialPort1.IsOpen Then
+                If Not SetSerialPort() Then Exit Sub
+            End If
+            En_Dis_Menus(False, tsmTerminalMode)
+            gbMain_2.Visible = False
+            rtbTerminal.Visible = True
+            rtbTerminal.Focus()
+            Timer1.Start()
+        End If
+    End Sub
 #End Region
 
 
@@ -553,6 +575,15 @@ Partial Public Class FrmMain
             chkWidebandINPUT_2.Enabled = False ' Now disallow this one for other than CAN or BC
         End If
         rtbTxFreq1_2.SelectionAlignment = HorizontalAlignment.Center   ' Center select with channel number
+    End Sub
+    Private Sub rtbTerminal_KeyPress(ByVal sender As Object, ByVal e As KeyPressEventArgs) Handles rtbTerminal.KeyPress
+        ' The key goes to the radio (Enter is already CR); the terminal shows only what comes back.
+        SerialPort1.Write(e.KeyChar)
+        e.Handled = True
+    End Sub
+    Private Sub Timer1_Tick(ByVal sender As Object, ByVal e As EventArgs) Handles Timer1.Tick
+        ' Runs only in terminal mode: what the radio sent since the last tick is appended.
+        rtbTerminal.AppendText(SerialPort1.ReadExisting())
     End Sub
 #End Region
 

@@ -16,6 +16,4 @@ Partial Public Class FrmMain
     Private Function Conv2ToneDuration(ByVal x As Object) As String
         Return ""
     End Function
-    Private Sub tsmTerminalMode_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles tsmTerminalMode.Click
-    End Sub
 End Class
