@@ -252,6 +252,8 @@ Partial Public Class FrmMain
             End If
             En_Dis_Menus(False, tsmTerminalMode)
             gbMain_2.Visible = False
+            ' The panel holding the screens shows only after a first read, the terminal also before.
+            flpMain.Visible = True
             rtbTerminal.Visible = True
             rtbTerminal.Focus()
             Timer1.Start()
@@ -578,12 +580,14 @@ Partial Public Class FrmMain
     End Sub
     Private Sub rtbTerminal_KeyPress(ByVal sender As Object, ByVal e As KeyPressEventArgs) Handles rtbTerminal.KeyPress
         ' The key goes to the radio (Enter is already CR); the terminal shows only what comes back.
-        SerialPort1.Write(e.KeyChar)
+        ' Esc has already left terminal mode when its key press arrives, and is not sent.
+        If tsmTerminalMode.Checked Then SerialPort1.Write(e.KeyChar)
         e.Handled = True
     End Sub
     Private Sub Timer1_Tick(ByVal sender As Object, ByVal e As EventArgs) Handles Timer1.Tick
-        ' Runs only in terminal mode: what the radio sent since the last tick is appended.
-        rtbTerminal.AppendText(SerialPort1.ReadExisting())
+        ' Runs only in terminal mode: what the radio sent since the last tick is appended. Mono's
+        ' ReadExisting waits when nothing has come, so it is called only when something has.
+        If SerialPort1.BytesToRead > 0 Then rtbTerminal.AppendText(SerialPort1.ReadExisting())
     End Sub
 #End Region
 

@@ -262,7 +262,7 @@ Partial Public Class FrmMain
             Me.Close()
         ElseIf e.Control And e.KeyValue = Keys.Shift And e.KeyValue = 9 And tsmEdit.Enabled = False Then
             Call tsmTerminalMode_Click(tsmTerminalMode, New System.EventArgs())
-        ElseIf e.Control And e.Shift And e.KeyValue = Keys.Tab Then
+        ElseIf e.Control And e.Shift And e.KeyCode = Keys.Tab Then
             e.Handled = True
             If pnlTune.Visible = False Then
                 Call tsmTerminalMode_Click(tsmTerminalMode, New System.EventArgs())
