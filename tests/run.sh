@@ -7,9 +7,12 @@ root=$PWD
 dotnet build tests -nologo -v q
 runner=$(dotnet msbuild tests -getProperty:NuGetPackageRoot)xunit.runner.console/2.9.3/tools/net48/xunit.console.exe
 cd tests/bin/Debug/net48
+# The runner is started from beside the program, whose Application.StartupPath is then its own
+# folder (the help PDF is looked for there).
+cp "$(dirname "$runner")"/xunit.console.exe* "$(dirname "$runner")"/xunit.runner.*.dll .
 rm -f devices.txt results.xml
 set +e
-MONO_IOMAP=all xvfb-run -a -s "-screen 0 1280x1024x24" mono "$runner" FENMERIA.Tests.dll -noshadow -xml results.xml
+MONO_IOMAP=all xvfb-run -a -s "-screen 0 1280x1024x24" mono xunit.console.exe FENMERIA.Tests.dll -noshadow -xml results.xml
 status=$?
 set -e
 python3 - <<'PY'
