@@ -9,12 +9,15 @@ dotnet build stubs/radio -nologo -v q
 gcc -shared -fPIC -o stubs/ptyline/ptyline.so stubs/ptyline/ptyline.c -ldl
 runner=$(dotnet msbuild tests -getProperty:NuGetPackageRoot)xunit.runner.console/2.9.3/tools/net48/xunit.console.exe
 cd tests/bin/Debug/net48
+# The runner is started from beside the program, whose Application.StartupPath is then its own
+# folder (the help PDF is looked for there).
+cp "$(dirname "$runner")"/xunit.console.exe* "$(dirname "$runner")"/xunit.runner.*.dll .
 rm -f devices.txt results.xml
 set +e
 # The radio tests open the stand-in's pty: the pty library must be loaded into the test process.
 MONO_IOMAP=all xvfb-run -a -s "-screen 0 1280x1024x24" env LD_PRELOAD="$root/stubs/ptyline/ptyline.so" \
     ALSA_CONFIG_PATH="$root/stubs/sound/asound.conf" SOUND_OUTPUT_FILE="$PWD/sound-output.raw" \
-    mono "$runner" FENMERIA.Tests.dll -noshadow -xml results.xml
+    mono xunit.console.exe FENMERIA.Tests.dll -noshadow -xml results.xml
 status=$?
 set -e
 python3 - <<'PY'
