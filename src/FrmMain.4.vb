@@ -384,7 +384,7 @@ Warn:   'Catch invalid input data. See last line of Function.
         ReadRadio()
     End Sub
 
-    Private Sub tsmradioFirmware_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub tsmradioFirmware_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles tsmUpgradeFirmware.Click
         Dim I As Integer
         Dim j As Byte
         Dim k As Single

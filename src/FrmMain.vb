@@ -46,7 +46,7 @@ Partial Public Class FrmMain
     ''' </summary>
     Public ChanIndex As Byte
     Public RadioRead As Boolean
-    Private WM_DEVICECHANGE As Integer
+    Private WM_DEVICECHANGE As Integer = &H219
 
     ''' <summary>
     ''' This is passed as the show command. A value of 1 shows the launched window at its normal
@@ -90,6 +90,22 @@ Partial Public Class FrmMain
     ''' ShellExecute when no form handle is passed.
     ''' </summary>
     Private Declare Function GetDesktopWindow Lib "user32" () As Integer
+
+    ''' <summary>
+    ''' Windows tells every top-level window when a device leaves or joins the USB bus: a removal
+    ''' drops the connection, and an arrival starts the search for the radio again.
+    ''' </summary>
+    Protected Overrides Sub WndProc(ByRef m As Message)
+        If m.Msg = WM_DEVICECHANGE Then
+            Select Case m.WParam.ToInt32()
+                Case WM_DEVICECHANGE_WPPARAMS.DBT_DEVICEREMOVECOMPLETE
+                    DisableMenusNoComm()
+                Case WM_DEVICECHANGE_WPPARAMS.DBT_DEVICEARRIVAL
+                    StartThread()
+            End Select
+        End If
+        MyBase.WndProc(m)
+    End Sub
 
 #End Region 'Methods
 
