@@ -2,17 +2,52 @@
 ' not to be had. It answers the two WQL queries DetectUSB asks from a device list file, whose path
 ' the environment variable WMI_DEVICE_LIST gives: one line per plugged USB device, its PnP DeviceID
 ' and its Name, separated by a tab, e.g. "USB\VID_0425&PID_041C\0001<TAB>USB Serial Port (COM3)".
+' It also stands for Windows' device notifications: from its first use it watches that file, and
+' when a line leaves or joins it, it sends WM_DEVICECHANGE (DBT_DEVICEREMOVECOMPLETE or
+' DBT_DEVICEARRIVAL) to the program's open forms, on each form's own thread, as Windows does when a
+' device is unplugged or plugged in.
 Imports System.Collections.Generic
 Imports System.IO
+Imports System.Linq
+Imports System.Reflection
 Imports System.Text.RegularExpressions
+Imports System.Windows.Forms
 
 Namespace System.Management
 
     Public Class ManagementObjectSearcher
         Private ReadOnly queryText As String
+        Private Const WM_DEVICECHANGE As Integer = &H219
+        Private Const DBT_DEVICEARRIVAL As Integer = &H8000
+        Private Const DBT_DEVICEREMOVECOMPLETE As Integer = &H8004
 
         Public Sub New(ByVal queryString As String)
             queryText = queryString
+        End Sub
+
+        ''' <summary>The device watcher starts when the stand-in is first used.</summary>
+        Shared Sub New()
+            Dim watcher As New Threading.Thread(AddressOf WatchDevices) With {.IsBackground = True}
+            watcher.Start()
+        End Sub
+
+        Private Shared Sub WatchDevices()
+            Dim before = DeviceList()
+            Do
+                Threading.Thread.Sleep(200)
+                Dim now = DeviceList()
+                If before.Except(now).Any() Then Notify(DBT_DEVICEREMOVECOMPLETE)
+                If now.Except(before).Any() Then Notify(DBT_DEVICEARRIVAL)
+                before = now
+            Loop
+        End Sub
+
+        ''' <summary>Hands WM_DEVICECHANGE to each open form's WndProc on the form's thread.</summary>
+        Private Shared Sub Notify(ByVal wParam As Integer)
+            Dim wndProc = GetType(Control).GetMethod("WndProc", BindingFlags.NonPublic Or BindingFlags.Instance)
+            For Each form In Application.OpenForms.Cast(Of Form)().ToArray()
+                If form.IsHandleCreated Then form.BeginInvoke(New MethodInvoker(Sub() wndProc.Invoke(form, {Message.Create(form.Handle, WM_DEVICECHANGE, New IntPtr(wParam), IntPtr.Zero)})))
+            Next
         End Sub
 
         ''' <summary>Runs the query against the device list as it is now.</summary>
