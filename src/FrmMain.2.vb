@@ -403,8 +403,9 @@ Partial Public Class FrmMain
     Public Sub FoundUSBEventHandler()
         ' This runs on whichever thread raises FoundUSB.
         EnableMenus_wComm()
-        ' With -ar the radio is read as soon as it is found, on the form's own thread.
-        If DoAutoRead Then BeginInvoke(New MethodInvoker(AddressOf ReadRadio))
+        ' With -ar the radio is read as soon as it is first found, on the form's own thread; not
+        ' again when it comes back, e.g. as its boot loader during a firmware upgrade.
+        If DoAutoRead Then DoAutoRead = False : BeginInvoke(New MethodInvoker(AddressOf ReadRadio))
     End Sub
     Public Function FindPorts(Optional ByVal sender As Object = Nothing) As Boolean
         Dim i As Short

@@ -287,7 +287,7 @@ Partial Public Class FrmMain
             If tsmTerminalMode.Checked = True Then
                 Call tsmTerminalMode_Click(tsmTerminalMode, New System.EventArgs())
             End If
-        ElseIf lblComStatus.Text = "Connected" And (e.Control And e.KeyValue = Keys.U) Then
+        ElseIf lblComStatus.Text = "Connected" And (e.Control And e.KeyCode = Keys.U) Then
             ' The form is repainted before the firmware handler runs.
             Me.Refresh()
             Call tsmradioFirmware_Click(sender, New System.EventArgs())
