@@ -1,9 +1,9 @@
 #!/bin/bash
 # Starts FENMERIA against the radio stand-in: builds what is missing (the program, the radio
-# stand-in, the pty library), starts CUPS with a default PDF printer if it is not running, plugs the
-# radio in on a pseudo-terminal that the program opens as COM3 (with its line in the device list),
-# runs the program from the run folder (under xvfb-run when there is no display) with this script's
-# arguments (e.g. -ar), and unplugs the radio when the program ends.
+# stand-in, the pty library, the sound device), starts CUPS with a default PDF printer if it is not
+# running, plugs the radio in on a pseudo-terminal that the program opens as COM3 (with its line in
+# the device list), runs the program from the run folder (under xvfb-run when there is no display)
+# with this script's arguments (e.g. -ar), and unplugs the radio when the program ends.
 # The radio's state stays in the run folder: radio-memory.bin, radio-messages/, radio-flash.bin,
 # radio.log. Environment (all optional):
 #   RADIO_MODEL=vhf|uhf|HH   model byte (default vhf: &H80)
@@ -18,6 +18,7 @@ com=3
 exe=$root/src/bin/Debug/net48/FENMERIA.exe
 radio=$root/stubs/radio/bin/Debug/net48/radio.exe
 ptyline=$root/stubs/ptyline/ptyline.so
+sound=$root/stubs/sound/asound.conf.so
 line="USB\\VID_0425&PID_041C\\0001	USB Serial Port (COM$com)"
 
 # True when $1 is missing or older than a source file under the other arguments.
@@ -27,6 +28,7 @@ stale() {
 stale "$exe" "$root/src" "$root/stubs/System.Management" && dotnet build "$root/src" -nologo -v q
 stale "$radio" "$root/stubs/radio" && dotnet build "$root/stubs/radio" -nologo -v q
 stale "$ptyline" "$root/stubs/ptyline/ptyline.c" && gcc -shared -fPIC -o "$ptyline" "$root/stubs/ptyline/ptyline.c" -ldl
+stale "$sound" "$root/stubs/sound/sound.c" && gcc -shared -fPIC -DPIC -o "$sound" "$root/stubs/sound/sound.c" -lasound
 
 # The program reads the default printer's page settings when it starts: a PDF printer serves.
 if ! pgrep -x cupsd > /dev/null; then
