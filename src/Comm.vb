@@ -1899,14 +1899,14 @@ max_bytes:
             GetAudioFile(AudioFilename)
 
             status_string = sender.AccessibleName
-            If status_string = "Voice Alert" OrElse status_string = "Reset" Then
+            If status_string = "Assist" OrElse status_string = "Reset" Then
                 If AudioBuffer.Length <> 196615 Then
                     msgtext = "That message cannot be programmed " & "into your selected message location."
                     msgtitle = "MESSAGE INCORRECT LENGTH!"
                     programmed_properly = False
                     Return programmed_properly
                 End If
-            ElseIf status_string = "Low Battery" OrElse status_string = "Low Battery" Then
+            ElseIf status_string = "Low Battery" OrElse status_string = "Escalate" Then
                 If AudioBuffer.Length <> 65543 Then
                     msgtext = "That message cannot be programmed " & "into your selected message location."
                     msgtitle = "MESSAGE INCORRECT LENGTH!"

@@ -521,7 +521,7 @@ Module Types
 
     Structure AudioDataType
         '000 - ID_DATA ID_DATA ID_Data
-        <VBFixedString(10), Runtime.InteropServices.MarshalAs(Runtime.InteropServices.UnmanagedType.ByValArray, sizeconst:=10)> Public FileID As String '10
+        <VBFixedString(10), Runtime.InteropServices.MarshalAs(Runtime.InteropServices.UnmanagedType.ByValTStr, sizeconst:=10)> Public FileID As String '10
         Dim MessagesRecorded As Byte
 
         Dim MessagesEnabled As Byte

@@ -36,7 +36,7 @@ Public Class diaRecMsg
         pnlWav.BringToFront()
         RecObject = sender
         lblMsgRecord.Text = "Message to be recorded: " & sender.AccessibleName
-        If sender.AccessibleName = "Voice Alert" Or sender.AccessibleName = "Reset" Then
+        If sender.AccessibleName = "Assist" Or sender.AccessibleName = "Reset" Then
             lblMsgLength.Text = "Length of message (Max.): 12 sec."
         Else
             lblMsgLength.Text = "Length of message (Max.): 4 sec."

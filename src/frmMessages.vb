@@ -6,7 +6,7 @@ Public Class frmMessages
             MsgBox("Error saving form data...", MsgBoxStyle.Critical, "Form System Error")
         End If
         ' Runs even when saving failed, so the form closes after the error box.
-        Me.Dispose()
+        Me.Close()
     End Sub
     Private Sub frmMessages_FormClosed(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosedEventArgs) Handles Me.FormClosed
         Me.Dispose()
