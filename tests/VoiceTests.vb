@@ -1,0 +1,98 @@
+Imports System.IO
+
+''' <summary>
+''' Job 13, voice messages, against the radio stand-in: a main screen Record button opens Custom
+''' Messages, where a .wav file is played into the radio, and .snd files are saved and uploaded.
+''' </summary>
+Public Class VoiceTests
+    ''' <summary>Radio > Read Radio of a radio with valid channels, so the main screen shows.</summary>
+    Private Shared Function ReadRadio() As FrmMain
+        Dim form = Ui.Program()
+        Assert.True(Ui.WaitFor(Function() form.lblComStatus.Text = "Connected"))
+        Ui.Answering(DialogResult.OK, Sub() form.tsmReadRadio.PerformClick())
+        Return form
+    End Function
+
+    ''' <summary>
+    ''' Runs body while the open dialogs are answered: Custom Messages by custom, Record by its
+    ''' Record button, Save .snd by save, a file dialog with path, anything else with OK. Each
+    ''' answer runs once, after the watching timer's tick, so that dialogs it opens are answered too.
+    ''' </summary>
+    Private Shared Function Answer(custom As Action(Of frmMessages), path As String, body As Action, Optional save As Action(Of diaDotSndSave) = Nothing) As List(Of String)
+        Dim done As New HashSet(Of Form)
+        Return Ui.Answering(Sub(f)
+                                If done.Add(f) Then f.BeginInvoke(New Action(Sub()
+                                    Dim name = f.Controls.OfType(Of ComboBox)().FirstOrDefault(Function(c) c.DropDownStyle = ComboBoxStyle.DropDown)
+                                    If TypeOf f Is frmMessages Then
+                                        custom(DirectCast(f, frmMessages))
+                                        DirectCast(f, frmMessages).cmdDone.PerformClick()
+                                    ElseIf TypeOf f Is diaRecMsg Then
+                                        DirectCast(f, diaRecMsg).cmdRecordWav.PerformClick()
+                                    ElseIf TypeOf f Is diaDotSndSave Then
+                                        save(DirectCast(f, diaDotSndSave))
+                                        DirectCast(f, diaDotSndSave).OK_Button.PerformClick()
+                                    ElseIf name IsNot Nothing Then
+                                        name.Text = path
+                                        f.Controls.OfType(Of Button)().First(Function(b) b.Text = "Open" Or b.Text = "Save").PerformClick()
+                                    Else
+                                        f.DialogResult = DialogResult.OK
+                                    End If
+                                End Sub))
+                            End Sub, body)
+    End Function
+
+    <Fact>
+    Public Sub WavRecordedAsBatteryMessageIsWhatTheRadioHolds()
+        ' 0.25 s of 8-bit mono sound at 8 kHz.
+        Dim samples = Enumerable.Range(0, 2000).Select(Function(i) CByte(128 + 100 * Math.Sin(i / 3.0))).ToArray()
+        Dim wav = Path.Combine(Path.GetTempPath(), Guid.NewGuid().ToString() & ".wav")
+        Using w As New BinaryWriter(File.Create(wav))
+            w.Write("RIFF".ToCharArray()) : w.Write(36 + samples.Length) : w.Write("WAVEfmt ".ToCharArray())
+            w.Write(16) : w.Write(1S) : w.Write(1S) : w.Write(8000) : w.Write(8000) : w.Write(1S) : w.Write(8S)
+            w.Write("data".ToCharArray()) : w.Write(samples.Length) : w.Write(samples)
+        End Using
+        Dim m(1023) As Byte
+        m(1) = 5 : m(14) = 5 : m(86) = &H30 : m(87) = &H60 : m(88) = &H40
+        Using radio As New RadioLink(m, "--press=200")
+            Dim form As FrmMain = Nothing
+            Ui.Run(Sub()
+                       form = ReadRadio()
+                       Answer(Sub(custom)
+                                  custom.rbWave.PerformClick()
+                                  custom.cmdLowBattRec.PerformClick()
+                              End Sub, wav, Sub() form.cmdRecLoBat_2.PerformClick())
+                       Assert.True(form.Enabled)
+                   End Sub)
+            ' The radio stores the recording when the program says "0", as the dialog closes.
+            Ui.Run(Sub() Assert.True(Ui.WaitFor(Function() radio.Log().Contains("message 3 stored"))))
+            Dim held = File.ReadAllBytes(Path.Combine(radio.MessagesPath, "message3.bin"))
+            Assert.Equal(samples, held.Take(samples.Length).ToArray())
+        End Using
+        File.Delete(wav)
+    End Sub
+
+    <Fact>
+    Public Sub SavedAssistMessageIsRefusedForTheShorterEscalateMessage()
+        Dim snd = Path.Combine(Path.GetTempPath(), Guid.NewGuid().ToString() & ".snd")
+        Dim m(1023) As Byte
+        m(1) = 5 : m(14) = 5 : m(86) = &H30 : m(87) = &H60 : m(88) = &H40
+        Using radio As New RadioLink(m)
+            Dim seen As List(Of String) = Nothing
+            Ui.Run(Sub()
+                       Dim form = ReadRadio()
+                       seen = Answer(Sub(custom)
+                                         custom.cmdSndSave.PerformClick()
+                                         custom.rbSnd.PerformClick()
+                                         custom.cmd_Escalate.PerformClick()
+                                     End Sub, snd, Sub() form.cmd_RecordEscalateMsg.PerformClick(),
+                                     Sub(save) save.cmdSaveVoiceAlrt.PerformClick())
+                   End Sub)
+            ' The .snd holds the 12 s message as the radio sent it; GetAudioFile reads it back.
+            Ui.Run(Sub() Assert.Empty(Ui.Answering(DialogResult.OK, Sub() GetAudioFile(snd))))
+            Assert.Equal(196615, AudioBuffer.Length)
+            Assert.Contains(seen, Function(s) s.Contains("That message cannot be programmed into your selected message location."))
+            Assert.DoesNotContain("message 4 stored", radio.Log())
+        End Using
+        File.Delete(snd)
+    End Sub
+End Class
