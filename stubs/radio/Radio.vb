@@ -255,7 +255,7 @@ Module Radio
             uploadMessage = CInt(Val(c))
             upload = New MemoryStream()
             mode = Modes.Uploading
-            Later(1000, AddressOf EndUpload)
+            Later(3000, AddressOf EndUpload)
         ElseIf cmd Like "[*]97#" Then
             Dim data = If(c = "0"c, Enumerable.Range(1, 4).SelectMany(AddressOf Message).ToArray(), Message(CInt(Val(c))))
             Send(Latin1.GetBytes(c & c).Concat(data).Concat({CByte(Sum(data))}).Concat(Latin1.GetBytes(CRLF)).ToArray())
@@ -401,11 +401,13 @@ Module Radio
     End Sub
 
     ''' <summary>*96N: the message streams in; each 16-byte block is acknowledged with one byte. It
-    ''' ends when the PC stops sending.</summary>
+    ''' ends when the message (0: all four) is full, or when the PC stops sending for longer than it
+    ''' waits for an acknowledgement (2 s).</summary>
     Private Sub Uploading(ByVal c As Char)
         upload.WriteByte(CByte(AscW(c)))
         If upload.Length Mod 16 = 0 Then Send("1")
-        Later(1000, AddressOf EndUpload)
+        Later(3000, AddressOf EndUpload)
+        If upload.Length = If(uploadMessage = 0, 524288, MessageSize(uploadMessage)) Then due = Nothing : EndUpload()
     End Sub
 
     Private Sub EndUpload()
