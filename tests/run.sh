@@ -7,6 +7,7 @@ root=$PWD
 dotnet build tests -nologo -v q
 dotnet build stubs/radio -nologo -v q
 gcc -shared -fPIC -o stubs/ptyline/ptyline.so stubs/ptyline/ptyline.c -ldl
+gcc -shared -fPIC -DPIC -o stubs/sound/asound.conf.so stubs/sound/sound.c -lasound
 runner=$(dotnet msbuild tests -getProperty:NuGetPackageRoot)xunit.runner.console/2.9.3/tools/net48/xunit.console.exe
 cd tests/bin/Debug/net48
 # The runner is started from beside the program, whose Application.StartupPath is then its own
