@@ -29,15 +29,17 @@ Public Class diaDotSndSave
         inAudCmd = "*97" & sender.AccessibleDescription
         ' A code with no matching Case leaves address and packet size at 0, and they are still
         ' sent.
+        ' Each count is the message's bytes and the 5 bytes around them (its echo, checksum and
+        ' CR LF), the lengths ProgramAudio takes back.
         Select Case sender.AccessibleDescription
             Case "0"
-                inAdr = 524287
+                inAdr = 524293
                 inPacketSize = 75
             Case "1"
-                inAdr = 196608
+                inAdr = 196613
                 inPacketSize = 30
             Case "2"
-                inAdr = 196608
+                inAdr = 196613
                 inPacketSize = 30
             Case "3"
                 inAdr = 65541

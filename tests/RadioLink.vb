@@ -43,6 +43,12 @@ Public NotInheritable Class RadioLink
             Threading.Thread.Sleep(50)
         Loop
         If Not Lines().Contains(Line) Then File.AppendAllText(devices, Line & vbLf)
+        AwaitStatus("Connected")
+    End Sub
+
+    ''' <summary>Waits until the program has taken the plugging or unplugging in.</summary>
+    Private Shared Sub AwaitStatus(ByVal status As String)
+        Ui.Run(Sub() Ui.WaitFor(Function() Ui.Program().lblComStatus.Text = status))
     End Sub
 
     Private Function Lines() As String()
@@ -87,6 +93,7 @@ Public NotInheritable Class RadioLink
 
     Public Sub Dispose() Implements IDisposable.Dispose
         File.WriteAllLines(devices, Lines().Where(Function(l) l <> Line))
+        AwaitStatus("Dis-Connected")
         If Not socat.HasExited Then Process.Start("kill", socat.Id.ToString()).WaitForExit()
         socat.WaitForExit(5000)
         Directory.Delete(Folder, True)

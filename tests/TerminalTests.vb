@@ -13,7 +13,6 @@ Public Class TerminalTests
                        Dim form = Ui.Program()
                        Assert.True(Ui.WaitFor(Function() form.lblComStatus.Text = "Connected"))
                        Dim menus = Function() {form.tsmFileOpen.Enabled, form.tsmFileSave.Enabled, form.tsmPrintPreview.Enabled, form.tsmPrint.Enabled}
-                       Dim before = menus()
                        Key(form, "frmMain_KeyDown", New KeyEventArgs(Keys.Control Or Keys.Shift Or Keys.Tab))
                        Assert.True(form.rtbTerminal.Visible)
                        Assert.Equal({False, False, False, False}, menus())
@@ -24,7 +23,8 @@ Public Class TerminalTests
                        Assert.True(Ui.WaitFor(Function() form.rtbTerminal.Text.Contains("??**00775680")), form.rtbTerminal.Text)
                        Key(form, "frmMain_KeyDown", New KeyEventArgs(Keys.Escape))
                        Assert.False(form.rtbTerminal.Visible)
-                       Assert.Equal(before, menus())
+                       ' Open as always, Save and printing as a read or an opened file left them.
+                       Assert.Equal({True, form.RadioRead, form.RadioRead, form.RadioRead}, menus())
                    End Sub)
         End Using
     End Sub

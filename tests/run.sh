@@ -16,7 +16,7 @@ cp "$(dirname "$runner")"/xunit.console.exe* "$(dirname "$runner")"/xunit.runner
 rm -f devices.txt results.xml
 set +e
 # The radio tests open the stand-in's pty: the pty library must be loaded into the test process.
-MONO_IOMAP=all xvfb-run -a -s "-screen 0 1280x1024x24" env LD_PRELOAD="$root/stubs/ptyline/ptyline.so" \
+MONO_IOMAP=all timeout 1200 xvfb-run -a -s "-screen 0 1280x1024x24" env LD_PRELOAD="$root/stubs/ptyline/ptyline.so" \
     ALSA_CONFIG_PATH="$root/stubs/sound/asound.conf" SOUND_OUTPUT_FILE="$PWD/sound-output.raw" \
     mono xunit.console.exe FENMERIA.Tests.dll -noshadow -xml results.xml
 status=$?

@@ -80,10 +80,13 @@ Namespace System.Management
             Dim devices As New List(Of KeyValuePair(Of String, String))
             Dim path = Environment.GetEnvironmentVariable("WMI_DEVICE_LIST")
             If String.IsNullOrEmpty(path) OrElse Not File.Exists(path) Then Return devices
-            For Each line In File.ReadAllLines(path)
-                Dim parts = line.Split(ControlChars.Tab)
-                If parts.Length >= 2 Then devices.Add(New KeyValuePair(Of String, String)(parts(0), parts(1)))
-            Next
+            ' Whoever plugs or unplugs a device may be writing the list meanwhile.
+            Using reader As New StreamReader(New FileStream(path, FileMode.Open, FileAccess.Read, FileShare.ReadWrite Or FileShare.Delete))
+                Do While reader.Peek() >= 0
+                    Dim parts = reader.ReadLine().Split(ControlChars.Tab)
+                    If parts.Length >= 2 Then devices.Add(New KeyValuePair(Of String, String)(parts(0), parts(1)))
+                Loop
+            End Using
             Return devices
         End Function
     End Class
