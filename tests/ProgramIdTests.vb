@@ -1,29 +1,3 @@
-''' <summary>
-''' The radio's memory put into inBuf and carried onto the screen the way Read Radio does after
-''' ListenForAllData (model slot 12: type &H38, model &H80, firmware 56.5; both channels on table
-''' value 5).
-''' </summary>
-Module AfterRead
-    Public Function Loaded(ByVal mem As Action(Of Byte())) As FrmMain
-        Dim form = Ui.Program()
-        form.ActiveControl = Nothing
-        Array.Clear(inBuf, 0, inBuf.Length)
-        inBuf(1) = 5 : inBuf(14) = 5
-        mem(inBuf)
-        fwrev = 56.5
-        SearchBy_Radio_Info(fwrev, &H38, &H80)
-        form.ModelProperties()
-        form.Load_Tool_Tips()
-        form.LoadTableFreq()
-        InBuftoExpRadioData(RadioData, inBuf)
-        form.ChanIndex = 1
-        form.LoadMainFormData2()
-        form.tsmProgramID.Enabled = True
-        form.tsmSelcallFrequencyTablle.Enabled = True
-        Return form
-    End Function
-End Module
-
 Public Class ProgramIdTests
     Private Shared Function Radio() As FrmMain
         Return AfterRead.Loaded(Sub(b)
