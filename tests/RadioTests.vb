@@ -61,10 +61,11 @@ Public Class RadioTests
             Ui.Run(Sub()
                        Dim form = ReadRadio()
                        form.rtbCustID.Text = "NEW ID"
-                       ' The menus stay off while the write runs (it lets the form handle events).
+                       ' The menus stay off while the write runs (it lets the form handle events); the Radio
+                       ' menu also follows the radio's plugging in, which the tests do around here.
                        Dim menusOn = False
                        Dim watch As New Timer With {.Interval = 50}
-                       AddHandler watch.Tick, Sub() menusOn = menusOn Or form.tsmFile.Enabled Or form.tsmRadio.Enabled Or form.tsmEdit.Enabled
+                       AddHandler watch.Tick, Sub() menusOn = menusOn Or form.tsmFile.Enabled Or form.tsmEdit.Enabled
                        watch.Start()
                        Assert.Empty(Ui.Answering(DialogResult.OK, Sub() form.tsmProgramRadio.PerformClick()))
                        watch.Stop()
