@@ -401,8 +401,9 @@ Partial Public Class FrmMain
 
     End Sub
     Public Sub FoundUSBEventHandler()
-        ' This runs on whichever thread raises FoundUSB.
-        EnableMenus_wComm()
+        ' This runs on whichever thread raises FoundUSB; the form is changed on its own thread, as
+        ' painting from another thread can bring the program down under Mono.
+        BeginInvoke(New MethodInvoker(AddressOf EnableMenus_wComm))
         ' With -ar the radio is read as soon as it is first found, on the form's own thread; not
         ' again when it comes back, e.g. as its boot loader during a firmware upgrade.
         If DoAutoRead Then DoAutoRead = False : BeginInvoke(New MethodInvoker(AddressOf ReadRadio))
