@@ -130,7 +130,6 @@ Partial Public Class FrmMain
     Private Sub PrintDocument1_PrintPage(ByVal sender As Object, ByVal e As System.Drawing.Printing.PrintPageEventArgs) Handles PrintDocument1.PrintPage
         Dim Lines As New List(Of String)
         Dim C, K As Integer
-        Dim Code As String
         Dim Bold As New Font("Arial", 10, FontStyle.Bold), Plain As New Font("Arial", 10)
         On Error Resume Next
 
@@ -160,18 +159,10 @@ Partial Public Class FrmMain
             End If
             ' The ANI code of channel 0 is in the transmit half of the code tables (DTMF from slot 11,
             ' Selcall from slot 8), that of channel 1 in the receive half (from slot 1).
-            Code = ""
             If RadioData.DTMFCodeTable.DTMFLen(C, 1 - C) > 0 Then
-                For K = 1 To RadioData.DTMFCodeTable.DTMFLen(C, 1 - C)
-                    Code = Code & Mid(DTMFstr, RadioData.DTMFCodeTable.DTMFData(C, K + 10 - 10 * C) + 1, 1)
-                Next
-                Lines.AddRange({"ANI:", "DTMF " & Code})
+                Lines.AddRange({"ANI:", "DTMF " & DTMFCodeStr(C, 11 - 10 * C, RadioData.DTMFCodeTable.DTMFLen(C, 1 - C))})
             ElseIf RadioData.IDCodeTable.IDCodeLen(C, 1 - C) > 0 Then
-                For K = 1 To RadioData.IDCodeTable.IDCodeLen(C, 1 - C)
-                    ' 14 stands for the digit before it, repeated.
-                    Code = Code & IIf(RadioData.IDCodeTable.IDCodeData(C, K + 7 - 7 * C) = 14, Strings.Right(Code, 1), RadioData.IDCodeTable.IDCodeData(C, K + 7 - 7 * C))
-                Next
-                Lines.AddRange({"ANI:", "Selcall " & Code})
+                Lines.AddRange({"ANI:", "Selcall " & SelcallCodeStr(C, 8 - 7 * C, RadioData.IDCodeTable.IDCodeLen(C, 1 - C))})
             Else
                 Lines.AddRange({"ANI:", "None"})
             End If
