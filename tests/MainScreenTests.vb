@@ -20,17 +20,7 @@ Public Class MainScreenTests
     ''' <summary>What Read Radio does once the radio has answered *07 and *08 (FrmMain.ReadRadio).</summary>
     Private Shared Function Read(m As Byte(), Optional model As String = "QUARINOR-151") As FrmMain
         IO.File.WriteAllText("devices.txt", "USB\VID_0425&PID_041C\0001" & vbTab & "USB Serial Port (COM3)" & vbLf)
-        Dim form = Ui.Program()
-        form.ActiveControl = Nothing
-        fwrev = 56.5F
-        Assert.True(SearchBy_File_Info(fwrev, &H38, model))
-        Array.Copy(m, inBuf, 1024)
-        form.ModelProperties()
-        form.Load_Tool_Tips()
-        form.LoadTableFreq()
-        InBuftoExpRadioData(RadioData, inBuf)
-        form.ChanIndex = 1
-        form.LoadMainFormData2()
+        Dim form = AfterRead.Loaded(Sub(b) Array.Copy(m, b, 1024), model)
         form.gbMain_2.Visible = True
         form.tsmFileSave.Enabled = True
         Return form

@@ -119,18 +119,18 @@ End Module
 
 ''' <summary>
 ''' The radio's memory put into inBuf and carried onto the screen the way Read Radio does after
-''' ListenForAllData (model slot 12: type &H38, model &H80, firmware 56.5; both channels on table
-''' value 5).
+''' ListenForAllData (type &H38, firmware 56.5, the model named as a file names it, by default that
+''' of slot 12; both channels on table value 5 unless mem sets them).
 ''' </summary>
 Module AfterRead
-    Public Function Loaded(ByVal mem As Action(Of Byte())) As FrmMain
+    Public Function Loaded(ByVal mem As Action(Of Byte()), Optional ByVal model As String = "QUARINOR-151") As FrmMain
         Dim form = Ui.Program()
         form.ActiveControl = Nothing
         Array.Clear(inBuf, 0, inBuf.Length)
         inBuf(1) = 5 : inBuf(14) = 5
         mem(inBuf)
-        fwrev = 56.5
-        SearchBy_Radio_Info(fwrev, &H38, &H80)
+        fwrev = 56.5F
+        Assert.True(SearchBy_File_Info(fwrev, &H38, model))
         form.ModelProperties()
         form.Load_Tool_Tips()
         form.LoadTableFreq()
