@@ -167,12 +167,12 @@ Partial Public Class FrmMain
                 Lines.AddRange({"ANI:", "None"})
             End If
             If C = 0 Then
-                Lines.AddRange({"Message Delay on TX:", RadioData.UserPrefs.DelBeforeBeep / 4 & " sec.",
-                                "Low Battery Message:", IIf(RadioData.UserPrefs.LBFAFB, "Yes", "No"),
-                                "Number of message transmissions:", cmbRepeatMsgCL1_2.Items(RadioData.MessageRepeatData.RepeatMsg(0, 0)),
-                                "Time between transmissions:", cmbTimeBetweenMsgCL1_2.Items(RadioData.MessageRepeatData.TimeBetweenMsg(0, 0) - 1),
-                                "Assist Message plays:", RadioData.MessageRepeatData.RepeatPhrase(0, 0) + 1 & " times",
-                                "Reset Message plays:", RadioData.MessageRepeatData.RepeatPhrase(0, 1) + 1 & " times"})
+                Lines.AddRange({"Message Delay on TX:", RadioData.UserPrefs.DelBeforeBeep / 4 & " sec."})
+                Lines.AddRange({"Low Battery Message:", IIf(RadioData.UserPrefs.LBFAFB, "Yes", "No")})
+                Lines.AddRange({"Number of message transmissions:", cmbRepeatMsgCL1_2.Items(RadioData.MessageRepeatData.RepeatMsg(0, 0))})
+                Lines.AddRange({"Time between transmissions:", cmbTimeBetweenMsgCL1_2.Items(RadioData.MessageRepeatData.TimeBetweenMsg(0, 0) - 1)})
+                Lines.AddRange({"Assist Message plays:", RadioData.MessageRepeatData.RepeatPhrase(0, 0) + 1 & " times"})
+                Lines.AddRange({"Reset Message plays:", RadioData.MessageRepeatData.RepeatPhrase(0, 1) + 1 & " times"})
                 If EscalatePlus Then Lines.AddRange({"Escalate message:", cmbEscMsgOn.Items(RadioData.MessageRepeatData.EscMsgOn(0))})
             Else
                 ' 0 is stored for "Same", any other choice one above its list index.

@@ -545,6 +545,7 @@ Partial Public Class FrmMain
   ''' </summary>
   Public Sub Load_Expanded_Data()
     loading = True
+    lblModel.Text = "Model:  " & ModelDescription
     rtbCustID.Text = RadioData.UserPrefs.EECust
 
     ' A table channel has byte 0 = 0 and its table value in byte 1; a typed one its frequency code.

@@ -83,9 +83,11 @@ Public Class MainScreenTests
         Assert.True(IO.File.Exists(path))
         Dialogs(Sub()
                     Read(Memory())
+                    form.lblModel.Text = ""
                     form.tsmFileOpen.PerformClick()
                 End Sub, path)
         Assert.Equal(before, Screen(form))
+        Assert.Equal("Model:  QUARINOR-151           VHF Quick Assist", form.lblModel.Text)
         IO.File.Delete(path)
     End Sub
 

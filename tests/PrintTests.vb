@@ -23,18 +23,28 @@ Public Class PrintTests
                    form.rtbCustID.Text = "Dock 7"
                    form.rtbTxFreq1_2.Text = "151.835000"
                    form.tsmPrintPreview.Enabled = True
-                   P_Data = Nothing
-                   Ui.Answering(Sub(f)
-                                    Ui.WaitFor(Function() P_Data.P_data IsNot Nothing)
-                                    f.DialogResult = DialogResult.Cancel
-                                End Sub, Sub() form.tsmPrintPreview.PerformClick())
-                   Dim page = String.Join("|", P_Data.P_data)
+                   Dim preview = Function()
+                                     P_Data = Nothing
+                                     Ui.Answering(Sub(f)
+                                                      Ui.WaitFor(Function() P_Data.P_data IsNot Nothing)
+                                                      f.DialogResult = DialogResult.Cancel
+                                                  End Sub, Sub() form.tsmPrintPreview.PerformClick())
+                                     Return String.Join("|", P_Data.P_data)
+                                 End Function
+                   Dim page = preview()
                    Assert.Contains("Customer ID:|Dock 7|", page)
                    Assert.Contains("Transmit Frequency:|151.835000 MHz|", page)
                    Assert.Contains("QC or DQC Code:|DQC 23|", page)
                    Assert.Contains("ANI:|DTMF 12#|", page)
                    Assert.Contains("Time between transmissions:|1 minute|", page)
                    Assert.Contains("Frequency Table #:|03  151.62500  Red Dot|", page)
+                   ' A time between transmissions stored as 0 has no name: only its own line is left out.
+                   form.cmbTimeBetweenMsgCL1_2.SelectedIndex = -1
+                   page = preview()
+                   Assert.DoesNotContain("Time between transmissions:", page)
+                   For Each label In {"Message Delay on TX:", "Low Battery Message:", "Number of message transmissions:", "Assist Message plays:", "Reset Message plays:"}
+                       Assert.Contains("|" & label & "|", page)
+                   Next
                End Sub)
     End Sub
 End Class

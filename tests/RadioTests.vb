@@ -47,6 +47,7 @@ Public Class RadioTests
                        Assert.Equal(56.5F, fwrev)
                        Assert.Equal(m, inBuf.Take(1024).ToArray())
                        Assert.Equal("ACME 7", RadioData.UserPrefs.EECust)
+                       Assert.Equal("Model:  QUARINOR-151           VHF Quick Assist", form.lblModel.Text)
                        Assert.Equal(5, RadioData.ChanStruct(0, 1))
                        Assert.True(form.tsmProgramRadio.Enabled And form.tsmFileSave.Enabled And form.tsmTuneRaido.Enabled)
                    End Sub)
