@@ -1897,6 +1897,7 @@ max_bytes:
         ' other than those checked below skips the length check.
         If Not AudioFilename = "" Then
             GetAudioFile(AudioFilename)
+            If AudioBuffer Is Nothing Then Return False
 
             status_string = sender.AccessibleName
             If status_string = "Assist" OrElse status_string = "Reset" Then

@@ -369,6 +369,7 @@ problem:
     Public Sub GetAudioFile(ByVal AudioFilename As String)
         Dim f As Short
         Dim FileIDTemp As String
+        AudioBuffer = Nothing   ' stays Nothing when the file is refused
         f = FreeFile()
         Try
             FileOpen(f, AudioFilename, OpenMode.Binary, OpenAccess.Read)

@@ -78,8 +78,9 @@ Public Class VoiceTests
         m(1) = 5 : m(14) = 5 : m(86) = &H30 : m(87) = &H60 : m(88) = &H40
         Using radio As New RadioLink(m)
             Dim seen As List(Of String) = Nothing
+            Dim form As FrmMain = Nothing
             Ui.Run(Sub()
-                       Dim form = ReadRadio()
+                       form = ReadRadio()
                        seen = Answer(Sub(custom)
                                          custom.cmdSndSave.PerformClick()
                                          custom.rbSnd.PerformClick()
@@ -92,6 +93,17 @@ Public Class VoiceTests
             Assert.Equal(196615, AudioBuffer.Length)
             Assert.Contains(seen, Function(s) s.Contains("That message cannot be programmed into your selected message location."))
             Assert.DoesNotContain("message 4 stored", radio.Log())
+            ' A .wav renamed .snd is refused for Assist, and the .snd read before is not sent instead.
+            Dim before = radio.Log()
+            File.WriteAllText(snd, "RIFF....WAVEfmt ")
+            Ui.Run(Sub() seen = Answer(Sub(custom)
+                                           custom.rbSnd.PerformClick()
+                                           custom.cmdVoiceAlrtRec.PerformClick()
+                                       End Sub, snd, Sub() form.cmd_RecordEscalateMsg.PerformClick()))
+            Assert.Contains(seen, Function(s) s.StartsWith("Invalid Data File:"))
+            Assert.Contains(seen, Function(s) s = "NO MESSAGE PROGRAMMED!: No message was programmed.")
+            Ui.Run(Sub() Assert.True(form.Enabled And form.cmd_RecordEscalateMsg.Enabled))
+            Assert.Equal(before, radio.Log())
         End Using
         File.Delete(snd)
     End Sub
