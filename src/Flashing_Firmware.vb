@@ -1612,7 +1612,7 @@ NoDataReceived:
 
     ''' <summary>
     ''' Same sequence for the CY8C6 image. A file missing its end marker stops without the retry
-    ''' prompt. On success the function returns before the menus and cursor are restored.
+    ''' prompt. On success, as after a failure, the menus and cursor are restored.
     ''' </summary>
     Public Function UpgradeFirmware_CY8C6(ByRef fwName As String) As Boolean
 
@@ -1681,7 +1681,7 @@ NoDataReceived:
                 Call TuningComm.SendCommandToRadio("9", 0, Echo, 6)
                 MsgBox("Radio Firmware Update Complete. Radio has been turned off.", MsgBoxStyle.OkOnly, "Firmware Update")
 
-                Exit Function
+                Exit Do
             Else
                 ' In this module, msgtext is set only by Process_srec_CY8C6 when the marker is
                 ' missing.
