@@ -17,7 +17,7 @@ Public NotInheritable Class RadioLink
     Private ReadOnly socat As Process
     Private ReadOnly devices As String
 
-    ''' <summary>Starts the radio with memory (zeros if Nothing) and more stand-in options.</summary>
+    ''' <summary>Starts the radio with memory (its factory memory if Nothing) and more stand-in options.</summary>
     Public Sub New(Optional ByVal memory As Byte() = Nothing, Optional ByVal options As String = "")
         If Not ("" & Environment.GetEnvironmentVariable("LD_PRELOAD")).Contains("ptyline.so") Then
             Throw New InvalidOperationException("Run the tests with LD_PRELOAD=stubs/ptyline/ptyline.so, as tests/run.sh does.")

@@ -6,7 +6,8 @@
 ' It keeps the radio's state: its 1024-byte memory (a file: *02 writes it, *08 reads it), its voice
 ' messages (files in a folder), its live tune values, and the flash behind its boot loader (a file).
 ' Options, all optional:
-'   --memory=FILE      the memory image (default radio-memory.bin; zeros when the file is missing)
+'   --memory=FILE      the memory image (default radio-memory.bin; when the file is missing, the
+'                      memory the radio leaves the factory with, see FactoryMemory)
 '   --messages=DIR     the voice messages, message1.bin to message4.bin (default radio-messages)
 '   --flash=FILE       the flash image (default radio-flash.bin; zeros when missing)
 '   --model=vhf|uhf|HH the model byte: vhf &H80 (default), uhf &H81, or two hex digits
@@ -110,6 +111,8 @@ Module Radio
         If File.Exists(memoryPath) Then
             Dim image = File.ReadAllBytes(memoryPath)
             Array.Copy(image, memory, Math.Min(image.Length, memory.Length))
+        Else
+            FactoryMemory()
         End If
         SaveMemory()
         Directory.CreateDirectory(messagesDir)
@@ -304,6 +307,49 @@ Module Radio
         If writeAddress.Length = 4 AndAlso address > Convert.ToInt32(writeAddress, 16) Then
             Note("memory written " & writeAddress & "-" & (address - 1).ToString("X4"))
         End If
+    End Sub
+
+    ''' <summary>
+    ''' The memory a radio of this model leaves the factory with, as InBuftoExpRadioData (Comm.vb)
+    ''' reads it. A model byte with bit 0 set is a UHF one (450-470 MHz), else VHF (150-174 MHz).
+    ''' </summary>
+    Private Sub FactoryMemory()
+        Dim uhf = (model And 1) = 1
+        Dim word = Sub(at As Integer, value As Integer)
+                       memory(at) = CByte(value \ 256) : memory(at + 1) = CByte(value Mod 256)
+                   End Sub
+        ' Both channels on the first value of the model's frequency table: 9 for UHF, but 1 for
+        ' the Canadian (bit 6) models and for VHF.
+        memory(1) = CByte(If(uhf AndAlso (model And &H40) = 0, 9, 1))
+        memory(14) = memory(1)
+        ' Assist message said twice, 1 minute apart, sent 3 times; 0.5 s delay before it on transmit.
+        memory(4) = &H14 : memory(6) = 2 : memory(143) = 2
+        ' FCC ID 2A7C1; the rest of 81-85 zero, so the serial numbers are those at 480-499.
+        memory(81) = &H2A : memory(82) = &H7C : memory(83) = &H10
+        ' Range and alignment frequency in kHz, coded as steps of 2.5 kHz (VHF) or 6.25 kHz (UHF) less 47616.
+        Dim kHzStep = If(uhf, 6.25, 2.5)
+        word(86, CInt(If(uhf, 450000, 150000) / kHzStep) - 47616)
+        word(88, CInt(If(uhf, 470000, 174000) / kHzStep) - 47616)
+        word(90, CInt(If(uhf, 460000, 160000) / kHzStep) - 47616)
+        Latin1.GetBytes("001").CopyTo(memory, 92)
+        ' Made in week 12 of 2026, both in BCD.
+        memory(132) = &H26 : memory(133) = &H12
+        ' Alignment (160-184) and its factory copy 32 above: frequency, voice, QC, power and DTMF.
+        Dim alignAt = {160, 161, 162, 163, 164, 165, 170, 171, 172, 177, 178, 184}
+        Dim alignValue = {128, 160, 80, 72, 32, 16, 40, 8, 8, 120, 60, 150}
+        For i = 0 To alignAt.Length - 1
+            memory(alignAt(i)) = CByte(alignValue(i)) : memory(alignAt(i) + 32) = CByte(alignValue(i))
+        Next
+        ' DTMF start delay, on and off times in 1/32 s (500, 93, 93 ms).
+        memory(224) = 16 : memory(225) = 3 : memory(226) = 3
+        ' Selcall: ID delay and duration in 1/32 s, then the 15 ID tones in tenths of Hz, in the
+        ' table (410) and its factory copy (440).
+        memory(327) = 10 : memory(328) = 3
+        Dim tones = {1981, 1124, 1197, 1275, 1358, 1446, 1540, 1640, 1747, 1860, 1055, 930, 2247, 991, 2110}
+        For i = 0 To 14
+            word(410 + i * 2, tones(i) * 10) : word(440 + i * 2, tones(i) * 10)
+        Next
+        Latin1.GetBytes("C261200001B261200001").CopyTo(memory, 480)
     End Sub
 
     Private Sub SaveMemory()
