@@ -39,9 +39,10 @@ Module Comm
                 Else
                     MsgBox("Try unplugging and plugging back in the USB cable") 'Radio not responding, BAD FG!
                     ' Restarting Start gives each failure a fresh 4-second window. Four failures
-                    ' end the loop.
+                    ' end the loop: with no reply to read, the count is not reset below.
                     Start = DateAndTime.Timer
                     timeout = timeout + 1
+                    Continue Do
                 End If
             End If
             Sleep(15)

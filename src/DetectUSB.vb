@@ -6,9 +6,11 @@ Public Class DetectUSB
 
     Public Sub FindPorts()
         USBComPort = 0
-        ' Returns only once a matching port has been found; each pass runs a fresh WMI query.
+        ' Returns only once a matching port has been found; each pass runs a fresh WMI query,
+        ' half a second after the last.
         While USBComPort = 0
             FindPorts2()
+            If USBComPort = 0 Then Sleep(500)
         End While
         If USBComPort > 0 Then RaiseEvent FoundUSB()
     End Sub

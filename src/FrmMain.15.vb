@@ -578,9 +578,10 @@ Partial Public Class FrmMain
             Sleep(255)
             pnlStatus.Visible = True
             LabelStatus.Text = "Reading Tune Data"
-            ' When the tune data cannot be read, the tune panel stays hidden and the main menu
-            ' strip is still hidden below.
+            ' When the tune data cannot be read, the tune panel stays hidden and the main screen
+            ' keeps its menus.
             If Not (ReadAlignmentData()) Then
+                EnableMenus()
             Else
 
                 ' OldValue is cleared before the tune fields are loaded and then set to the loaded
@@ -602,7 +603,7 @@ Partial Public Class FrmMain
                 Me.Cursor = Cursors.Default
 
             End If
-            MenuStripMain.Visible = False
+            MenuStripMain.Visible = Not tsmTuneRaido.Checked
         End If
 
         ' Reached on both paths, so the status panel never stays up after a switch or a failed

@@ -94,11 +94,13 @@ Public Class diaRecMsg
         ' go ahead and program 
         RecordErrorTimer = 0
         Timer1.Start()
-        ' DoEvents keeps Timer1_Tick running while this waits. The loop ends on the first reply or
-        ' after the idle timeout.
+        ' DoEvents keeps Timer1_Tick running while this waits. The loop ends on the first reply,
+        ' after the idle timeout, or when closing the dialog stops the timer (FormClosing has then
+        ' sent "0").
         Do
             Application.DoEvents()
-        Loop Until Rdy2Rec = True Or RecordErrorTimer > 400
+        Loop Until Rdy2Rec = True Or RecordErrorTimer > 400 Or Not Timer1.Enabled
+        If Not Rdy2Rec And RecordErrorTimer <= 400 Then Return
         If RecordErrorTimer > 400 Then
             Timer1.Stop()
             MsgBox("Message Record Error! No message has been recorded. Please power down the radio and return to the main form. Click OK to continue.", 16, "Message Record Error!")

@@ -108,6 +108,32 @@ Public Class RadioTests
     End Sub
 
     <Fact>
+    Public Sub ReadRadioGivesUpAfterFourTriesAtAPortThatCannotBeOpened()
+        Using radio As New RadioLink(Memory("X"))
+            Dim seen As List(Of String) = Nothing
+            Try
+                Ui.Run(Sub()
+                           Dim form = Ui.Program()
+                           form.SerialPort1.Close()
+                           IO.File.Move("COM3", "COM3.gone")
+                           ' The port comes back at the fifth request to replug, which only a ping
+                           ' that does not stop after four failures reaches.
+                           Dim asked = 0
+                           seen = Ui.Answering(Sub(f)
+                                                   If f.Text <> "Comport Error!" Then asked += 1
+                                                   If asked = 5 AndAlso IO.File.Exists("COM3.gone") Then IO.File.Move("COM3.gone", "COM3")
+                                                   f.DialogResult = DialogResult.OK
+                                               End Sub, Sub() form.tsmReadRadio.PerformClick())
+                       End Sub)
+            Finally
+                If IO.File.Exists("COM3.gone") Then IO.File.Move("COM3.gone", "COM3")
+            End Try
+            Assert.Equal(4, seen.Where(Function(s) s.Contains("Try unplugging")).Count())
+            Assert.DoesNotContain("memory read", radio.Log())
+        End Using
+    End Sub
+
+    <Fact>
     Public Sub MenusComeBackWithTheRadioMenuOnlyWhileConnected()
         Ui.Run(Sub()
                    Dim form = Ui.Program()

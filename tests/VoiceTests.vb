@@ -14,11 +14,12 @@ Public Class VoiceTests
     End Function
 
     ''' <summary>
-    ''' Runs body while the open dialogs are answered: Custom Messages by custom, Record by its
-    ''' Record button, Save .snd by save, a file dialog with path, anything else with OK. Each
-    ''' answer runs once, after the watching timer's tick, so that dialogs it opens are answered too.
+    ''' Runs body while the open dialogs are answered: Custom Messages by custom, Record by record
+    ''' (by default its .wav Record button), Save .snd by save, a file dialog with path, anything
+    ''' else with OK. Each answer runs once, after the watching timer's tick, so that dialogs it
+    ''' opens are answered too.
     ''' </summary>
-    Private Shared Function Answer(custom As Action(Of frmMessages), path As String, body As Action, Optional save As Action(Of diaDotSndSave) = Nothing) As List(Of String)
+    Private Shared Function Answer(custom As Action(Of frmMessages), path As String, body As Action, Optional save As Action(Of diaDotSndSave) = Nothing, Optional record As Action(Of diaRecMsg) = Nothing) As List(Of String)
         Dim done As New HashSet(Of Form)
         Return Ui.Answering(Sub(f)
                                 If done.Add(f) Then f.BeginInvoke(New Action(Sub()
@@ -27,7 +28,8 @@ Public Class VoiceTests
                                         custom(DirectCast(f, frmMessages))
                                         DirectCast(f, frmMessages).cmdDone.PerformClick()
                                     ElseIf TypeOf f Is diaRecMsg Then
-                                        DirectCast(f, diaRecMsg).cmdRecordWav.PerformClick()
+                                        If record Is Nothing Then record = Sub(d) d.cmdRecordWav.PerformClick()
+                                        record(DirectCast(f, diaRecMsg))
                                     ElseIf TypeOf f Is diaDotSndSave Then
                                         save(DirectCast(f, diaDotSndSave))
                                         DirectCast(f, diaDotSndSave).OK_Button.PerformClick()
@@ -67,6 +69,45 @@ Public Class VoiceTests
             Ui.Run(Sub() Assert.True(Ui.WaitFor(Function() radio.Log().Contains("message 3 stored"))))
             Dim held = File.ReadAllBytes(Path.Combine(radio.MessagesPath, "message3.bin"))
             Assert.Equal(samples, held.Take(samples.Length).ToArray())
+        End Using
+        File.Delete(wav)
+    End Sub
+
+    <Fact>
+    Public Sub ClosingAWavRecordingThatWaitsForTheProgramButtonEndsIt()
+        Dim wav = Path.Combine(Path.GetTempPath(), Guid.NewGuid().ToString() & ".wav")
+        File.WriteAllBytes(wav, {})
+        Dim m(1023) As Byte
+        m(1) = 5 : m(14) = 5 : m(86) = &H30 : m(87) = &H60 : m(88) = &H40
+        Using radio As New RadioLink(m, "--press=10000")
+            Dim seen As List(Of String) = Nothing
+            Dim closer As New Timer With {.Interval = 100}
+            Ui.Run(Sub()
+                       Dim form = ReadRadio()
+                       seen = Answer(Sub(custom)
+                                         custom.rbWave.PerformClick()
+                                         custom.cmdLowBattRec.PerformClick()
+                                     End Sub, wav, Sub() form.cmdRecLoBat_2.PerformClick(),
+                                     record:=Sub(d)
+                                                 ' The close box is used once the dialog waits for the radio. A wait
+                                                 ' that the close does not end is cut short 3 s later as a timeout.
+                                                 Dim closed As DateTime? = Nothing
+                                                 AddHandler closer.Tick, Sub()
+                                                                             If closed Is Nothing AndAlso Not d.Cancel_Button.Visible Then
+                                                                                 closed = DateTime.Now
+                                                                                 d.Close()
+                                                                             ElseIf closed IsNot Nothing AndAlso DateTime.Now > closed.Value.AddSeconds(3) Then
+                                                                                 closer.Stop()
+                                                                                 GetType(diaRecMsg).GetField("RecordErrorTimer", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).SetValue(d, 401)
+                                                                             End If
+                                                                         End Sub
+                                                 closer.Start()
+                                                 d.cmdRecordWav.PerformClick()
+                                             End Sub)
+                       closer.Dispose()
+                   End Sub)
+            Assert.DoesNotContain(seen, Function(s) s.StartsWith("Message Record Error!"))
+            Assert.Contains("recording of message 3 cancelled", radio.Log())
         End Using
         File.Delete(wav)
     End Sub
