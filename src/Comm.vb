@@ -384,7 +384,7 @@ Bad_FW_Jump:
                 'puma where programming things left, middle and right was the norm. In Mercury
                 'one must program the EEPROM contents in one direction. Read algorithm unchanged.
                 'move ahead to the next programmable address
-                While Not OKtoWriteHere(outBufCtr,
+                While outBufCtr < endingAddr And Not OKtoWriteHere(outBufCtr,
                                                RType,
                                                Name,
                                                Rev,
@@ -393,9 +393,9 @@ Bad_FW_Jump:
                     outBufCtr = outBufCtr + 1
 
                 End While
-                ' Skipping can run well past endingAddr. With map 50 everything from 440 upward is
-                ' unwritable, so the counter only stops at 1024. Leaving here, before the progress
-                ' update, keeps the percentage at or below 100.
+                ' Skipping stops at endingAddr: with map 50 everything from 440 upward is
+                ' unwritable, and with any other map every address is. Leaving here, before the
+                ' progress update, keeps the percentage at or below 100.
                 If outBufCtr >= endingAddr Then Exit Do
 
                 outHex = Right("000" & Hex(outBufCtr), 4)
@@ -573,12 +573,12 @@ RETRY:
         ' the HiAnaSetPt, LoAnaSetPt, and the Hysteresis...
 
         ' Bit Flag Byte and Messages recorded flag
-        RadioData.UserPrefs.Inp_Msgs = inbuf(78)
+        RadioData.UserPrefs.Inp_Msgs = inbuf(78) And &H3F
         RadioData.UserPrefs.Msg_Recorded = inbuf(79)
         ' Unpack the Bit Field in the Input Messages byte
         Dim bitfield As Byte
-        ' The top two bits give the input count: &H85 gives NumInp 2. Inp_Msgs keeps the whole
-        ' byte, count bits included.
+        ' The top two bits give the input count: &H85 gives NumInp 2. Inp_Msgs keeps the low six
+        ' bits, which the writers add to the count bits.
         bitfield = inbuf(78) And &HC0
         RadioData.UserPrefs.NumInp = 0
 
@@ -867,7 +867,7 @@ ID_2Tone_Scale_Error:
         ' the Allows output messages
         ' the HiAnaSetPt, LoAnaSetPt, and the Hysteresis...
         ' Bit Flag Byte and Messages recorded flag
-        RadioData.UserPrefs.Inp_Msgs = inbuf(78)
+        RadioData.UserPrefs.Inp_Msgs = inbuf(78) And &H3F
         RadioData.UserPrefs.Msg_Recorded = inbuf(79)
 
         ' Unpack the Bit Field in the Input Messages byte
@@ -1460,8 +1460,8 @@ ID_2Tone_Scale_Error:
         If RadioData.UserPrefs.EnEscalateChan Then outBuf(134) = outBuf(134) Or &H4
         If RadioData.UserPrefs.PTTProgEn Then outBuf(134) = outBuf(134) Or &H2
         If RadioData.UserPrefs.LBFAFB Then outBuf(134) = outBuf(134) Or &H1
-        ' Byte 146 is not rebuilt here, so it keeps the value read from the radio.
         outBuf(143) = RadioData.UserPrefs.DelBeforeBeep
+        outBuf(146) = (RadioData.MessageRepeatData.RepeatPhrase(4, 4) * 16) + RadioData.MessageRepeatData.TimeBetweenMsg(4, 4)
 
         ' Big Business Message Freq. Channel Data
 
@@ -1541,6 +1541,11 @@ ID_2Tone_Scale_Error:
         outBuf(345) = RadioData.IDCodeTable.IDCodeLen(1, 0)
         For j = 1 To (RadioData.IDCodeTable.IDCodeLen(1, 0))
             outBuf(345 + j) = RadioData.IDCodeTable.IDCodeData(1, j)
+        Next
+
+        outBuf(353) = RadioData.IDCodeTable.IDCodeLen(1, 1)
+        For j = 1 To (RadioData.IDCodeTable.IDCodeLen(1, 1))
+            outBuf(353 + j) = RadioData.IDCodeTable.IDCodeData(1, j + 7)
         Next
 
 

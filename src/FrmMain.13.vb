@@ -147,7 +147,12 @@ Partial Public Class FrmMain
             ' Now get the filename with path from the text box and open the file
             FileNum = CShort(FreeFile())
             FileOpen(FileNum, FileName, OpenMode.Binary, OpenAccess.Read)
-            FileGet(FileNum, SourceRadio2)      ' Get the file 
+            Try
+                FileGet(FileNum, SourceRadio2)      ' Get the file 
+            Catch ex As Exception
+                ' A file too short or malformed for the record is refused below as invalid.
+                SourceRadio2.FileID = ""
+            End Try
             FileClose(FileNum)                  ' Now close the file
 
             If SourceRadio2.FileID = "RRCP5" Then
@@ -225,8 +230,12 @@ Partial Public Class FrmMain
             For Cnt = 0 To 12
                 DestRadio.Future(Cnt) = 0
             Next
-            FileOpen(FileNum, FileName, OpenMode.Binary, OpenAccess.Default)
-            FilePut(FileNum, DestRadio, 1)
+            Try
+                FileOpen(FileNum, FileName, OpenMode.Binary, OpenAccess.Default)
+                FilePut(FileNum, DestRadio, 1)
+            Catch ex As Exception
+                MsgBox("Can not write " & FileName & " " & ex.Message)
+            End Try
             FileClose(FileNum)               ' Now close the file
 
         End If

@@ -88,6 +88,11 @@ Public Class MainScreenTests
                 End Sub, path)
         Assert.Equal(before, Screen(form))
         Assert.Equal("Model:  QUARINOR-151           VHF Quick Assist", form.lblModel.Text)
+        ' A file cut short is refused as not a radio data file, and the screen stays.
+        IO.File.WriteAllBytes(path, IO.File.ReadAllBytes(path).Take(100).ToArray())
+        Dim seen = Dialogs(Sub() form.tsmFileOpen.PerformClick(), path)
+        Assert.Equal("Invalid Data File: This doesn't appear to be a valid Radio data file...Please try again.", seen.Last())
+        Assert.Equal(before, Screen(form))
         IO.File.Delete(path)
     End Sub
 
@@ -95,8 +100,9 @@ Public Class MainScreenTests
     Public Sub TableChannelQcFlagsMessagesAndDtmfIdLoadAndCommitBack()
         ' Table value 7; QC 12; wideband, TX alert, low and short alert tone; 2 phrases, 30 s, reset
         ' phrase 1, escalate on the 2nd of 5 transmissions; press and hold; low battery message,
-        ' field programming on; 1.5 s delay; DTMF ID 12#A; customer ID.
-        Dim m = Memory(1, 7, 2, &H3C, 3, &H12, 4, &H23, 5, &H10, 6, &H24, 8, &H40, 134, &H1, 143, 6, 237, 4, 238, 1, 239, 2, 240, 11, 241, 12)
+        ' field programming on; 1.5 s delay; DTMF ID 12#A; customer ID; one input, with message
+        ' flags beside its count.
+        Dim m = Memory(1, 7, 2, &H3C, 3, &H12, 4, &H23, 5, &H10, 6, &H24, 8, &H40, 78, &H45, 134, &H1, 143, 6, 237, 4, 238, 1, 239, 2, 240, 11, 241, 12)
         Text.Encoding.ASCII.GetBytes("ACME 7").CopyTo(m, 97)
         Dialogs(Sub()
                     Dim form = Read(m)
@@ -136,9 +142,12 @@ Public Class MainScreenTests
     Public Sub EscalateChannelLoadsAndCommitsBack()
         ' Escalate always and enabled, field programming off; escalate channel 152 MHz typed with
         ' the wideband flag (bit 7 of byte 0), QC 5, 1 minute apart, DTMF ID 9*0; no ID on channel 1.
-        Dim m = Memory(6, &H10, 134, &H6, 13, &HB3, 14, &H80, 16, 5, 17, 4, 247, 3, 248, 9, 249, 10, 250, 0)
+        ' A Selcall code left in the escalate channel's second ID slot is cleared, as the screen
+        ' has no Selcall ID for it.
+        Dim m = Memory(6, &H10, 134, &H6, 13, &HB3, 14, &H80, 16, 5, 17, 4, 247, 3, 248, 9, 249, 10, 250, 0, 353, 2, 354, 1, 355, 2)
         Dialogs(Sub()
                     Dim form = Read(m)
+                    m(353) = 0
                     Assert.True(form.chkEscalateEn.Checked And form.gbEscalateChannel.Enabled And form.chkWidebandINPUT_3.Checked)
                     Assert.Equal("Typed Entry", form.cmbTxFrqTable1_3.Text)
                     Assert.Equal("152.000000", form.rtbTxFreq1_3.Text)
