@@ -95,6 +95,7 @@ Module Flashing_Firmware
                     ' minus 4. S3 subtracts 5 for its four address bytes.
                     numbytes = hex2num(Mid(Line, 3, 2)) - 4
                     addr2 = hex2num(UCase(Mid(Line, 5, 6)))
+                    address = addr2
                     Checksumtmp = hex2num(Mid(Line, 3, 2)) + hex2num(Mid(Line, 5, 2)) + hex2num(Mid(Line, 7, 2)) + hex2num(Mid(Line, 9, 2))
                     ByteCnt = 0
                     For LoopCnt = 0 To numbytes - 1
@@ -105,6 +106,7 @@ Module Flashing_Firmware
                         ' already stored stay in Srec_image until the next call refills it.
                         If addr2 < 0 Or addr2 > 262143 Then
                             MsgBox("Address out of range at line =" + Str(LineCnt) + ". Address =0x" + Hex(addr2))
+                            finfo.Close()
                             Return False 'exit function
                         End If
                         Srec_image(addr2) = hex2num(UCase(Mid(Line, 11 + ByteCnt, 2)))
@@ -123,6 +125,7 @@ Module Flashing_Firmware
                     Checksumtmp = (Checksumtmp + DataValue + 1) And &HFF
                     If Checksumtmp <> 0 Then
                         MsgBox("Failed Checksum at line =" + Str(LineCnt) + ". Address =0x" + Hex(address))
+                        finfo.Close()
                         Return False 'exit function
                     End If
                 ElseIf Mid(Line, 1, 2) = "S3" Then
@@ -140,6 +143,7 @@ Module Flashing_Firmware
                             Checksumtmp = Checksumtmp + DataValue
                             If addr2 < 0 Or addr2 > 262143 Then
                                 MsgBox("Address out of range at line =" + Str(LineCnt) + ". Address =0x" + Hex(addr2))
+                                finfo.Close()
                                 Return False 'exit function
                             End If
                             Srec_image(addr2) = hex2num(UCase(Mid(Line, 13 + ByteCnt, 2)))
@@ -153,6 +157,7 @@ Module Flashing_Firmware
                         Checksumtmp = (Checksumtmp + DataValue + 1) And &HFF
                         If Checksumtmp <> 0 Then
                             MsgBox("Failed Checksum at line =" + Str(LineCnt) + ". Address =0x" + Hex(address))
+                            finfo.Close()
                             Return False 'exit function
                         End If
                     End If
@@ -208,7 +213,8 @@ Module Flashing_Firmware
                 LineCnt = LineCnt + 1
                 If Mid(Line, 1, 2) = "S2" Then
                     numbytes = hex2num(Mid(Line, 3, 2)) - 4
-                    addr2 = hex2num(UCase(Mid(Line, 6, 7)))
+                    addr2 = hex2num(UCase(Mid(Line, 5, 6)))
+                    address = addr2
                     Checksumtmp = hex2num(Mid(Line, 3, 2)) + hex2num(Mid(Line, 5, 2)) + hex2num(Mid(Line, 7, 2)) + hex2num(Mid(Line, 9, 2))
                     ByteCnt = 0
                     For LoopCnt = 0 To numbytes - 1
@@ -217,6 +223,7 @@ Module Flashing_Firmware
                         Checksumtmp = Checksumtmp + DataValue
                         If addr2 < 0 Or addr2 > 262143 Then
                             MsgBox("Address out of range at line =" + Str(LineCnt) + ". Address =0x" + Hex(addr2))
+                            finfo.Close()
                             Return False 'exit function
                         End If
                         Srec_image(addr2) = hex2num(UCase(Mid(Line, 11 + ByteCnt, 2)))
@@ -230,6 +237,7 @@ Module Flashing_Firmware
                     Checksumtmp = (Checksumtmp + DataValue + 1) And &HFF
                     If Checksumtmp <> 0 Then
                         MsgBox("Failed Checksum at line =" + Str(LineCnt) + ". Address =0x" + Hex(address))
+                        finfo.Close()
                         Return False 'exit function
                     End If
                 ElseIf Mid(Line, 1, 2) = "S3" Then
@@ -247,6 +255,7 @@ Module Flashing_Firmware
                             Checksumtmp = Checksumtmp + DataValue
                             If addr2 < 0 Or addr2 > 262143 Then
                                 MsgBox("Address out of range at line =" + Str(LineCnt) + ". Address =0x" + Hex(addr2))
+                                finfo.Close()
                                 Return False 'exit function
                             End If
                             ' These two bytes are always set to &H10 and &H01, whatever the file
@@ -269,6 +278,7 @@ Module Flashing_Firmware
                         Checksumtmp = (Checksumtmp + DataValue + 1) And &HFF
                         If Checksumtmp <> 0 Then
                             MsgBox("Failed Checksum at line =" + Str(LineCnt) + ". Address =0x" + Hex(address))
+                            finfo.Close()
                             Return False 'exit function
                         End If
                     End If
@@ -860,6 +870,7 @@ Module Flashing_Firmware
                 MsgBox("Failed to program sector 0x" & Right("00000000" & Hex(address), 8))
                 address = address - 1024
                 rtrycnt = rtrycnt + 1
+                FileClose(3, 33)
                 Exit Function
             Else
                 rtrycnt = 0
@@ -1010,6 +1021,7 @@ Module Flashing_Firmware
                 MsgBox("Failed to program sector 0x" & tempstring)
                 address = address - 1024
                 rtrycnt = rtrycnt + 1
+                FileClose(3, 33)
                 Exit Function
             Else
                 rtrycnt = 0
@@ -1522,8 +1534,8 @@ NoDataReceived:
         ' Get the Filename of the FW to download
         ' clear SRec_Image to FF's
 
-        For LoopCnt = 0 To 38000
-            ' Rows 0 to 38000 are reset to &HFF in all four byte slots.
+        For LoopCnt = 0 To 88063
+            ' Rows 0 to 88063, all that WriteFlash sends, are reset to &HFF in all four byte slots.
             For I = 0 To 3
                 NXDN_Srec_image(LoopCnt, I) = &HFF 'We want unprogrammed flash to read as ff
             Next
