@@ -348,7 +348,7 @@ Partial Public Class FrmMain
         Else
             rtbDTMFOnTime.Text = (Microsoft.VisualBasic.Int(RadioData.DTMFCodeTable.DtmfOn / 32 * 1000)).ToString
         End If
-        rtbDTMFOffTime.SelectionAlignment = HorizontalAlignment.Center
+        rtbDTMFOnTime.SelectionAlignment = HorizontalAlignment.Center
 
         ' Same conversion and same 255 case as the start delay.
         If RadioData.DTMFCodeTable.DtmfOff = 255 Then
@@ -356,7 +356,7 @@ Partial Public Class FrmMain
         Else
             rtbDTMFOffTime.Text = (Microsoft.VisualBasic.Int(RadioData.DTMFCodeTable.DtmfOff / 32 * 1000)).ToString
         End If
-        rtbDTMFOnTime.SelectionAlignment = HorizontalAlignment.Center
+        rtbDTMFOffTime.SelectionAlignment = HorizontalAlignment.Center
 
     End Sub
     ''' <summary>

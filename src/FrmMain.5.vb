@@ -16,9 +16,9 @@ Partial Public Class FrmMain
 
         With rtbFreqHlp
             .Clear()
-            .SelectionIndent = .SelectionHangingIndent = 0
+            .SelectionIndent = 0
+            .SelectionHangingIndent = 0
             theFont = .SelectionFont
-            ' The opening paragraph is written before the indents are reset to zero.
             .SelectedText = vbCr & "This radio was factory aligned for frequency and should require no adjustment. If adjustment is made make sure your equipment is calibrated." & vbCr & vbCr
             .SelectionIndent = 0
             .SelectionHangingIndent = 0
@@ -120,7 +120,8 @@ Partial Public Class FrmMain
 
         With rtbPowerHelp
             .Clear()
-            .SelectionIndent = .SelectionHangingIndent = 0
+            .SelectionIndent = 0
+            .SelectionHangingIndent = 0
             FontName = rtbPowerHelp.SelectionFont
             .SelectedText = vbCr & "This radio was factory aligned for Transmitter power and should require NO adjustment." & vbCr & vbCr
             .SelectedText = "Factory adjustment allows for:" & vbCr

@@ -275,7 +275,7 @@ Partial Public Class FrmMain
       End If
     Else
       _hsbAdjust_2.Value = ((_hsbAdjust_2.Maximum - _hsbAdjust_2.Minimum) / 2) + _hsbAdjust_2.Minimum
-      If NowTuning = 1 Then
+      If NowTuning = 1 Or NowTuning = 3 Then
         rtbAlignBal.Text = Str(_hsbAdjust_2.Value)
         rtbAlignBal.SelectionAlignment = HorizontalAlignment.Center
         TuningString = TuningComm.formattedHex(CByte(_hsbAdjust_2.Value), 2)
@@ -342,8 +342,14 @@ Partial Public Class FrmMain
     ' committed.
     currAlignmentData.WDTMFDEV = CByte(rtbAlign_W_DTMF.Text)
     currAlignmentData.NDTMFDEV = CByte(rtbAlign_N_DTMF.Text)
-    ' Same display rule as the DTMF start delay: a count of 255 shows as "8000", and any lower
-    ' count shows as whole milliseconds truncated by Int.
+    ' The typed two-tone start delay is stored as the DTMF start delay is below, then shown by
+    ' the same rule: a count of 255 shows as "8000", and any lower count shows as whole
+    ' milliseconds truncated by Int.
+    If Val(rtbTwoToneEnStartDel.Text) > 7984 Then
+      RadioData.UserPrefs.TwoToneEnStartDel = 255
+    Else
+      RadioData.UserPrefs.TwoToneEnStartDel = CByte(Val(rtbTwoToneEnStartDel.Text) / 1000 * 32) 'ms - > unit
+    End If
     If (Int(((RadioData.UserPrefs.TwoToneEnStartDel / 32) * 1000)) > 7960) Then
       rtbTwoToneEnStartDel.Text = "8000"
     Else

@@ -221,8 +221,9 @@ Partial Public Class FrmMain
                     End If
                     If (NowTuning = 14) Or (NowTuning = 15) Then
                         ' The digital deviation slider runs 0 to 78 with 69 as zero, and the radio
-                        ' receives the distance from 69: 69 sends 0 and 5 sends 64.
-                        SendString = formattedHex(Math.Abs(e.NewValue - 69), 2)
+                        ' receives the offset from 69 as a signed byte: 69 sends 0, 74 sends 5 and
+                        ' 5 sends -64 (C0).
+                        SendString = formattedHex((e.NewValue - 69) And &HFF, 2)
                     Else
                         SendString = formattedHex(e.NewValue, 2)
                     End If
@@ -281,13 +282,16 @@ Partial Public Class FrmMain
         ' The sequence is radio init, transmit on, the *16 command, then the starting level. Later
         ' scroll changes send only the level.
         SendString = "*16"
-        ' Only this option sets the range, NowTuning and OldValue here. Otherwise the values left
-        ' by the previous tuning session stay in effect.
+        ' Only the frequency adjustment sets the range. Each option sets NowTuning and OldValue
+        ' from its own box.
         If _OptSelect_1.Checked = True Then
             _hsbAdjust_1.Maximum = 264
             _hsbAdjust_1.Minimum = 0
             NowTuning = 1
             OldValue = Val(rtbFreqAdj.Text)
+        ElseIf rbDigFreqAdj.Checked = True Then
+            NowTuning = 2
+            OldValue = Val(rtbDigFreqAdj.Text)
         End If
 
         ByteValue = 4
@@ -443,7 +447,7 @@ Partial Public Class FrmMain
             OldValue = Val(rtbVoiceQCNB.Text)
         ElseIf rbDigitalDev.Checked Then
             ' Digital options narrow the slider to 0..78. The centre fallback then gives 39, sent
-            ' as |39 - 69| = 30.
+            ' as 39 - 69 = -30 (E2).
             _hsbAdjust_4.Maximum = 78
             _hsbAdjust_4.Minimum = 0
             rbDigitalDev.Enabled = True
@@ -533,7 +537,7 @@ Partial Public Class FrmMain
         ' This uses the same scaling as the scroll handler, so the start level and later levels
         ' share one encoding.
         If (NowTuning = 14) Or (NowTuning = 15) Then
-            command = formattedHex(Math.Abs(_hsbAdjust_4.Value - 69), 2)
+            command = formattedHex((_hsbAdjust_4.Value - 69) And &HFF, 2)
             SendDatatoRadio(command)
         Else
             command = formattedHex(_hsbAdjust_4.Value, 2)
