@@ -612,7 +612,7 @@ Partial Module Common_Globals
 							End If
 						Else
 							If (thisdist >= 0) Then
-							ElseIf thisdist < thisdist Then
+							ElseIf thisdist > bestdist Then
 								SearchResult = I
 								bestdist = thisdist
 							End If
@@ -675,7 +675,7 @@ Partial Module Common_Globals
 							End If
 						Else
 							If (thisdist >= 0) Then
-							ElseIf thisdist < thisdist Then
+							ElseIf thisdist > bestdist Then
 								SearchResult = I
 								bestdist = thisdist
 							End If

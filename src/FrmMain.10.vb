@@ -15,7 +15,7 @@ Partial Public Class FrmMain
         ' nothing of the earlier model. Both arrays get upper bound N_Table_Freqs, which gives
         ' N_Table_Freqs + 1 slots. Slots a branch does not fill keep the Double default of 0.
         ' N_Table_Freqs must be at least the highest index a branch writes, 26 for expanded VHF
-        ' and 120 for expanded UHF, or the assignment throws IndexOutOfRangeException.
+        ' and 121 for expanded UHF, or the assignment throws IndexOutOfRangeException.
         ReDim Types.RadioData.BWTable(N_Table_Freqs)
         ReDim Types.RadioData.FreqTable(N_Table_Freqs)
 
@@ -248,7 +248,7 @@ Partial Public Class FrmMain
                     Types.RadioData.FreqTable(118) = 457.7625
                     Types.RadioData.FreqTable(119) = 457.8625
                     Types.RadioData.FreqTable(120) = 461.3175
-                    Types.RadioData.FreqTable(120) = 464.8375
+                    Types.RadioData.FreqTable(121) = 464.8375
                 End If
             End If
         End If
@@ -456,7 +456,7 @@ Partial Public Class FrmMain
             dst += "  Brown Dot"
             loc = 22
         ElseIf frequency = 464.55 Then
-            dst_Tag = ", Yellow Dot"
+            dst_Tag = " Yellow Dot"
             dst += "  Yellow Dot"
             loc = 23
         ElseIf frequency = 467.7625 Then

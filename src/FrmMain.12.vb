@@ -90,12 +90,14 @@ Partial Public Class FrmMain
             lblInputOpOpen.Visible = True
             lblInputOpAssist.Visible = False
 
-            ' The latch texts and the enabled state are reset before the keyfob check. The
-            ' press-and-hold case below disables chkLatchOpen1, and without this reset it would
-            ' stay disabled on later calls.
+            ' The latch texts, the enabled state and the visibility that the QUARINOR and keyfob
+            ' branches take away are reset before the keyfob check. The press-and-hold case below
+            ' disables chkLatchOpen1, and without this reset it would stay disabled on later calls.
             chkLatchOpen1.Text = "Latch Open"
             chkLatchClosed1.Text = "Latch Closed"
             chkLatchOpen1.Enabled = True
+            chkLatchOpen1.Visible = True
+            rbLatchOpen1.Visible = True
 
             ' Keyfob input hides the OPEN/CLOSED and Group labels and shows the keyfob labels in
             ' their place.

@@ -83,7 +83,7 @@ Partial Public Class FrmMain
         Else
             lblTimeBetweenMsgESC.Enabled = True
             cmbTimeBetweenMsgESC.Enabled = True
-            pnlANISecondChannel.Enabled = True
+            pnlANISecondChannel.Enabled = chkEscalateEn.Checked
             gbEscalateChannel.Enabled = True
             chkEscalateEn.Enabled = True
             If chkEscalateEn.Checked Then
@@ -282,9 +282,10 @@ Partial Public Class FrmMain
     Private Function DQCCodeFromIndex(ByVal Index As Integer, ByVal cmbRxScc As ComboBox) As Long
         'Added function because of bug in VB, can't do bit shift when indexing array
         Dim ThisCode As String
-        ' The last three decimal digits of SelectedIndex are read as an octal literal. Index 23
-        ' gives "&O23", which is 19, so the result is 32768 + 19 = 32787.
-        ThisCode = "&O" & Trim(Strings.Right(cmbRxScc.SelectedIndex, 3))
+        ' The item at Index ends in the three octal digits of its code, read as an octal literal,
+        ' as the commits read them. "DQC 023" gives "&O023", which is 19, so the result is
+        ' 32768 + 19 = 32787.
+        ThisCode = "&O" & Trim(Strings.Right(cmbRxScc.Items(Index), 3))
         ' 32768 sets bit 15 above the octal code.
         DQCCodeFromIndex = 32768 + CLng(ThisCode)
     End Function

@@ -66,22 +66,21 @@ Partial Public Class FrmMain
             RadioData.IDCodeTable.IDCODE(14) = rtbIDCodeE.Text
 
             ' Milliseconds are stored as ticks of 1/32 s, so 500 ms becomes 500 / 1000 * 32 = 16.
-            ' Anything above 7984 ms is stored as 255. The comparison converts the text to a
-            ' number, so the box must hold digits.
-            If rtbIDDelay.Text > 7984 Then
+            ' Anything above 7984 ms is stored as 255. Val reads an empty box as 0.
+            If Val(rtbIDDelay.Text) > 7984 Then
                 RadioData.IDCodeTable.IDDelay = 255
             Else
-                RadioData.IDCodeTable.IDDelay = rtbIDDelay.Text / 1000 * 32
+                RadioData.IDCodeTable.IDDelay = Val(rtbIDDelay.Text) / 1000 * 32
                 ' A result of zero or below is stored as 1.
                 If RadioData.IDCodeTable.IDDelay <= 0 Then
                     RadioData.IDCodeTable.IDDelay = 1
                 End If
             End If
 
-            If rtbIDDuration.Text > 7984 Then
+            If Val(rtbIDDuration.Text) > 7984 Then
                 RadioData.IDCodeTable.IDDuration = 255
             Else
-                RadioData.IDCodeTable.IDDuration = rtbIDDuration.Text / 1000 * 32
+                RadioData.IDCodeTable.IDDuration = Val(rtbIDDuration.Text) / 1000 * 32
                 If RadioData.IDCodeTable.IDDuration <= 0 Then
                     RadioData.IDCodeTable.IDDuration = 1
                 End If
@@ -430,8 +429,8 @@ Partial Public Class FrmMain
         Next
 
         If comavail Then
-            ' Only ports 1 to 50 are listed, although the array holds 256 entries.
-            For i = 1 To 50
+            ' Every port number the array holds is listed.
+            For i = 1 To 256
                 If AvComPorts(i) <> 0 Then
                     If AvComPorts(i) <> 0 Then
                         sender.Items.Add("COM " & AvComPorts(i))

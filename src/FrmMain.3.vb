@@ -350,7 +350,7 @@ Partial Public Class FrmMain
                 RadioData.ChanStruct(X, 2) = RadioData.ChanStruct(X, 2) Or &H6
             End If
 
-            If rtbHiAnaSetPt1.Text > rtbLoAnaSetPt1.Text Then
+            If CDbl(rtbHiAnaSetPt1.Text) > CDbl(rtbLoAnaSetPt1.Text) Then
                 ' This maps the 0 to 5 entry range onto 0 to 255. For example, 2.5 gives 127.5 +
                 ' 0.05, which rounds to 128.
                 RadioData.HiAnaSetPt(X) = CInt(CDbl(rtbHiAnaSetPt1.Text) / 5 * 255 + 0.05)
@@ -364,7 +364,7 @@ Partial Public Class FrmMain
                 Return False
             End If
 
-            If CDbl(rtbHyst1.Text) / 1000 < CDbl(rtbHiAnaSetPt1.Text) - CDbl(rtbLoAnaSetPt1.Text) Then
+            If CDbl(rtbHyst1.Text) < CDbl(rtbHiAnaSetPt1.Text) - CDbl(rtbLoAnaSetPt1.Text) Then
                 RadioData.Hysteresis(X) = CInt(CDbl(rtbHyst1.Text) / 5 * 255 + 0.05)
             Else
                 MsgBox("Error saving form data...The hysteresis must be less than the difference" & vbCrLf & " between the High Analog Setpoint and Low Analog Setpoint levels.", vbOKOnly, "Form System Error")
@@ -415,7 +415,8 @@ Partial Public Class FrmMain
                     RadioData.MessageRepeatData.PressNHoldRes(X, 8) = 0
                     RadioData.MessageRepeatData.PressNHoldRes(X, 9) = 0
                 End If
-            Else
+            ElseIf rbAnalog1.Checked Then
+                ' A terminal alarm keeps the press-and-hold edge chosen with its latch above.
                 RadioData.MessageRepeatData.PressNHoldRes(X, 8) = chkPressNHoldRes.Checked
                 RadioData.MessageRepeatData.PressNHoldRes(X, 9) = chkPressNHoldRes.Checked
             End If

@@ -286,7 +286,7 @@ Partial Public Class FrmMain
                 ' There is no minimum length check.
                 If rtbDTMF_ESC.TextLength = 0 Then
                     RadioData.DTMFCodeTable.DTMFLen(Indx, 0) = 0
-                    For k = 1 To 8
+                    For k = 1 To 9
                         RadioData.DTMFCodeTable.DTMFData(Indx, k) = 0   'Fill empty receive code with zeros
                     Next
                 Else

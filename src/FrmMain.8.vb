@@ -44,6 +44,7 @@ Partial Public Class FrmMain
             ' the later entries keep their positions.
             If RadioData.ChanStruct(Index, 2) <> 0 Or RadioData.ChanStruct(Index, 3) <> 0 Then
                 tempStr = freqToStr(RadioData.ChanStruct(Index, 2) * 256 + RadioData.ChanStruct(Index, 3))
+                TbStr = ""
                 dqcVal = (RadioData.ChanStruct(Index, 6) And &H81) * 256 + RadioData.ChanStruct(Index, 7)
                 If dqcVal > 32767 Then
                     ' DQC
@@ -176,7 +177,7 @@ Partial Public Class FrmMain
                 tempStr = tempStr & CStr(Math.Round((RadioData.TwoToneTable(i - 1).Tone1), 1)) & " Hz, " & _
                                     CStr(Math.Round((RadioData.TwoToneTable(i - 1).Duration1 / 32), 2)) & " sec" & vbCrLf
                 tempStr = tempStr & CStr(Math.Round((RadioData.TwoToneTable(i - 1).Tone2), 1)) & " Hz, " & _
-                                    CStr(Math.Round((RadioData.TwoToneTable(i - 1).Duration1 / 32), 2)) & " sec"
+                                    CStr(Math.Round((RadioData.TwoToneTable(i - 1).Duration2 / 32), 2)) & " sec"
             End If
             If RadioData.DecodeInfo(Index).GroupCall = True Then
                 tempStr = tempStr & vbCrLf & "Group " & vbCrLf
@@ -186,7 +187,7 @@ Partial Public Class FrmMain
             End If
             If RadioData.DecodeInfo(Index).AllCall = True Then
                 tempStr = tempStr & vbCrLf & "All " & vbCrLf
-                If RadioData.DecodeInfo(Index).Tone1 <> 0 Then _
+                If RadioData.DecodeInfo(Index).ToneAll <> 0 Then _
                     tempStr = tempStr & Conv2ToneFreq(RadioData.DecodeInfo(Index).ToneAll) & " Hz, "
                 tempStr = tempStr & Conv2ToneDuration(RadioData.DecodeInfo(Index).DurationAll) & " sec"
             End If
@@ -227,7 +228,7 @@ Partial Public Class FrmMain
                 tempStr = tempStr & CStr(Math.Round((RadioData.TwoToneTable(i - 1).Tone1), 1)) & " Hz, " & _
                                     CStr(Math.Round((RadioData.TwoToneTable(i - 1).Duration1 / 32), 2)) & " sec" & vbCrLf
                 tempStr = tempStr & CStr(Math.Round((RadioData.TwoToneTable(i - 1).Tone2), 1)) & " Hz, " & _
-                                    CStr(Math.Round((RadioData.TwoToneTable(i - 1).Duration1 / 32), 2)) & " sec"
+                                    CStr(Math.Round((RadioData.TwoToneTable(i - 1).Duration2 / 32), 2)) & " sec"
             End If
         Else
             MakeConvString.Add("None")

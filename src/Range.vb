@@ -49,10 +49,9 @@ Module Range
         thisMax = Val(freqToStr(RadioData.ReadOnlys.RADFRQH))
         thisMin = Val(freqToStr(RadioData.ReadOnlys.RADFRQL))
 
-        ' Comparing Text with a Double converts the text to a number, so "95" against 100 is a
-        ' numeric test. Non-numeric text throws here instead of failing the range test. When this
-        ' check fails and returns False, the text stays as entered.
-        If Field.Text > thisMax Or Field.Text < thisMin Then
+        ' Val reads the leading number of the text, so non-numeric text counts as 0 and fails the
+        ' range test. When this check fails and returns False, the text stays as entered.
+        If Val(Field.Text) > thisMax Or Val(Field.Text) < thisMin Then
             '--------------------------------------
             '-          freq is out of range
             '--------------------------------------
@@ -197,9 +196,9 @@ Module Range
 
         thisTag = CStr(field.Tag)
         ParseFieldMinMax(thisTag)
-        ' Here empty text is not replaced with "0" first, and a value that fails is reset to the
-        ' minimum with no message.
-        If field.Text > thisMax Or field.Text < thisMin Then
+        ' Here empty text is not replaced with "0" first but read by Val as 0, and a value that
+        ' fails is reset to the minimum with no message.
+        If Val(field.Text) > thisMax Or Val(field.Text) < thisMin Then
             field.Text = thisMin
             CompareMinMax2 = False
         End If
@@ -320,9 +319,8 @@ Module Range
             PadFreqField = "0"
             Exit Function
         End If
-        ' Empty or zero input returns "0". Any other input must convert to a Short, or CShort
-        ' throws.
-        If CShort(inFreq) = 0 Then
+        ' Empty or zero input returns "0".
+        If Val(inFreq) = 0 Then
             PadFreqField = "0"
             Exit Function
         End If
