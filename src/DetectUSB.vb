@@ -101,6 +101,7 @@ Module DiskLayer
         FileClose(F)
         Return (True)
 problem:
+        FileClose(F)
         writeData = False
     End Function
 
@@ -295,6 +296,7 @@ problem:
         Catch e As Exception
             Console.WriteLine("The file could not be read:")
             Console.WriteLine(e.Message)
+            Return (False)
         End Try
 
         outBuf = TempBuffer
@@ -366,6 +368,7 @@ problem:
         AudioData.Buf = ByteBuffer2
         FilePut(F, AudioData)
         FileClose(F)
+        SaveAudioFile = True
     End Function
 
     Public Sub GetAudioFile(ByVal AudioFilename As String)
@@ -378,7 +381,7 @@ problem:
         Catch ex As Exception
             ' we get here we can not access the file so assume it is in use. 
             MsgBox("Can not access " & AudioFilename & " " & ex.Message)
-            FileClose(1)
+            FileClose(f)
             Exit Sub
         End Try
         FileIDTemp = Space(5)
