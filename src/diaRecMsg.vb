@@ -100,13 +100,13 @@ Public Class diaRecMsg
         Do
             Application.DoEvents()
         Loop Until Rdy2Rec = True Or RecordErrorTimer > 400 Or Not Timer1.Enabled
-        If Not Rdy2Rec And RecordErrorTimer <= 400 Then Return
         If RecordErrorTimer > 400 Then
             Timer1.Stop()
             MsgBox("Message Record Error! No message has been recorded. Please power down the radio and return to the main form. Click OK to continue.", 16, "Message Record Error!")
             Me.Close()
             Return
         End If
+        If Not Rdy2Rec Then Return
         ' give time for program button to be pushed before loading .wav file at same time.
         Sleep(200)
         ' This blocks until the whole file has played.

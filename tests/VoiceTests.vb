@@ -5,6 +5,13 @@ Imports System.IO
 ''' Messages, where a .wav file is played into the radio, and .snd files are saved and uploaded.
 ''' </summary>
 Public Class VoiceTests
+    ''' <summary>A memory with valid channels (table value 5) and a 150 to 160 MHz range.</summary>
+    Private Shared Function Memory() As Byte()
+        Dim m(1023) As Byte
+        m(1) = 5 : m(14) = 5 : m(86) = &H30 : m(87) = &H60 : m(88) = &H40
+        Return m
+    End Function
+
     ''' <summary>Radio > Read Radio of a radio with valid channels, so the main screen shows.</summary>
     Private Shared Function ReadRadio() As FrmMain
         Dim form = Ui.Program()
@@ -21,6 +28,7 @@ Public Class VoiceTests
     ''' </summary>
     Private Shared Function Answer(custom As Action(Of frmMessages), path As String, body As Action, Optional save As Action(Of diaDotSndSave) = Nothing, Optional record As Action(Of diaRecMsg) = Nothing) As List(Of String)
         Dim done As New HashSet(Of Form)
+        If record Is Nothing Then record = Sub(d) d.cmdRecordWav.PerformClick()
         Return Ui.Answering(Sub(f)
                                 If done.Add(f) Then f.BeginInvoke(New Action(Sub()
                                     Dim name = f.Controls.OfType(Of ComboBox)().FirstOrDefault(Function(c) c.DropDownStyle = ComboBoxStyle.DropDown)
@@ -28,7 +36,6 @@ Public Class VoiceTests
                                         custom(DirectCast(f, frmMessages))
                                         DirectCast(f, frmMessages).cmdDone.PerformClick()
                                     ElseIf TypeOf f Is diaRecMsg Then
-                                        If record Is Nothing Then record = Sub(d) d.cmdRecordWav.PerformClick()
                                         record(DirectCast(f, diaRecMsg))
                                     ElseIf TypeOf f Is diaDotSndSave Then
                                         save(DirectCast(f, diaDotSndSave))
@@ -53,9 +60,7 @@ Public Class VoiceTests
             w.Write(16) : w.Write(1S) : w.Write(1S) : w.Write(8000) : w.Write(8000) : w.Write(1S) : w.Write(8S)
             w.Write("data".ToCharArray()) : w.Write(samples.Length) : w.Write(samples)
         End Using
-        Dim m(1023) As Byte
-        m(1) = 5 : m(14) = 5 : m(86) = &H30 : m(87) = &H60 : m(88) = &H40
-        Using radio As New RadioLink(m, "--press=200")
+        Using radio As New RadioLink(Memory(), "--press=200")
             Dim form As FrmMain = Nothing
             Ui.Run(Sub()
                        form = ReadRadio()
@@ -77,9 +82,7 @@ Public Class VoiceTests
     Public Sub ClosingAWavRecordingThatWaitsForTheProgramButtonEndsIt()
         Dim wav = Path.Combine(Path.GetTempPath(), Guid.NewGuid().ToString() & ".wav")
         File.WriteAllBytes(wav, {})
-        Dim m(1023) As Byte
-        m(1) = 5 : m(14) = 5 : m(86) = &H30 : m(87) = &H60 : m(88) = &H40
-        Using radio As New RadioLink(m, "--press=10000")
+        Using radio As New RadioLink(Memory(), "--press=10000")
             Dim seen As List(Of String) = Nothing
             Dim closer As New Timer With {.Interval = 100}
             Ui.Run(Sub()
@@ -115,9 +118,7 @@ Public Class VoiceTests
     <Fact>
     Public Sub SavedAssistMessageIsRefusedForTheShorterEscalateMessage()
         Dim snd = Path.Combine(Path.GetTempPath(), Guid.NewGuid().ToString() & ".snd")
-        Dim m(1023) As Byte
-        m(1) = 5 : m(14) = 5 : m(86) = &H30 : m(87) = &H60 : m(88) = &H40
-        Using radio As New RadioLink(m)
+        Using radio As New RadioLink(Memory())
             Dim seen As List(Of String) = Nothing
             Dim form As FrmMain = Nothing
             Ui.Run(Sub()
