@@ -1,4 +1,3 @@
-Imports VB = Microsoft.VisualBasic
 Module TuningComm
     Const END_ALIGNMENT_DATA As Integer = &H680
     Public DefaultAlignments As t_Alignments
@@ -29,7 +28,7 @@ Module TuningComm
             cmdstr = "*910"
             numEcho = 3
             Call SendCommandToRadio(cmdstr, numEcho, Echo)
-            cmdstr = "*620"
+            cmdstr = cmd_Dis_2K_Tone
             numEcho = 6
             Call SendCommandToRadio(cmdstr, numEcho, Echo, 2)
             TXing = False
@@ -42,12 +41,10 @@ Module TuningComm
     ''* Last Changed: 15 July 2009
     ''*********************************************************************************************
     Sub SendInitRadio(ByRef chnl As Byte)
-        Dim freq As String
         Dim cmdstr As String
         Dim cmdstr2 As String
         Dim numEcho As Integer
         Dim chan As String
-        Dim CHAN_CTRL As String = "00"
 
         ' Only channels 3 to 6 send anything. Any other value returns without contacting the
         ' radio. Each command is "*02", a four-digit hex address, the data bytes and a CR; for
@@ -57,7 +54,7 @@ Module TuningComm
             '- Chnl 3 use Normal Alignment Frequency in EEPROM ($B0,$B1) for SMRS calibration
             '----------------------------------------------------------------------------------
             chan = formattedHexint(RadioData.ReadOnlys.ALGNFREQ, 4)
-            cmdstr = "????*02" & formattedHexint(26, 4) & chan & "0444000000" & vbCr
+            cmdstr = "????*02" & formattedHexint(EE_CH3_AlignF_WB, 4) & chan & "0444000000" & vbCr
             numEcho = 4
             Call SendCommandToRadio(cmdstr, numEcho, Echo)
             '------------------------------------------------------------
@@ -65,9 +62,9 @@ Module TuningComm
             '------------------------------------------------------------
             Select Case NowTuning
                 Case 4, 5, 11, 13
-                    cmdstr = "????*02" & formattedHexint(29, 4) & "12" & vbCr
+                    cmdstr = "????*02" & formattedHexint(EE_CH3_AlignF_AlignTone, 4) & "12" & vbCr
                 Case 1, 10, 12
-                    cmdstr = "????*02" & formattedHexint(29, 4) & "44" & vbCr
+                    cmdstr = "????*02" & formattedHexint(EE_CH3_AlignF_AlignTone, 4) & "44" & vbCr
             End Select
             numEcho = 4
             Call SendCommandToRadio(cmdstr, numEcho, Echo)
@@ -79,7 +76,7 @@ Module TuningComm
             '-Chnl 4 use Control TX Channel in Radio Data
             '----------------------------------------------
             chan = formattedHexint(RadioData.ReadOnlys.ALGNFREQ, 4)
-            cmdstr = "????*02" & formattedHexint(39, 4) & chan & "0044000000" & vbCr
+            cmdstr = "????*02" & formattedHexint(EE_CH4_AlignF_NB, 4) & chan & "0044000000" & vbCr
             numEcho = 4
             Call SendCommandToRadio(cmdstr, numEcho, Echo)
             '------------------------------------------------------------
@@ -87,9 +84,9 @@ Module TuningComm
             '------------------------------------------------------------
             Select Case NowTuning
                 Case 4, 5, 11, 13
-                    cmdstr = "????*02" & formattedHexint(42, 4) & "12" & vbCr
+                    cmdstr = "????*02" & formattedHexint(EE_CH4_AlignF_AlignTone, 4) & "12" & vbCr
                 Case 1, 10, 12
-                    cmdstr = "????*02" & formattedHexint(42, 4) & "44" & vbCr
+                    cmdstr = "????*02" & formattedHexint(EE_CH4_AlignF_AlignTone, 4) & "44" & vbCr
             End Select
             numEcho = 4
             Call SendCommandToRadio(cmdstr, numEcho, Echo)
@@ -102,7 +99,7 @@ Module TuningComm
             '----------------------------------------------
             chan = formattedHexint(RadioData.ReadOnlys.RADFRQL, 4)
             ' The low and high channels send the same frequency word twice in a row.
-            cmdstr = "????*02" & formattedHexint(52, 4) & chan & chan & "0000000000" & vbCr
+            cmdstr = "????*02" & formattedHexint(EE_CH5_AlignF_LowB, 4) & chan & chan & "0000000000" & vbCr
             numEcho = 4
             Call SendCommandToRadio(cmdstr, numEcho, Echo)
             cmdstr2 = "*7705"
@@ -113,7 +110,7 @@ Module TuningComm
             '-Chnl 6 use High TX Channel in Radio Data
             '----------------------------------------------
             chan = formattedHexint(RadioData.ReadOnlys.RADFRQH, 4)
-            cmdstr = "????*02" & formattedHexint(65, 4) & chan & chan & "0000000000" & vbCr
+            cmdstr = "????*02" & formattedHexint(EE_CH6_AlignF_HighB, 4) & chan & chan & "0000000000" & vbCr
             numEcho = 4
             Call SendCommandToRadio(cmdstr, numEcho, Echo)
             cmdstr2 = "*7706"
@@ -204,18 +201,18 @@ Module TuningComm
         ''takes the data form the inBuf() and parses it into the global structure
         ''all numeric data
         With currAlignmentData
-            .FREF1 = inBuf(&HC0)
-            .WVDEV = inBuf(&HC1)
-            .NVDEV = inBuf(&HC2)
-            .NVQCDEV = inBuf(&HC3)
-            .WQCDEV = inBuf(&HC4)
-            .NQCDEV = inBuf(&HC5)
-            .PWRL = inBuf(&HCA)
-            .PWRLSLP1 = inBuf(&HCB)
-            .PWRLSLP2 = inBuf(&HCC)
-            .WDTMFDEV = inBuf(&HD1)
-            .NDTMFDEV = inBuf(&HD2)
-            .WVQCDEV = inBuf(&HD8)
+            .FREF1 = inBuf(EE_Saved_A_Frequency)
+            .WVDEV = inBuf(EE_Saved_VDWide)
+            .NVDEV = inBuf(EE_Saved_VDNarrow)
+            .NVQCDEV = inBuf(EE_Saved_VQCDNarrow)
+            .WQCDEV = inBuf(EE_Saved_QCWide)
+            .NQCDEV = inBuf(EE_Saved_QCNarrow)
+            .PWRL = inBuf(EE_Saved_LowPower)
+            .PWRLSLP1 = inBuf(EE_Saved_LowPowerSl1)
+            .PWRLSLP2 = inBuf(EE_Saved_LowPowerSl2)
+            .WDTMFDEV = inBuf(EE_Saved_DTMFWide)
+            .NDTMFDEV = inBuf(EE_Saved_DTMFNarrow)
+            .WVQCDEV = inBuf(EE_Saved_VQCDWide)
         End With
 
         RestoreAlignmentsToDefaults = True
@@ -268,11 +265,11 @@ Module TuningComm
         ' The Program routines write &H20 below the saved addresses: 161 (&HA1) here against 193
         ' (&HC1) in SaveAlignmentData, and 184 (&HB8) against 216 (&HD8). The five deviation bytes
         ' go to consecutive addresses in this order, which matches the read order at &HC1 to &HC5.
-        cmdstr = "*02" & formattedHexint(161, 4) & formattedHex(currAlignmentData.WVDEV, 2) & formattedHex(currAlignmentData.NVDEV, 2) & formattedHex(currAlignmentData.NVQCDEV, 2) & formattedHex(currAlignmentData.WQCDEV, 2) & formattedHex(currAlignmentData.NQCDEV, 2) & vbCr
+        cmdstr = cmd_Write & formattedHexint(EE_VDWide, 4) & formattedHex(currAlignmentData.WVDEV, 2) & formattedHex(currAlignmentData.NVDEV, 2) & formattedHex(currAlignmentData.NVQCDEV, 2) & formattedHex(currAlignmentData.WQCDEV, 2) & formattedHex(currAlignmentData.NQCDEV, 2) & vbCr
         numEcho = 4
         Call SendCommandToRadio(cmdstr, numEcho, Echo)
 
-        cmdstr = "*02" & formattedHexint(184, 4) & formattedHex(currAlignmentData.WVQCDEV, 2) & vbCr
+        cmdstr = cmd_Write & formattedHexint(EE_VQCDWide, 4) & formattedHex(currAlignmentData.WVQCDEV, 2) & vbCr
         numEcho = 4
         Call SendCommandToRadio(cmdstr, numEcho, Echo)
     End Sub
@@ -288,7 +285,7 @@ Module TuningComm
         '- Currently set to Private for all alignment modules
         '-----------------------------------------------------------------
 
-        cmdstr = "*02" & formattedHexint(160, 4) & formattedHex(currAlignmentData.FREF1, 2) & vbCr
+        cmdstr = cmd_Write & formattedHexint(EE_A_Frequency, 4) & formattedHex(currAlignmentData.FREF1, 2) & vbCr
         numEcho = 4
         Call SendCommandToRadio(cmdstr, numEcho, Echo)
     End Sub
@@ -301,10 +298,8 @@ Module TuningComm
         ''*
         ''***********************************************************
 
-        cmdstr = ""
-
         ' Power goes to 170 (&HAA), &H20 below the &HCA offset that PWRL is read from.
-        cmdstr = "*02" & formattedHexint(170, 4) & formattedHex(currAlignmentData.PWRL, 2) & vbCr
+        cmdstr = cmd_Write & formattedHexint(EE_LowPower, 4) & formattedHex(currAlignmentData.PWRL, 2) & vbCr
         numEcho = 4
         Call SendCommandToRadio(cmdstr, numEcho, Echo)
     End Sub
@@ -339,17 +334,17 @@ Module TuningComm
 
         ' Narrow DTMF deviation goes to 178 (&HB2) and wide to 177 (&HB1), matching the &HD2 and
         ' &HD1 offsets in RestoreAlignmentsToDefaults.
-        cmdstr = "*02" & formattedHexint(178, 4) & formattedHex(currAlignmentData.NDTMFDEV, 2) & vbCr
+        cmdstr = cmd_Write & formattedHexint(EE_DTMFNarrow, 4) & formattedHex(currAlignmentData.NDTMFDEV, 2) & vbCr
         numEcho = 4
         Call SendCommandToRadio(cmdstr, numEcho, Echo)
 
-        cmdstr = "*02" & formattedHexint(177, 4) & formattedHex(currAlignmentData.WDTMFDEV, 2) & vbCr
+        cmdstr = cmd_Write & formattedHexint(EE_DTMFWide, 4) & formattedHex(currAlignmentData.WDTMFDEV, 2) & vbCr
         numEcho = 4
         Call SendCommandToRadio(cmdstr, numEcho, Echo)
 
         ' DtmfDel, DtmfOn and DtmfOff go to consecutive addresses starting at 224 (&HE0), in that
         ' order.
-        cmdstr = "*02" & formattedHexint(224, 4) & formattedHex(RadioData.DTMFCodeTable.DtmfDel, 2) & formattedHex(RadioData.DTMFCodeTable.DtmfOn, 2) & formattedHex(RadioData.DTMFCodeTable.DtmfOff, 2) & vbCr
+        cmdstr = cmd_Write & formattedHexint(EE_DtmfDel, 4) & formattedHex(RadioData.DTMFCodeTable.DtmfDel, 2) & formattedHex(RadioData.DTMFCodeTable.DtmfOn, 2) & formattedHex(RadioData.DTMFCodeTable.DtmfOff, 2) & vbCr
         numEcho = 4
         Call SendCommandToRadio(cmdstr, numEcho, Echo)
     End Sub
@@ -361,15 +356,15 @@ Module TuningComm
         ''*Purpose Save all values displayed into the EEPROM -
         ''* if not saved will be lost when radio is powered down
         ''***********************************************************
-        cmdstr = "*02" & formattedHexint(192, 4) & formattedHex(currAlignmentData.FREF1, 2) & vbCr
+        cmdstr = cmd_Write & formattedHexint(EE_Saved_A_Frequency, 4) & formattedHex(currAlignmentData.FREF1, 2) & vbCr
         numEcho = 4
         Call SendCommandToRadio(cmdstr, numEcho, Echo)
 
-        cmdstr = "*02" & formattedHexint(193, 4) & formattedHex(currAlignmentData.WVDEV, 2) & formattedHex(currAlignmentData.NVDEV, 2) & formattedHex(currAlignmentData.NVQCDEV, 2) & formattedHex(currAlignmentData.WQCDEV, 2) & formattedHex(currAlignmentData.NQCDEV, 2) & vbCr
+        cmdstr = cmd_Write & formattedHexint(EE_Saved_VDWide, 4) & formattedHex(currAlignmentData.WVDEV, 2) & formattedHex(currAlignmentData.NVDEV, 2) & formattedHex(currAlignmentData.NVQCDEV, 2) & formattedHex(currAlignmentData.WQCDEV, 2) & formattedHex(currAlignmentData.NQCDEV, 2) & vbCr
         numEcho = 4
         Call SendCommandToRadio(cmdstr, numEcho, Echo)
 
-        cmdstr = "*02" & formattedHexint(216, 4) & formattedHex(currAlignmentData.WVQCDEV, 2) & vbCr
+        cmdstr = cmd_Write & formattedHexint(EE_Saved_VQCDWide, 4) & formattedHex(currAlignmentData.WVQCDEV, 2) & vbCr
         numEcho = 4
         Call SendCommandToRadio(cmdstr, numEcho, Echo)
     End Sub
