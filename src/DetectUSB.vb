@@ -9,13 +9,13 @@ Public Class DetectUSB
         ' Returns only once a matching port has been found; each pass runs a fresh WMI query,
         ' half a second after the last.
         While USBComPort = 0
-            FindPorts2()
+            FindPortOnce()
             If USBComPort = 0 Then Sleep(500)
         End While
         If USBComPort > 0 Then RaiseEvent FoundUSB()
     End Sub
 
-    Private Function FindPorts2() As Boolean
+    Private Function FindPortOnce() As Boolean
         Dim mc As System.Management.ManagementObjectSearcher = New System.Management.ManagementObjectSearcher("Select * from Win32_USBControllerDevice")
         Dim moc As System.Management.ManagementObjectCollection
         Dim mo As System.Management.ManagementObject
@@ -24,15 +24,14 @@ Public Class DetectUSB
         Dim ss2 As String
         Dim i As Integer
         Dim arrSplitData As Array
-        Dim FoundKeyboard As Boolean
-        FoundKeyboard = False
+        Dim FoundPort As Boolean
+        FoundPort = False
         ' Searching4Com stays True for the whole scan and is cleared on both exit paths.
         Searching4Com = True
         moc = mc.Get
         For Each mo In moc
             ss = mo.Properties("Dependent").Value.ToString
-            ss2 = """"
-            ss = Replace(ss, ss2, "")
+            ss = Replace(ss, """", "")
             arrSplitData = Split(ss, "=")
             ' Dependent is a WMI object path ending in DeviceID="..."; with the quotes stripped,
             ' only the text between the first and second "=" is kept as the device ID.
@@ -44,14 +43,14 @@ Public Class DetectUSB
                     ss2 = mo2("Name").ToString
                     If (InStr(ss2, "COM")) Then
                         If (InStr(mo2("DeviceID").ToString, "USB\VID_0425&PID_041C\")) Then
-                            FoundKeyboard = True
+                            FoundPort = True
                             i = InStr(ss2, "COM") + 3
                             ' Name looks like "USB Serial Port (COM5)": i is the position just
                             ' past "COM" and the length runs up to ")", so "5" is taken and
                             ' converted to the integer USBComPort.
                             USBComPort = Mid(ss2, i, InStr(ss2, ")") - i)
                             Searching4Com = False
-                            Return (FoundKeyboard)
+                            Return (FoundPort)
                         End If
                     End If
                 Next
@@ -59,7 +58,7 @@ Public Class DetectUSB
         Next
 
         Searching4Com = False
-        Return (FoundKeyboard)
+        Return (FoundPort)
     End Function
 
 
@@ -135,9 +134,7 @@ problem:
         Dim FileIDTemp As String
         Dim i As Integer
         Dim TempBuffer(65536) As Byte
-        Dim TempTestBool As Boolean
 
-        TempTestBool = False
         '======================== Reading the data file to our data structure and list =============================================================
         If My.Computer.FileSystem.FileExists(path) = False Then
             ' A missing default file for these models means the model is unavailable; MyCancel is
@@ -185,8 +182,7 @@ problem:
         ' The top bit is masked off, then the hex digits are read back as decimal, e.g. &H25
         ' becomes "25" and then 25.
         RadioType = Val(Hex(RadioType And &H7F))
-        TempTestBool = SearchBy_File_Info(fwrev, RadioType, ModelName)
-        If Not (TempTestBool) Then
+        If Not SearchBy_File_Info(fwrev, RadioType, ModelName) Then
             Return (False)
         End If
         ' inBuf is replaced only after the model lookup succeeds, so a rejected file leaves the
@@ -213,7 +209,7 @@ problem:
             open_FW_FileDialog.InitialDirectory = Mid(open_FW_FileDialog.FileName, 1, Len(open_FW_FileDialog.FileName) - Len(open_FW_FileDialog.SafeFileName) - 1)
             path = open_FW_FileDialog.FileName
             ' Firmware upgrade is started only when ProcType is 6.
-            If ProcType = 6 Then
+            If ProcType = CY8C6 Then
                 If path <> "" Then
                     My.Forms.FrmMain.DisableMenus()
                     My.Forms.FrmMain.pnlStatus.Visible = True
