@@ -23,7 +23,6 @@ Module Comm
         Dim timeout As Short
         Dim Start As Single
         Dim handshakes As Short
-        Dim query_cmd As String
         timeout = 0
         PingRadio = False
         InBoot = False
@@ -104,10 +103,8 @@ Bad_FW_Jump:
         Dim ModelNum As Short
         ListenForModel = False
         mem_map_id = 0
-        Dim status_string As String
 
-        status_string = "Pinging Radio"
-        UpdateStatusBarText(status_string, "Retrieving Model Information and Firmware Rev...")
+        UpdateStatusBarText("Pinging Radio", "Retrieving Model Information and Firmware Rev...")
         HideStatusBar()
 
         If Not PingRadio Then
@@ -147,10 +144,6 @@ Bad_FW_Jump:
 
     Public Function ListenForPSWD() As Boolean
 
-        Dim i As Integer
-        Dim Num As Short = 30
-        Dim Start, Finish As Single
-
         ListenForPSWD = True     ' Voyageur does not support PSWD data bytes
 
     End Function
@@ -158,23 +151,14 @@ Bad_FW_Jump:
     Public Function ListenForAllData() As Boolean
 
         Dim i, Check As Integer
-        Dim Num As Short = 30
-        Dim Start, Finish As Single
-        Dim RadioResponce As String
         Dim RadioChecksum As Short
-        Dim MaxRead As Short = 0
 
         ListenForAllData = False
 
-        Dim status_string As String
-
-        status_string = "Reading Radio"
-        UpdateStatusBarText(status_string, "Reading Data from Radio...")
+        UpdateStatusBarText("Reading Radio", "Reading Data from Radio...")
 
         SendCommandToRadio("*08", EepromBytes + 5,
                         Echo, 6)
-
-        MaxRead += 1
 
         Echo2 = ""
 
@@ -217,7 +201,7 @@ Bad_FW_Jump:
     End Function
 
     Public Sub Get_NXDN_fwrev()
-        SendCommandToRadio("*67", 6,
+        SendCommandToRadio(cmd_Read_NXDN_fwrev, 6,
             Echo, 6)
         Try
 
@@ -236,8 +220,6 @@ Bad_FW_Jump:
                                 ByVal Name As String, _
                                 ByVal Rev As Single, _
                                 ByVal mem_map_id As Integer)
-
-        Dim i As Integer
 
         OKtoWriteHere = True
         ' Only memory map 50 permits writes. Every other id yields False for every address.
@@ -267,11 +249,7 @@ Bad_FW_Jump:
 
         Dim outHex As String
 
-        Dim status_string As String
-
-        status_string = "Programming Radio"
-
-        UpdateStatusBarText(status_string, "Sending Current Data to Radio...")
+        UpdateStatusBarText("Programming Radio", "Sending Current Data to Radio...")
         SetStatusBar()
 
         ' The buffer builders receive the module-level RadioType, ModelName, fwrev and MemMapId.
@@ -433,7 +411,6 @@ Bad_FW_Jump:
     ''' </summary>
     Public Function SetSerialPort() As Boolean
         ' the MsComm control requires setting the port at startup
-        Dim message_to_user As String
         Dim watchdog As Short = 0
 
         SetSerialPort = True
@@ -518,8 +495,6 @@ RETRY:
 
         ' Unpacks inbuf into RadioData and currAlignmentData. It returns False only when the
         ' two-tone table cannot be converted.
-        Dim s As String
-
 
         Dim i, j, k, addr As Integer
 
@@ -574,7 +549,7 @@ RETRY:
 
         ' Bit Flag Byte and Messages recorded flag
         RadioData.UserPrefs.Inp_Msgs = inbuf(78) And &H3F
-        RadioData.UserPrefs.Msg_Recorded = inbuf(79)
+        RadioData.UserPrefs.Msg_Recorded = inbuf(EE_Msg_Recorded)
         ' Unpack the Bit Field in the Input Messages byte
         Dim bitfield As Byte
         ' The top two bits give the input count: &H85 gives NumInp 2. Inp_Msgs keeps the low six
@@ -631,7 +606,7 @@ RETRY:
 
         ' EEDLFW
 
-        RadioData.Hidden.EEDLFW = CInt(CLng(inbuf(95)) * 256& + CLng(inbuf(96)))
+        RadioData.Hidden.EEDLFW = CLng(inbuf(95)) * 256& + CLng(inbuf(96))
 
         ' EECUST
 
@@ -681,42 +656,42 @@ RETRY:
 
         ' Big Business Message Recorded Look Up Table
 
-        RadioData.UserPrefs.Msg_Recorded2 = inbuf(154)
-        RadioData.UserPrefs.Msg_Recorded3 = inbuf(155)
-        RadioData.UserPrefs.Msg_Recorded4 = inbuf(156)
+        RadioData.UserPrefs.Msg_Recorded2 = inbuf(EE_Msg_Recorded2)
+        RadioData.UserPrefs.Msg_Recorded3 = inbuf(EE_Msg_Recorded3)
+        RadioData.UserPrefs.Msg_Recorded4 = inbuf(EE_Msg_Recorded4)
 
         ' Alignment Data Items
 
         ' BEGIN TX ALIGNMENT NON-PTT CONSTANTS
 
-        currAlignmentData.FREF1 = inbuf(160)
-        currAlignmentData.WVDEV = inbuf(161)
-        currAlignmentData.NVDEV = inbuf(162)
-        currAlignmentData.NVQCDEV = inbuf(163)
-        currAlignmentData.WQCDEV = inbuf(164)
-        currAlignmentData.NQCDEV = inbuf(165)
+        currAlignmentData.FREF1 = inbuf(EE_A_Frequency)
+        currAlignmentData.WVDEV = inbuf(EE_VDWide)
+        currAlignmentData.NVDEV = inbuf(EE_VDNarrow)
+        currAlignmentData.NVQCDEV = inbuf(EE_VQCDNarrow)
+        currAlignmentData.WQCDEV = inbuf(EE_QCWide)
+        currAlignmentData.NQCDEV = inbuf(EE_QCNarrow)
 
         ' BEGH TX ALIGNMENT PTT CONSTANTS
 
-        currAlignmentData.PWRL = inbuf(170)
+        currAlignmentData.PWRL = inbuf(EE_LowPower)
 
-        currAlignmentData.PWRLSLP1 = inbuf(171)
-        currAlignmentData.PWRLSLP2 = inbuf(172)
+        currAlignmentData.PWRLSLP1 = inbuf(EE_LowPowerSl1)
+        currAlignmentData.PWRLSLP2 = inbuf(EE_LowPowerSl2)
         currAlignmentData.MODSLP1 = inbuf(173)
         currAlignmentData.MODSLP2 = inbuf(174)
         currAlignmentData.BALSLP1 = inbuf(175)
         currAlignmentData.BALSLP2 = inbuf(176)
-        currAlignmentData.WDTMFDEV = inbuf(177)
-        currAlignmentData.NDTMFDEV = inbuf(178)
-        currAlignmentData.WVQCDEV = inbuf(184)
+        currAlignmentData.WDTMFDEV = inbuf(EE_DTMFWide)
+        currAlignmentData.NDTMFDEV = inbuf(EE_DTMFNarrow)
+        currAlignmentData.WVQCDEV = inbuf(EE_VQCDWide)
 
         ' V05 DTMF & IDCode Table addition. Put in same format as existing radio record structure
 
         ' DTMF Code Table
 
-        RadioData.DTMFCodeTable.DtmfDel = inbuf(224)
-        RadioData.DTMFCodeTable.DtmfOn = inbuf(225)
-        RadioData.DTMFCodeTable.DtmfOff = inbuf(226)
+        RadioData.DTMFCodeTable.DtmfDel = inbuf(EE_DtmfDel)
+        RadioData.DTMFCodeTable.DtmfOn = inbuf(EE_DtmfOn)
+        RadioData.DTMFCodeTable.DtmfOff = inbuf(EE_DtmfOff)
         addr = 227
         For i = 0 To 4
             j = addr + (i * 20)
@@ -815,12 +790,10 @@ ID_2Tone_Scale_Error:
     Public Function InBuftoExpRadioData(ByRef RadioData As t_Radio, _
                                                 ByRef inbuf() As Byte) As Boolean
 
-        Dim s As String
         Dim i, j, k, addr As Integer
         Dim EscLastChan As Integer = 0
 
         InBuftoExpRadioData = True
-        Dim EscalationLevels As Integer
         addr = 0
 
         ' Only record 0 is read, plus record 1 when EscalatePlus is set. The other records keep
@@ -868,7 +841,7 @@ ID_2Tone_Scale_Error:
         ' the HiAnaSetPt, LoAnaSetPt, and the Hysteresis...
         ' Bit Flag Byte and Messages recorded flag
         RadioData.UserPrefs.Inp_Msgs = inbuf(78) And &H3F
-        RadioData.UserPrefs.Msg_Recorded = inbuf(79)
+        RadioData.UserPrefs.Msg_Recorded = inbuf(EE_Msg_Recorded)
 
         ' Unpack the Bit Field in the Input Messages byte
         Dim bitfield As Byte
@@ -986,39 +959,39 @@ ID_2Tone_Scale_Error:
 
         ' Big Business Message Recorded Look Up Table
 
-        RadioData.UserPrefs.Msg_Recorded2 = inbuf(154)
-        RadioData.UserPrefs.Msg_Recorded3 = inbuf(155)
-        RadioData.UserPrefs.Msg_Recorded4 = inbuf(156)
+        RadioData.UserPrefs.Msg_Recorded2 = inbuf(EE_Msg_Recorded2)
+        RadioData.UserPrefs.Msg_Recorded3 = inbuf(EE_Msg_Recorded3)
+        RadioData.UserPrefs.Msg_Recorded4 = inbuf(EE_Msg_Recorded4)
 
         ' Alignment Data Items
 
         ' BEGIN TX ALIGNMENT NON-PTT CONSTANTS
 
-        currAlignmentData.FREF1 = inbuf(160)
-        currAlignmentData.WVDEV = inbuf(161)
-        currAlignmentData.NVDEV = inbuf(162)
-        currAlignmentData.NVQCDEV = inbuf(163)
-        currAlignmentData.WQCDEV = inbuf(164)
-        currAlignmentData.NQCDEV = inbuf(165)
+        currAlignmentData.FREF1 = inbuf(EE_A_Frequency)
+        currAlignmentData.WVDEV = inbuf(EE_VDWide)
+        currAlignmentData.NVDEV = inbuf(EE_VDNarrow)
+        currAlignmentData.NVQCDEV = inbuf(EE_VQCDNarrow)
+        currAlignmentData.WQCDEV = inbuf(EE_QCWide)
+        currAlignmentData.NQCDEV = inbuf(EE_QCNarrow)
 
         ' BEGH TX ALIGNMENT PTT CONSTANTS
 
-        currAlignmentData.PWRL = inbuf(170)
+        currAlignmentData.PWRL = inbuf(EE_LowPower)
 
-        currAlignmentData.PWRLSLP1 = inbuf(171)
-        currAlignmentData.PWRLSLP2 = inbuf(172)
+        currAlignmentData.PWRLSLP1 = inbuf(EE_LowPowerSl1)
+        currAlignmentData.PWRLSLP2 = inbuf(EE_LowPowerSl2)
         currAlignmentData.MODSLP1 = inbuf(173)
         currAlignmentData.MODSLP2 = inbuf(174)
         currAlignmentData.BALSLP1 = inbuf(175)
         currAlignmentData.BALSLP2 = inbuf(176)
-        currAlignmentData.WDTMFDEV = inbuf(177)
-        currAlignmentData.NDTMFDEV = inbuf(178)
-        currAlignmentData.WVQCDEV = inbuf(184)
+        currAlignmentData.WDTMFDEV = inbuf(EE_DTMFWide)
+        currAlignmentData.NDTMFDEV = inbuf(EE_DTMFNarrow)
+        currAlignmentData.WVQCDEV = inbuf(EE_VQCDWide)
 
         ' DTMF Code Table
-        RadioData.DTMFCodeTable.DtmfDel = inbuf(224)
-        RadioData.DTMFCodeTable.DtmfOn = inbuf(225)
-        RadioData.DTMFCodeTable.DtmfOff = inbuf(226)
+        RadioData.DTMFCodeTable.DtmfDel = inbuf(EE_DtmfDel)
+        RadioData.DTMFCodeTable.DtmfOn = inbuf(EE_DtmfOn)
+        RadioData.DTMFCodeTable.DtmfOff = inbuf(EE_DtmfOff)
         addr = 227
         For i = 0 To 4
             j = addr + (i * 20)
@@ -1064,21 +1037,21 @@ ID_2Tone_Scale_Error:
         'ID Table Two Tone 
         On Error GoTo ID_2Tone_Scale_Error
 
-        addr = 410
+        addr = EE_Selcall_Freq
         For i = 0 To 14
             j = addr + (i * 2)
             ' The stored values are tenths, and CInt rounds halves to even: 19810 gives 1981, and
             ' 19825 gives 1982.
-            RadioData.IDCodeTable.IDCODE(i) = CInt((CLng(CLng(inbuf(j))) * 256 + CLng(inbuf(j + 1))) / 10)
+            RadioData.IDCodeTable.IDCODE(i) = CInt((CLng(inbuf(j)) * 256 + CLng(inbuf(j + 1))) / 10)
         Next
 
-        addr = 440 '0x01B8
+        addr = EE_IDCodeTableDef '0x01B8
         ' NOTE THAT THESE ARE THE ACTUAL FACTORY DEFAULTS AND NOT THE EEPROM RESET VALUES!!!
 
         For i = 0 To 14
             j = addr + (i * 2)
             ' The defaults come from the radio at 440-469, in the same tenths format.
-            RadioData.IDCodeTableDef.IDCODE(i) = CInt((CLng(CLng(inbuf(j))) * 256 + CLng(inbuf(j + 1))) / 10)
+            RadioData.IDCodeTableDef.IDCODE(i) = CInt((CLng(inbuf(j)) * 256 + CLng(inbuf(j + 1))) / 10)
         Next
 
 
@@ -1103,8 +1076,7 @@ ID_2Tone_Scale_Error:
         Dim i, j, k, addr As Integer
         Dim val As Long
         Dim basedate As Date
-        Dim tmpDate As Date
-        Dim diffmonths As Long
+        Dim diffDays As Long
 
         For i = 0 To 1023
             outBuf(i) = inBuf(i) 'Copy to outBuf
@@ -1154,7 +1126,7 @@ ID_2Tone_Scale_Error:
         ' Inp_Msgs must carry only the low six bits, because the count bits are added on top. A
         ' sum above 255 raises an overflow on the Byte store.
         outBuf(78) = outBuf(78) + RadioData.UserPrefs.Inp_Msgs
-        outBuf(79) = RadioData.UserPrefs.Msg_Recorded
+        outBuf(EE_Msg_Recorded) = RadioData.UserPrefs.Msg_Recorded
 
 
         ' FINGER
@@ -1167,12 +1139,11 @@ ID_2Tone_Scale_Error:
             ' The string from FrmtBasedate is turned into a Date using the current culture. Any
             ' error leaves bytes 95-96 as read.
             basedate = FrmtBasedate()
-            tmpDate = Date.Today
             ' The difference of OADates counts days, so 10000 days gives bytes 39 (&H27) and 16
             ' (&H10).
-            diffmonths = tmpDate.ToOADate() - basedate.ToOADate()
-            outBuf(95) = Fix(diffmonths / 256) And &HFF
-            outBuf(96) = diffmonths And &HFF
+            diffDays = Date.Today.ToOADate() - basedate.ToOADate()
+            outBuf(95) = Fix(diffDays / 256) And &HFF
+            outBuf(96) = diffDays And &HFF
         Catch ex As Exception
 
         End Try
@@ -1216,9 +1187,9 @@ ID_2Tone_Scale_Error:
 
         ' Big Business Message Recorded Look Up Table
 
-        outBuf(154) = RadioData.UserPrefs.Msg_Recorded2
-        outBuf(155) = RadioData.UserPrefs.Msg_Recorded3
-        outBuf(156) = RadioData.UserPrefs.Msg_Recorded4
+        outBuf(EE_Msg_Recorded2) = RadioData.UserPrefs.Msg_Recorded2
+        outBuf(EE_Msg_Recorded3) = RadioData.UserPrefs.Msg_Recorded3
+        outBuf(EE_Msg_Recorded4) = RadioData.UserPrefs.Msg_Recorded4
 
         ' V05 DTMF Table Addition
         ' DTMF Code Table
@@ -1321,7 +1292,7 @@ ID_2Tone_Scale_Error:
         Next
 
         'ID Table Two Tone 
-        addr = 410
+        addr = EE_Selcall_Freq
         For j = 0 To 14
             ' The count must fit 16 bits, which needs a frequency of at least 184 (12,000,000 /
             ' 184 = 65217). Lower values or zero raise an error here. Example: 2000 gives 6000,
@@ -1357,8 +1328,7 @@ ID_2Tone_Scale_Error:
         Dim i, j, k, addr As Integer
         Dim val As Long
         Dim basedate As Date
-        Dim tmpDate As Date
-        Dim diffmonths As Long
+        Dim diffDays As Long
         Dim EscLastChan As Integer = 0
 
         ' initialize outbuf to contain the current contents of the radio's EEPROM
@@ -1375,7 +1345,6 @@ ID_2Tone_Scale_Error:
 
         ' Channel Table Data
         ' Now reading 4 Escalation Levels for All  radio models.
-        Dim EscalationLevels As Integer
         ' addr is never assigned in this function and stays 0, so the records start at 0 and 13.
         For i = 0 To EscLastChan
             j = addr + (i * 13)
@@ -1414,7 +1383,7 @@ ID_2Tone_Scale_Error:
         If RadioData.UserPrefs.NumInp = 2 Then outBuf(78) = &H80
         If RadioData.UserPrefs.NumInp = 3 Then outBuf(78) = &HC0
         outBuf(78) = outBuf(78) + RadioData.UserPrefs.Inp_Msgs
-        outBuf(79) = RadioData.UserPrefs.Msg_Recorded
+        outBuf(EE_Msg_Recorded) = RadioData.UserPrefs.Msg_Recorded
 
 
         ' FINGER
@@ -1425,10 +1394,9 @@ ID_2Tone_Scale_Error:
         ' EEDLFW
         Try
             basedate = FrmtBasedate()
-            tmpDate = Date.Today
-            diffmonths = tmpDate.ToOADate() - basedate.ToOADate()
-            outBuf(95) = Fix(diffmonths / 256) And &HFF
-            outBuf(96) = diffmonths And &HFF
+            diffDays = Date.Today.ToOADate() - basedate.ToOADate()
+            outBuf(95) = Fix(diffDays / 256) And &HFF
+            outBuf(96) = diffDays And &HFF
         Catch ex As Exception
 
         End Try
@@ -1472,9 +1440,9 @@ ID_2Tone_Scale_Error:
 
         ' Big Business Message Recorded Look Up Table
 
-        outBuf(154) = RadioData.UserPrefs.Msg_Recorded2
-        outBuf(155) = RadioData.UserPrefs.Msg_Recorded3
-        outBuf(156) = RadioData.UserPrefs.Msg_Recorded4
+        outBuf(EE_Msg_Recorded2) = RadioData.UserPrefs.Msg_Recorded2
+        outBuf(EE_Msg_Recorded3) = RadioData.UserPrefs.Msg_Recorded3
+        outBuf(EE_Msg_Recorded4) = RadioData.UserPrefs.Msg_Recorded4
 
         ' V05 DTMF Table Addition
         ' DTMF Code Table
@@ -1550,7 +1518,7 @@ ID_2Tone_Scale_Error:
 
 
         'ID Table Two Tone 
-        addr = 410
+        addr = EE_Selcall_Freq
         For j = 0 To 14
             ' Stored in tenths: 1981 becomes 19810, stored as &H4D, &H62. Values above 6553
             ' overflow the high byte.
@@ -1583,12 +1551,9 @@ ID_2Tone_Scale_Error:
     Public Function FrmtBasedate() As String
         Dim DateSep As String
         Dim thisdatepat As String
-        Dim day1 As String = "31"
-        Dim month1 As String = "12"
         Dim elem As String
         Dim elemUCase As String
         Dim retDate As String
-        Dim year1 As String = "79"
 
         thisdatepat = System.Threading.Thread.CurrentThread.CurrentCulture.DateTimeFormat.ShortDatePattern
         retDate = ""
@@ -1658,7 +1623,6 @@ ID_2Tone_Scale_Error:
         Dim BytesRead As Integer
 
         Dim I As Integer
-        Dim retval As Short = 1
 
         ' The result is False only when the port cannot be opened. Silence, a short reply or a
         ' trapped error still return True, with Echo left empty in the first two cases.
@@ -1743,9 +1707,8 @@ max_bytes:
         Dim PAccumLen As Integer = 0
         Dim tmpBuf() As Byte
         Dim tminpos, inpos As Double
-        Dim prograssValue As Integer
+        Dim progressValue As Integer
         Dim I, TmpBufLen As Integer
-        Dim retval As Short = 1
 
         On Error GoTo 0
         Echo = ""
@@ -1773,13 +1736,13 @@ max_bytes:
                 ReDim tmpBuf(TmpBufLen)
                 FrmMain.SerialPort1.Read(tmpBuf, 0, TmpBufLen)
                 PAccumLen = PAccumLen + TmpBufLen
-                prograssValue = Int(PAccumLen / count * 100)
-                If prograssValue > 100 Then prograssValue = 100
+                progressValue = Int(PAccumLen / count * 100)
+                If progressValue > 100 Then progressValue = 100
                 If _diaDotSndSave Then
-                    diaDotSndSave.ProgressBar1.Value = Int(prograssValue)
+                    diaDotSndSave.ProgressBar1.Value = progressValue
                     diaDotSndSave.ProgressBar1.Refresh()
                 Else
-                    frmMessages.ProgressBar1.Value = Int(prograssValue)
+                    frmMessages.ProgressBar1.Value = progressValue
                     frmMessages.ProgressBar1.Refresh()
                 End If
 
@@ -1815,7 +1778,7 @@ max_bytes:
     End Sub
 
 
-    Public Sub ProgramAudio(ByVal [Out] As String, _
+    Public Sub SendAudioBlock(ByVal [Out] As String, _
                                 Optional ByVal count As Integer = 2, _
                                 Optional ByVal waittime As Integer = 1, _
                                 Optional ByRef Rsp As String = "")
@@ -1826,7 +1789,6 @@ max_bytes:
         Dim Tminpos, Inpos As Double
         Dim TmpBufLen As Integer
         Dim I As Integer
-        Dim retval As Short = 1
 
         On Error GoTo 0
         Echo = ""
@@ -1888,15 +1850,12 @@ max_bytes:
         ' function. No provision is made for streaming boundaries either.
         Dim Bytesend As Integer
 
-        Dim AudioBuff() As Byte      'All user message audio buffers will be stored here
-        Dim ImageBuff() As Byte      'Used with audio message programming for streaming order preservation.
         Dim Temppath As String
-        Dim retval As String = ""
-        Dim retval2 As String = ""
-        Dim acnt, bytesPersupported As Integer
+        Dim chunk As String = ""
+        Dim chunkLog As String = ""
+        Dim acnt As Integer
         Dim programmed_properly As Boolean = True
-        Dim status_string As Object
-        Dim msg_string As String
+        Dim locationName As Object
         Dim message_offset As Integer
 
         ' sender is late-bound and must expose AccessibleName and AccessibleDescription. Any name
@@ -1905,22 +1864,22 @@ max_bytes:
             GetAudioFile(AudioFilename)
             If AudioBuffer Is Nothing Then Return False
 
-            status_string = sender.AccessibleName
-            If status_string = "Assist" OrElse status_string = "Reset" Then
+            locationName = sender.AccessibleName
+            If locationName = "Assist" OrElse locationName = "Reset" Then
                 If AudioBuffer.Length <> 196615 Then
                     msgtext = "That message cannot be programmed " & "into your selected message location."
                     msgtitle = "MESSAGE INCORRECT LENGTH!"
                     programmed_properly = False
                     Return programmed_properly
                 End If
-            ElseIf status_string = "Low Battery" OrElse status_string = "Escalate" Then
+            ElseIf locationName = "Low Battery" OrElse locationName = "Escalate" Then
                 If AudioBuffer.Length <> 65543 Then
                     msgtext = "That message cannot be programmed " & "into your selected message location."
                     msgtitle = "MESSAGE INCORRECT LENGTH!"
                     programmed_properly = False
                     Return programmed_properly
                 End If
-            ElseIf status_string = "All" Then
+            ElseIf locationName = "All" Then
                 If AudioBuffer.Length <> 524295 Then
                     msgtext = "That message cannot be programmed " & "into your selected message location."
                     msgtitle = "MESSAGE INCORRECT LENGTH!"
@@ -1929,12 +1888,11 @@ max_bytes:
                 End If
             End If
 
-            msg_string = "Programming Radio"
-            UpdateMessageStatusBarText(msg_string, "Sending Audio Data to Radio...")
+            UpdateMessageStatusBarText("Programming Radio", "Sending Audio Data to Radio...")
             SetMessageStatusBar()
             ' AccessibleDescription is appended to the "*96" command, and a one-character reply is
             ' expected.
-            SendCommandToRadio("*96" & sender.AccessibleDescription, 1, Echo, 6)    'changed prog_start_addr command to "*96" 8/17/09 bug 555
+            SendCommandToRadio(cmd_Write_Flash & sender.AccessibleDescription, 1, Echo, 6)    'changed prog_start_addr command to "*96" 8/17/09 bug 555
             ' Send it out by releasing the entire contents of AudioBuffer
             ' out the serial pipe until it is empty
             Temppath = AppPath & "\image.txt"
@@ -1948,17 +1906,17 @@ max_bytes:
             Bytesend = 0
 
             ' Send the first byte of the Prgstart (to stop project message state)
-            retval = Chr(AudioBuffer(Bytesend + 2))
-            retval2 = CStr(AudioBuffer(Bytesend + 2)) & " "
+            chunk = Chr(AudioBuffer(Bytesend + 2))
+            chunkLog = CStr(AudioBuffer(Bytesend + 2)) & " "
             Do
                 Bytesend = Bytesend + 1
                 ' Never send a baby to the rollover bug!
                 If Bytesend Mod 16 = 0 Then
                     ' Bytes are sent from index 2 in groups of 16. The first group is indexes
                     ' 2-17, sent when Bytesend reaches 16.
-                    ProgramAudio(retval, 1, 2, Echo)
+                    SendAudioBlock(chunk, 1, 2, Echo)
                     ' Each group is logged with its count, raw text and decimal values.
-                    Print(1, CStr(Bytesend) & "  " & retval & "  " & retval2 &
+                    Print(1, CStr(Bytesend) & "  " & chunk & "  " & chunkLog &
                           vbCrLf)
                     ' Progress is Bytesend relative to the whole buffer length.
                     acnt = Int(Bytesend / (AudioBuffer.Length) * 100)
@@ -1967,11 +1925,11 @@ max_bytes:
                     End If
                     frmMessages.ProgressBar1.Value = acnt
                     frmMessages.ProgressBar1.Refresh()
-                    retval = Chr(AudioBuffer(Bytesend + 2))
-                    retval2 = CStr(AudioBuffer(Bytesend + 2)) & " "
+                    chunk = Chr(AudioBuffer(Bytesend + 2))
+                    chunkLog = CStr(AudioBuffer(Bytesend + 2)) & " "
                 Else
-                    retval = retval & Chr(AudioBuffer(Bytesend + 2))
-                    retval2 = retval2 & CStr(AudioBuffer(Bytesend + 2)) & " "
+                    chunk = chunk & Chr(AudioBuffer(Bytesend + 2))
+                    chunkLog = chunkLog & CStr(AudioBuffer(Bytesend + 2)) & " "
                 End If
             Loop Until Bytesend >= (AudioBuffer.Length - 3)
         Else
@@ -2010,8 +1968,7 @@ max_bytes:
         ' every pass.
         Dim tmpBuf(2) As Byte
         Dim tminpos, inpos As Double
-        Dim I, nm As Integer
-        Dim retval As Short = 1
+        Dim I As Integer
 
         On Error GoTo onerror
         Echo = ""
@@ -2126,12 +2083,12 @@ onerror:
         Dim ctr As Short
         Dim ctrEcho As String
         Dim tmp As String
-        Dim timeout As Single
+        Dim startTime As Single
 
         cmdstr = ""
         Num = Len(Cmd)
 
-        timeout = DateAndTime.Timer
+        startTime = DateAndTime.Timer
         ctr = 1
         Do
             tmp = Mid(Cmd, ctr, 1)
@@ -2148,7 +2105,7 @@ onerror:
                 ' A mismatched echo resends the same character after this pause.
                 Sleep(50)
             End If
-        Loop Until ctr > Num Or DateAndTime.Timer >= (timeout + 4)
+        Loop Until ctr > Num Or DateAndTime.Timer >= (startTime + 4)
 
         Echo = cmdstr
 
