@@ -21,8 +21,6 @@ Module Range
         RangeCheck = False
         ' Empty text returns False with no message, the same result as an out-of-range value.
         If field.Text = "" Then Exit Function
-        Dim thisField As String
-        thisField = field.Text
         ParseFieldMinMax(field.Tag)
         ParseFieldType(field.Tag)
         RangeCheck = CompareMinMax(field)
@@ -30,8 +28,6 @@ Module Range
     Public Function RangeCheck(ByVal field As RichTextBox) As Boolean
         RangeCheck = False
         If field.Text = "" Then Exit Function
-        Dim thisField As String
-        thisField = field.Text
         ParseFieldMinMax(field.Tag)
         ParseFieldType(field.Tag)
         RangeCheck = CompareMinMax(field)
@@ -95,7 +91,6 @@ Module Range
             '-          freq is out of range
             '--------------------------------------
             Field.ForeColor = Color.Red
-            answer = vbOK
             errorMsg = "Warning! The frequency entered is outside the radio's specified range of " & thisMin & " to " & thisMax & " MHz. Using out of band frequencies may reduce the radio's performance or render it inoperative on that channel. Select ""OK"" to use the entered frequency, or ""Cancel""."
             ' Choosing OK keeps the out-of-band value and the function still returns True. Only
             ' Cancel returns False, and the text is left as typed either way.
@@ -191,11 +186,9 @@ Module Range
         '-gather the min and max values from 
         '- the field tag
         '---------------------------------------
-        Dim thisTag As String
         CompareMinMax2 = True
 
-        thisTag = CStr(field.Tag)
-        ParseFieldMinMax(thisTag)
+        ParseFieldMinMax(CStr(field.Tag))
         ' Here empty text is not replaced with "0" first but read by Val as 0, and a value that
         ' fails is reset to the minimum with no message.
         If Val(field.Text) > thisMax Or Val(field.Text) < thisMin Then
@@ -208,10 +201,10 @@ Module Range
     ''* Name: ParseFieldType
     ''* Purpose: Reads the field type from the first character of the field tag
     ''*********************************************************************************************
-    Private Sub ParseFieldType(ByRef varstr As String)
+    Private Sub ParseFieldType(ByRef fieldTag As String)
         ' An empty tag makes Asc throw. A first letter not listed here leaves thisFieldType
         ' unchanged from the previous field.
-        Select Case CByte(Asc(Left(varstr, 1)))
+        Select Case CByte(Asc(Left(fieldTag, 1)))
             Case 68 ''D 
                 thisFieldType = DOUBLE_FIELD
             Case 70 ''F
@@ -231,22 +224,22 @@ Module Range
     ''' overwrites thisMax. A value after the last "|" is never stored. So "I,0|255|" gives min 0
     ''' and max 255, while "I,0|255" leaves thisMax from whichever field was parsed before.
     ''' </summary>
-    Public Sub ParseFieldMinMax(ByRef varstr As String)
+    Public Sub ParseFieldMinMax(ByRef fieldTag As String)
         Dim thisChar As String
         Dim thisValue As String
         Dim curpos As Short
-        Dim isMin As Boolean
+        Dim minRead As Boolean
 
         thisValue = ""
         curpos = 3
-        isMin = False
+        minRead = False
 
         Do
             '---------------------------------------
             '-loop thru the string until we hit a 
             '-delimiter or the end of the string
             '---------------------------------------
-            thisChar = Mid(varstr, curpos, 1)
+            thisChar = Mid(fieldTag, curpos, 1)
             If thisChar = "|" Then
                 '------------------------------------------
                 '- when we encounter it:
@@ -256,7 +249,7 @@ Module Range
                 '-          set Min = thisValue
                 '     go to next character
                 '------------------------------------------
-                If isMin Then
+                If minRead Then
                     ' An empty segment such as "||" hands CDbl an empty string, which throws.
                     thisMax = CDbl(thisValue)
                 Else
@@ -264,7 +257,7 @@ Module Range
                     thisMinDigits = Len(thisValue)
                 End If
                 thisValue = ""
-                isMin = True
+                minRead = True
             Else
                 thisValue = thisValue & thisChar
             End If
@@ -276,33 +269,33 @@ Module Range
     ''*********************************************************************************************
     ''* Name: GoodKey
     ''*********************************************************************************************
-    Private Function goodKey(ByRef fieldType As Short, ByRef char_Renamed As Byte) As Boolean
+    Private Function goodKey(ByRef fieldType As Short, ByRef charCode As Byte) As Boolean
 
         ' ASCII digits pass for every field type. Other keys depend on the type: '.' for double
         ' and frequency, '#', '*' and ',' for phone, and any printable ASCII (32 to 126) for text.
-        If char_Renamed >= 48 And char_Renamed <= 57 Then
+        If charCode >= 48 And charCode <= 57 Then
             goodKey = True
         Else
             Select Case fieldType
-                Case 0
+                Case INTEGER_FIELD
                     ' A minus sign is accepted only when the last parsed tag allowed a negative
                     ' minimum, so ParseFieldMinMax must have run for this same field first.
-                    If thisMin < 0 And char_Renamed = 45 Then
+                    If thisMin < 0 And charCode = 45 Then
                         goodKey = True
                         Exit Function
                     End If
-                Case 1, 2
-                    If char_Renamed = 46 Then
+                Case DOUBLE_FIELD, FREQ_FIELD
+                    If charCode = 46 Then
                         goodKey = True
                         Exit Function
                     End If
-                Case 3 ''phone
-                    If char_Renamed = 35 Or char_Renamed = 42 Or char_Renamed = 44 Then
+                Case PHONE_FIELD ''phone
+                    If charCode = 35 Or charCode = 42 Or charCode = 44 Then
                         goodKey = True
                         Exit Function
                     End If
-                Case 4 ''text
-                    If (char_Renamed >= 32 And char_Renamed <= 126) Then
+                Case TEXT_FIELD ''text
+                    If (charCode >= 32 And charCode <= 126) Then
                         goodKey = True
                         Exit Function
                     End If
