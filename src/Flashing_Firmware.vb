@@ -51,9 +51,6 @@ Module Flashing_Firmware
     Public Function Process_srec(ByRef fwName As String) As Boolean
 
         Dim numbytes As Integer
-        Dim Checksum As Byte
-        Dim Srecdata As String
-        Dim addr1 As Integer
         Dim addr2 As Integer
         Dim address As Integer
         Dim Checksumtmp As Integer
@@ -61,7 +58,6 @@ Module Flashing_Firmware
         Dim LoopCnt As Integer
         Dim LineCnt As Integer
         Dim ByteCnt As Integer
-        Dim OpenFileDialog1 As New OpenFileDialog
         Dim DataField As String
         Dim DataValue As Integer
         Dim Line As String
@@ -73,7 +69,6 @@ Module Flashing_Firmware
         Next
 
         LastRecord = 0
-        Checksum = 0
         Checksumtmp = 0
         ' fwName must contain a dot. With none, InStrRev returns 0, Left is given -1, and the call
         ' throws.
@@ -177,8 +172,6 @@ Module Flashing_Firmware
     Public Function Process_srec_CY8C6(ByRef fwName As String) As Boolean
 
         Dim numbytes As Integer
-        Dim Checksum As Byte
-        Dim addr1 As Integer
         Dim addr2 As Integer
         Dim address As Integer
         Dim Checksumtmp As Integer
@@ -186,7 +179,6 @@ Module Flashing_Firmware
         Dim LoopCnt As Integer
         Dim LineCnt As Integer
         Dim ByteCnt As Integer
-        Dim OpenFileDialog1 As New OpenFileDialog
         Dim DataField As String
         Dim DataValue As Integer
         Dim Line As String
@@ -198,7 +190,6 @@ Module Flashing_Firmware
         Next
 
         LastRecord = 0
-        Checksum = 0
         Checksumtmp = 0
         OutFilename = Microsoft.VisualBasic.Left(fwName, InStrRev(fwName, ".") - 1)
         finfo = My.Computer.FileSystem.OpenTextFileReader(fwName)
@@ -400,7 +391,6 @@ Module Flashing_Firmware
         Mid(buffer, CrcPos + 1, 1) = Chr(b1)
         Mid(buffer, CrcPos + 2, 1) = Chr(b2)
         Mid(buffer, CrcPos + 3, 1) = Chr(b3)
-        HexStr = Right("00 " & Hex(b3), 2) & Right("00 " & Hex(b2), 2) & Right("00 " & Hex(b1), 2) & Right("00 " & Hex(b0), 2)
         ' The same four bytes go into the image at LastRecord - 7 to LastRecord - 4, which is what
         ' Flash_it sends.
         Srec_image(LastRecord + 0 - 7) = b0
@@ -422,7 +412,6 @@ Module Flashing_Firmware
         funcGetfile(CrcFile)
         CRC32Initialize()
         GetBufferCrc32()
-        Cnt = crc32Result
     End Sub
 
     ''' <summary>
@@ -459,14 +448,14 @@ Module Flashing_Firmware
     ''' </summary>
     Public Sub CalcSrec_imageCrc32()
         Dim I As Long
-        Dim CASt As Long
+        Dim dataByte As Long
         Dim JustByte As Long
 
         crc32Result = &HFFFFFFFF
 
         For I = 0 To LastRecord
-            CASt = Srec_image(I)
-            JustByte = (crc32Result And &HFF) Xor CASt
+            dataByte = Srec_image(I)
+            JustByte = (crc32Result And &HFF) Xor dataByte
             crc32Result = ((crc32Result And &HFFFFFF00) \ &H100) And &HFFFFFF
             crc32Result = crc32Result Xor CLng(crc32Table(JustByte))
         Next I
@@ -495,7 +484,7 @@ Module Flashing_Firmware
     ''' result -9999. Values above &amp;H7FFFFFFF overflow the Integer and throw.
     ''' </summary>
     Public Function hex2decimal(ByRef hex As String) As Double
-        Dim I As Integer, base, c, ValueDec As Integer
+        Dim I As Integer, c, ValueDec As Integer
         ValueDec = 0
         For I = 1 To Len(hex)
             c = InStr("0123456789ABCDEF", Mid(hex, I, 1))
@@ -565,14 +554,14 @@ Module Flashing_Firmware
     ''' </summary>
     Public Sub GetBufferCrc32()
         Dim I As Long
-        Dim CASt As Long
+        Dim dataByte As Long
         Dim JustByte As Long
 
         crc32Result = &HFFFFFFFF
 
         For I = 1 To Len(buffer)
-            CASt = Asc(Mid(buffer, I, 1))
-            JustByte = (crc32Result And &HFF) Xor CASt
+            dataByte = Asc(Mid(buffer, I, 1))
+            JustByte = (crc32Result And &HFF) Xor dataByte
             crc32Result = ((crc32Result And &HFFFFFF00) \ &H100) And &HFFFFFF
             crc32Result = crc32Result Xor CLng(crc32Table(JustByte))
         Next I
@@ -640,12 +629,8 @@ Module Flashing_Firmware
     Public Sub erase_deadbeef_command()
         Dim tempbuffer(14) As Byte
         Dim tempstring As String
-        Dim tempstring2 As String
         address = &H1FC00
         tempstring = Right("00000000" & Hex(address), 8)
-        tempstring2 = Mid(tempstring, 1, 2)
-        tempstring2 = Mid(tempstring, 3, 2)
-        tempstring2 = Mid(tempstring, 5, 2)
         ' Asc(3) is the code of the character "3", matching the first character of outstr.
         tempbuffer(0) = Asc(3) 'erase
         tempbuffer(1) = Asc(Mid(tempstring, 1, 1))
@@ -671,12 +656,8 @@ Module Flashing_Firmware
     Public Sub erase_deadbeef_command_CY8()
         Dim tempbuffer(14) As Byte
         Dim tempstring As String
-        Dim tempstring2 As String
         address = &H10040000
         tempstring = Right("00000000" & Hex(address), 8)
-        tempstring2 = Mid(tempstring, 1, 2)
-        tempstring2 = Mid(tempstring, 3, 2)
-        tempstring2 = Mid(tempstring, 5, 2)
         tempbuffer(0) = Asc(3) 'erase
         tempbuffer(1) = Asc(Mid(tempstring, 1, 1))
         tempbuffer(2) = Asc(Mid(tempstring, 2, 1))
@@ -703,12 +684,8 @@ Module Flashing_Firmware
     Public Sub test_erase_command()
         Dim tempbuffer(14) As Byte
         Dim tempstring As String
-        Dim tempstring2 As String
         address = &H10400
         tempstring = Right("00000000" & Hex(address), 8)
-        tempstring2 = Mid(tempstring, 1, 2)
-        tempstring2 = Mid(tempstring, 3, 2)
-        tempstring2 = Mid(tempstring, 5, 2)
         tempbuffer(0) = Asc(3) 'erase
         tempbuffer(1) = Asc(Mid(tempstring, 1, 1))
         tempbuffer(2) = Asc(Mid(tempstring, 2, 1))
@@ -743,12 +720,9 @@ Module Flashing_Firmware
         Dim tempbuffer(2056) As Byte
         Dim tempstring As String
         Dim tempstring2 As String
-        Dim tempstring3 As String
         Dim outstr As String
-        Dim Done As Boolean
-        Dim differnce As Boolean
+        Dim difference As Boolean
         Dim tempint1 As Integer
-        Dim I As Integer
         Dim LoopCnt As Integer
         'Erase is called at the start of every write of a sector, to reduce the length of time that projections are disabled.
         erase_deadbeef_command()
@@ -776,7 +750,7 @@ Module Flashing_Firmware
         ' With Start_of_App = &H10000 and LastRecord = &H3FFFF this gives 192 sectors, from
         ' &H10000 to &H3FC00.
         For address = Start_of_App To LastRecord Step 1024
-            differnce = False
+            difference = False
             tempstring2 = "" 'This stores the data so that we can calculate the crc32 of the data by itself.
             For LoopCnt = 0 To 1023
                 tempint1 = Srec_image(address + LoopCnt)
@@ -786,18 +760,14 @@ Module Flashing_Firmware
                 ' tempbuffer(7) to tempbuffer(2054) after the seven-character header.
                 tempbuffer((LoopCnt * 2) + 7) = Asc(Mid(tempstring, 1, 1))
                 tempbuffer((LoopCnt * 2) + 8) = Asc(Mid(tempstring, 2, 1))
-                If Srec_image(address + LoopCnt) <> &HFF Then differnce = True
+                If Srec_image(address + LoopCnt) <> &HFF Then difference = True
             Next
-            tempint1 = Len(tempstring2)
 
             sData = ""
-            If differnce = True Then
+            If difference = True Then
                 'Flash and verify
                 outstr = "write"
                 tempstring = Right("00000000" & Hex(address), 8)
-                tempstring3 = Mid(tempstring, 1, 2)
-                tempstring3 = Mid(tempstring, 3, 2)
-                tempstring3 = Mid(tempstring, 5, 2)
                 ' Asc(2) first turns the number into the string "2", so this is the code of the
                 ' character "2", the same first character str2 carries. The CRC therefore covers
                 ' exactly the characters sent before it.
@@ -838,9 +808,6 @@ Module Flashing_Firmware
                 'Erase nothing needs to be done
                 outstr = "erase"
                 tempstring = Right("00000000" & Hex(address), 8)
-                tempstring3 = Mid(tempstring, 1, 2)
-                tempstring3 = Mid(tempstring, 3, 2)
-                tempstring3 = Mid(tempstring, 5, 2)
                 tempbuffer(0) = Asc(3) 'erase
                 tempbuffer(1) = Asc(Mid(tempstring, 1, 1))
                 tempbuffer(2) = Asc(Mid(tempstring, 2, 1))
@@ -902,12 +869,9 @@ Module Flashing_Firmware
         Dim tempbuffer(2056) As Byte
         Dim tempstring As String
         Dim tempstring2 As String
-        Dim tempstring3 As String
         Dim outstr As String
-        Dim Done As Boolean
-        Dim differnce As Boolean
+        Dim difference As Boolean
         Dim tempint1 As Integer
-        Dim I As Integer
         Dim LoopCnt As Integer
         'Erase is called at the start of every write of a sector, to reduce the length of time that projections are disabled.
         erase_deadbeef_command_CY8()
@@ -933,7 +897,7 @@ Module Flashing_Firmware
         print_debug = True
 
         For address = Start_of_App To LastRecord Step 1024
-            differnce = False
+            difference = False
             tempstring2 = "" 'This stores the data so that we can calculate the crc32 of the data by itself.
             For LoopCnt = 0 To 1023
                 tempint1 = Srec_image(address + LoopCnt)
@@ -941,12 +905,11 @@ Module Flashing_Firmware
                 tempstring2 = tempstring2 + tempstring
                 tempbuffer((LoopCnt * 2) + 7) = Asc(Mid(tempstring, 1, 1))
                 tempbuffer((LoopCnt * 2) + 8) = Asc(Mid(tempstring, 2, 1))
-                If Srec_image(address + LoopCnt) <> 0 Then differnce = True
+                If Srec_image(address + LoopCnt) <> 0 Then difference = True
             Next
-            tempint1 = Len(tempstring2)
 
             sData = ""
-            If differnce = True Then
+            If difference = True Then
                 'Flash and verify
                 outstr = "write"
                 tempstring = Right("00000000" & Hex(address), 8)
@@ -955,9 +918,6 @@ Module Flashing_Firmware
                 ' addresses.
                 tempstring = Mid(tempstring, 2)
                 tempstring = "1" & tempstring
-                tempstring3 = Mid(tempstring, 1, 2)
-                tempstring3 = Mid(tempstring, 3, 2)
-                tempstring3 = Mid(tempstring, 5, 2)
                 tempbuffer(0) = Asc(2) 'write
                 tempbuffer(1) = Asc(Mid(tempstring, 1, 1))
                 tempbuffer(2) = Asc(Mid(tempstring, 2, 1))
@@ -991,9 +951,6 @@ Module Flashing_Firmware
                 tempstring = Right("00000000" & Hex(address), 8)
                 tempstring = Mid(tempstring, 2)
                 tempstring = "1" & tempstring
-                tempstring3 = Mid(tempstring, 1, 2)
-                tempstring3 = Mid(tempstring, 3, 2)
-                tempstring3 = Mid(tempstring, 5, 2)
                 tempbuffer(0) = Asc(3) 'erase
                 tempbuffer(1) = Asc(Mid(tempstring, 1, 1))
                 tempbuffer(2) = Asc(Mid(tempstring, 2, 1))
@@ -1050,15 +1007,7 @@ Module Flashing_Firmware
     ''' expected reply "P", or "1" for a final short chunk.
     ''' </summary>
     Public Sub SerialPort1_Write(ByVal sbuffer As String)
-        Dim org_stringlength As Integer
         Dim Buff As String
-        Dim address As Integer
-        Dim temp_str As String
-        Dim wrapper As Integer
-        Dim LoopCnt2 As Integer
-        Dim InCount As Integer
-        Dim Status As String
-        Dim cts As Boolean
 
 
         SerialPort1_Write_Length = Len(sbuffer)
@@ -1071,14 +1020,13 @@ Module Flashing_Firmware
         End If
 
 
-        Dim appaddress As Integer
-        Dim i As Integer
+        Dim chunkStart As Integer
 
-        appaddress = 1
+        chunkStart = 1
 
         Do Until SerialPort1_Write_Length = 0
             If SerialPort1_Write_Length < 16 Then
-                Buff = Mid(sbuffer, appaddress, SerialPort1_Write_Length)
+                Buff = Mid(sbuffer, chunkStart, SerialPort1_Write_Length)
 
                 SendCharFlash(Buff, 2, 1, Echo, "1")
                 If print_debug = True Then
@@ -1087,7 +1035,7 @@ Module Flashing_Firmware
                 SerialPort1_Write_Length = 0
                 Sleep(10)
             Else
-                Buff = Mid(sbuffer, appaddress, 16)
+                Buff = Mid(sbuffer, chunkStart, 16)
                 SendCharFlash(Buff, 2, 1, Echo, "P")
                 If print_debug = True Then
                     Print(3, Buff & vbCrLf)
@@ -1101,7 +1049,7 @@ Module Flashing_Firmware
                     Sleep(1)
                 End If
 
-                appaddress = appaddress + 16
+                chunkStart = chunkStart + 16
                 SerialPort1_Write_Length = SerialPort1_Write_Length - 16
             End If  'SerialPort1_Write_Length < 16 then
         Loop
@@ -1117,8 +1065,6 @@ Module Flashing_Firmware
     ''' </summary>
     Public Sub SerialPort1_Write1(ByVal sbuffer As String)
         Dim Buff As String
-        Dim address As Integer
-        Dim temp_str As String
 
         SerialPort1_Write_Length = Len(sbuffer)
 
@@ -1129,10 +1075,9 @@ Module Flashing_Firmware
             SetSerialPort()
         End If
 
-        Dim appaddress As Integer
-        Dim i As Integer
+        Dim chunkStart As Integer
 
-        appaddress = 1
+        chunkStart = 1
 
         Dim btlen As Integer
         Dim time As Double
@@ -1140,7 +1085,7 @@ Module Flashing_Firmware
         Dim byteBuff() As Byte
         Do Until SerialPort1_Write_Length = 0
             If SerialPort1_Write_Length < 16 Then
-                Buff = Mid(sbuffer, appaddress, SerialPort1_Write_Length)
+                Buff = Mid(sbuffer, chunkStart, SerialPort1_Write_Length)
 
                 Dim buffer((Len(Buff))) As Byte
                 Dim lc As Integer
@@ -1180,7 +1125,7 @@ Module Flashing_Firmware
                 Sleep(10)
 
             Else
-                Buff = Mid(sbuffer, appaddress, 16)
+                Buff = Mid(sbuffer, chunkStart, 16)
 
                 Dim buffer((Len(Buff))) As Byte
                 Dim lc As Integer
@@ -1214,7 +1159,7 @@ Module Flashing_Firmware
                     Exit Sub
                 End If
 
-                appaddress = appaddress + 16
+                chunkStart = chunkStart + 16
                 SerialPort1_Write_Length = SerialPort1_Write_Length - 16
             End If  'SerialPort1_Write_Length < 16 then
         Loop
@@ -1226,16 +1171,13 @@ Module Flashing_Firmware
     ''' SetSerialPort.
     ''' </summary>
     Public Sub SerialPort1_GetChar(ByVal Rsp As String)
-        Dim wrapper As Integer
+        Dim bytesWaiting As Integer
         Dim time As Double
         Dim byteBuff() As Byte
         Dim Timeout As Integer
-        Dim InCount As Short
-        Dim Status As String
         Dim I As Integer
         Timeout = 100
         On Error GoTo NoDataReceived
-        InCount = 1
 
 
         If FrmMain.SerialPort1.IsOpen Then
@@ -1245,19 +1187,19 @@ Module Flashing_Firmware
         End If
         time = 0.0
         Do
-            wrapper = FrmMain.SerialPort1.BytesToRead()
+            bytesWaiting = FrmMain.SerialPort1.BytesToRead()
             Sleep(10)
             time = time + 10
-        Loop Until wrapper >= 1 Or time > Timeout
+        Loop Until bytesWaiting >= 1 Or time > Timeout
 
 
-        wrapper = FrmMain.SerialPort1.BytesToRead
-        ReDim byteBuff(wrapper)
+        bytesWaiting = FrmMain.SerialPort1.BytesToRead
+        ReDim byteBuff(bytesWaiting)
 
-        If wrapper Then
-            FrmMain.SerialPort1.Read(byteBuff, 0, wrapper)
+        If bytesWaiting Then
+            FrmMain.SerialPort1.Read(byteBuff, 0, bytesWaiting)
             Echo = ""
-            For I = 0 To wrapper
+            For I = 0 To bytesWaiting
                 Echo = Echo + Chr(byteBuff(I))
             Next
             Rsp = Echo
@@ -1277,11 +1219,9 @@ NoDataReceived:
     Public Function PingBoot() As Boolean
 
 
-        Dim ck As Short
-        Dim response As String
-        Dim I As Integer
+        Dim ackCount As Short
         Dim start As Single
-        ck = 0
+        ackCount = 0
 
         PingBoot = False
 
@@ -1296,7 +1236,7 @@ NoDataReceived:
             result = SendChar("?", 2, 1, Echo)
             Sleep(15)
             If Echo = "!!" Then
-                ck = ck + 1
+                ackCount = ackCount + 1
                 Sleep(50)
             Else
                 If Echo = "??" Then
@@ -1304,13 +1244,13 @@ NoDataReceived:
                     Exit Function
                 End If
 
-                ck = 0
+                ackCount = 0
             End If ' unlock response.
-        Loop Until ck = 4 Or Microsoft.VisualBasic.Timer() >= start + 4
+        Loop Until ackCount = 4 Or Microsoft.VisualBasic.Timer() >= start + 4
 
 
         ' unlock response.
-        If ck = 4 Then
+        If ackCount = 4 Then
             result = SendChar(" ", 2, 1, Echo)
             Sleep(15)
             PingBoot = True
@@ -1331,12 +1271,11 @@ NoDataReceived:
     End Sub
 
     Public Sub EnterUpgradeFirmware()
-        Dim tempint As Int16
 
         PingBoot() 'discover which radio we have.
         ReadBootFirmware(RadioType)
         If RadioType = 56 Then
-            ProcType = 6
+            ProcType = CY8C6
         Else
             ProcType = 0
         End If
@@ -1349,7 +1288,6 @@ NoDataReceived:
     ''' </summary>
     Public Function UpgradeFirmware_KL27(ByRef fwName As String) As Boolean
 
-        Dim tempint As Int16
         Dim time As Double
         Dim fptr As Int16
         Dim text As String
@@ -1434,7 +1372,6 @@ NoDataReceived:
     ''' </summary>
     Public Function UpgradeFirmware_KL25(ByRef fwName As String) As Boolean
 
-        Dim tempint As Int16
         Dim time As Double
         Dim fptr As Int16
         Dim text As String
@@ -1515,20 +1452,14 @@ NoDataReceived:
     ''' </summary>
     Public Sub UpgradeDsPIC33F()
         Dim StartMem As Integer ' Memory address of current S Record being processed
-        Dim LineLen As Integer ' numberof Bytes on a line
         Dim ByteCnt As Integer ' Byte count
-        Dim DataField As String
-        Dim DataValue As Integer
         Dim LoopCnt As Integer
         Dim LoopCnt2 As Integer
         Dim I As Integer
-        Dim fwName As String
         Dim Srecdata As String
         Dim ExtrSegAddr As Integer
-        Dim Checksumtmp As Integer
-        Dim OutFilename As String
+        Dim addressMode As Integer
         Dim finfo As System.IO.StreamReader
-        Dim LineCnt As Integer
 
         Dim Line As String
         ' Get the Filename of the FW to download
@@ -1542,7 +1473,7 @@ NoDataReceived:
         Next
 
         EndofSRecord = 0
-        Checksumtmp = 0
+        addressMode = 0
         ExtrSegAddr = 0
 
         open_HEXFileDialog.Filter = "Radio Data Files (*.hex)|*.hex"
@@ -1569,15 +1500,15 @@ NoDataReceived:
                         'DO NOTHING
                     ElseIf Mid(Line, 8, 2) = "04" And hex2num(Mid(Line, 10, 4)) = 0 Then
                         ExtrSegAddr = 0
-                        Checksumtmp = 0
+                        addressMode = 0
                     ElseIf (Mid(Line, 8, 2) = "04" And hex2num(Mid(Line, 10, 4)) < &H1F0) Then
                         ExtrSegAddr = hex2num(Mid(Line, 10, 4)) * &H10000
-                        Checksumtmp = 1
+                        addressMode = 1
                     ElseIf (Mid(Line, 8, 2) = "04" And hex2num(Mid(Line, 10, 4)) >= &H1F0) Then
                         ExtrSegAddr = hex2num(Mid(Line, 10, 4))
-                        Checksumtmp = 2
+                        addressMode = 2
                     ElseIf (Mid(Line, 8, 2) = "00") Then
-                        If Checksumtmp = 0 Or Checksumtmp = 1 Then
+                        If addressMode = 0 Or addressMode = 1 Then
                             ' Hex addresses are halved to get the row. Base 0 with offset &H0100
                             ' gives row 128, and a 16-byte record fills rows 128, 130, 132 and
                             ' 134.
@@ -1599,7 +1530,7 @@ NoDataReceived:
                                     ByteCnt = ByteCnt + 2
                                 Next
                             End If
-                        ElseIf Checksumtmp = 2 Then
+                        ElseIf addressMode = 2 Then
 
                         End If
 
@@ -1628,7 +1559,6 @@ NoDataReceived:
     ''' </summary>
     Public Function UpgradeFirmware_CY8C6(ByRef fwName As String) As Boolean
 
-        Dim tempint As Int16
         Dim time As Double
         Dim fptr As Int16
         Dim text As String, text2 As String
@@ -1720,27 +1650,25 @@ NoDataReceived:
         Dim pakverify() As Byte
         Dim checksum As Single
         Dim count As Integer
-        Dim imagecount As Integer
         Dim duration As Double
         Dim ptime As Double
-        Dim len As Integer
+        Dim lastBlockAddress As Integer
         Dim StartLoc As Integer
-        Dim Numbparm As Integer
-        Dim Values2 As Integer
-        Dim Values As Integer
+        Dim pakIndex As Integer
+        Dim replyLength As Integer
         Dim i As Integer
         Dim outstring As String
-        Dim len2 As Integer
+        Dim blockAddress As Integer
         Dim verifycnt As Short
         WriteFlash = True 'default to True
 
         If System.IO.File.Exists(AppPath & "\" & "FWEcho.txt") Then Kill(AppPath & "\" & "FWEcho.txt")
 
-        len = 87040
+        lastBlockAddress = 87040
         NumOfB = 1024
         FrmMain.Cursor = Cursors.WaitCursor
         ' The maximum is 85, one step per block.
-        FrmMain.ProgressBar1.Maximum = (len - 0) / NumOfB
+        FrmMain.ProgressBar1.Maximum = lastBlockAddress / NumOfB
         Call UpdateStatusBarText("", "Programming Firmware")
         FrmMain.ProgressBar1.Step = 1
         Call SetStatusBar()
@@ -1749,24 +1677,24 @@ NoDataReceived:
         verifycnt = 0
         StartLoc = 1024
         ' (87040 - 1024) / 1024 = 84, so 85 blocks start at 1024, 2048, and so on up to 87040.
-        For count = 0 To (len - StartLoc) / NumOfB
-            ' verifycnt is reset once per block, before Write_4, so a retry keeps its count.
+        For count = 0 To (lastBlockAddress - StartLoc) / NumOfB
+            ' verifycnt is reset once per block, before RetryBlock, so a retry keeps its count.
             verifycnt = 0
-Write_4:
+RetryBlock:
             If count < FrmMain.ProgressBar1.Maximum Then FrmMain.ProgressBar1.Value = count
             FrmMain.pnlStatus.Refresh()
             FrmMain.Refresh()
-            len2 = StartLoc + (NumOfB * count)
+            blockAddress = StartLoc + (NumOfB * count)
 
             ' The expected sum starts with the block address and adds all 1536 bytes. Single holds
             ' it exactly: the most it can reach is 87040 + 1536 × 255 = 478720, below 2^24. For
             ' address 1024 with every byte &HFF the sum is 392704 = &H5FE00, so the reply must
             ' read "FE00".
-            checksum = len2
+            checksum = blockAddress
             ReDim pak(0)
             pak(0) = 3
             ReDim Preserve pak(UBound(pak) + 3)
-            outstring = formattedHexint(len2, 6)
+            outstring = formattedHexint(blockAddress, 6)
             pak(1) = hex2num(Mid(outstring, 1, 2))
             pak(2) = hex2num(Mid(outstring, 3, 2))
             pak(3) = hex2num(Mid(outstring, 5, 2))
@@ -1776,35 +1704,35 @@ Write_4:
 
             ReDim pak(1535)
             Echo3 = ""
-            Values2 = 0
-            For i = len2 To len2 + NumOfB - 1 Step 2
-                pak(Values2) = NXDN_Srec_image(i, 0)
-                checksum = checksum + pak(Values2)
+            pakIndex = 0
+            For i = blockAddress To blockAddress + NumOfB - 1 Step 2
+                pak(pakIndex) = NXDN_Srec_image(i, 0)
+                checksum = checksum + pak(pakIndex)
                 Echo3 = Echo3 + ";" + CStr(NXDN_Srec_image(i, 0))
-                pak(Values2 + 1) = NXDN_Srec_image(i, 1)
-                checksum = checksum + pak(Values2 + 1)
+                pak(pakIndex + 1) = NXDN_Srec_image(i, 1)
+                checksum = checksum + pak(pakIndex + 1)
                 Echo3 = Echo3 + ";" + CStr(NXDN_Srec_image(i, 1))
-                pak(Values2 + 2) = NXDN_Srec_image(i, 2)
-                checksum = checksum + pak(Values2 + 2)
+                pak(pakIndex + 2) = NXDN_Srec_image(i, 2)
+                checksum = checksum + pak(pakIndex + 2)
                 Echo3 = Echo3 + ";" + CStr(NXDN_Srec_image(i, 2))
-                Values2 = Values2 + 3
+                pakIndex = pakIndex + 3
             Next
 
             FrmMain.SerialPort1.Write(pak, 0, 1536)
-            Values = 0
+            replyLength = 0
             duration = Microsoft.VisualBasic.Timer()
             ' Waits up to 5 seconds for at least 98 reply bytes; bytes 97 and 98 carry the sum.
-            Do Until Values >= 98 Or (ptime > duration + 5)
-                Values = FrmMain.SerialPort1.BytesToRead()
+            Do Until replyLength >= 98 Or (ptime > duration + 5)
+                replyLength = FrmMain.SerialPort1.BytesToRead()
                 ptime = Microsoft.VisualBasic.Timer()
             Loop
 
-            If Values >= 98 Then
-                Values = FrmMain.SerialPort1.BytesToRead
-                ReDim pakverify(Values)
+            If replyLength >= 98 Then
+                replyLength = FrmMain.SerialPort1.BytesToRead
+                ReDim pakverify(replyLength)
 
-                FrmMain.SerialPort1.Read(pakverify, 0, Values)
-                Call Flashing_Firmware.ReadPage(len2)
+                FrmMain.SerialPort1.Read(pakverify, 0, replyLength)
+                Call Flashing_Firmware.LogSentBlock(blockAddress)
                 Echo = formattedHex(pakverify(97), 2)
                 Echo = Echo & formattedHex(pakverify(98), 2)
 
@@ -1815,25 +1743,25 @@ Write_4:
                 Else
                     verifycnt = verifycnt + 1
                     If verifycnt = 2 Then
-                        MsgBox("The flash failed to verify 2 times for location " & formattedHexint(len2, 2))
+                        MsgBox("The flash failed to verify 2 times for location " & formattedHexint(blockAddress, 2))
                         verifycnt = 0
                         WriteFlash = False
-                        GoTo c00
+                        GoTo Finish
                     End If
                     Thread.Sleep(20)
-                    GoTo Write_4
+                    GoTo RetryBlock
                 End If
 
             Else
                 verifycnt = verifycnt + 1
                 If verifycnt = 2 Then
-                    MsgBox("The flash failed to verify 2 times for location " & formattedHexint(len2, 2))
+                    MsgBox("The flash failed to verify 2 times for location " & formattedHexint(blockAddress, 2))
                     verifycnt = 0
                     WriteFlash = False
-                    GoTo c00
+                    GoTo Finish
                 End If
                 Thread.Sleep(20)
-                GoTo Write_4
+                GoTo RetryBlock
 
             End If
 
@@ -1841,15 +1769,15 @@ Write_4:
 
         ' Block 0 is written only after every other block has verified.
         verifycnt = 0
-Write_5:
+RetryBlockZero:
         StartLoc = 0
 
-        len2 = StartLoc
-        checksum = len2
+        blockAddress = StartLoc
+        checksum = blockAddress
         ReDim pak(0)
         pak(0) = 3
         ReDim Preserve pak(UBound(pak) + 3)
-        outstring = formattedHexint(len2, 6)
+        outstring = formattedHexint(blockAddress, 6)
         pak(1) = hex2num(Mid(outstring, 1, 2))
         pak(2) = hex2num(Mid(outstring, 3, 2))
         pak(3) = hex2num(Mid(outstring, 5, 2))
@@ -1859,34 +1787,34 @@ Write_5:
 
         ReDim pak(1535)
         Echo3 = ""
-        Values2 = 0
-        For i = len2 To len2 + NumOfB - 1 Step 2
-            pak(Values2) = NXDN_Srec_image(i, 0)
-            checksum = checksum + pak(Values2)
+        pakIndex = 0
+        For i = blockAddress To blockAddress + NumOfB - 1 Step 2
+            pak(pakIndex) = NXDN_Srec_image(i, 0)
+            checksum = checksum + pak(pakIndex)
             Echo3 = Echo3 + ";" + CStr(NXDN_Srec_image(i, 0))
-            pak(Values2 + 1) = NXDN_Srec_image(i, 1)
-            checksum = checksum + pak(Values2 + 1)
+            pak(pakIndex + 1) = NXDN_Srec_image(i, 1)
+            checksum = checksum + pak(pakIndex + 1)
             Echo3 = Echo3 + ";" + CStr(NXDN_Srec_image(i, 1))
-            pak(Values2 + 2) = NXDN_Srec_image(i, 2)
-            checksum = checksum + pak(Values2 + 2)
+            pak(pakIndex + 2) = NXDN_Srec_image(i, 2)
+            checksum = checksum + pak(pakIndex + 2)
             Echo3 = Echo3 + ";" + CStr(NXDN_Srec_image(i, 2))
-            Values2 = Values2 + 3
+            pakIndex = pakIndex + 3
         Next
 
         FrmMain.SerialPort1.Write(pak, 0, 1536)
-        Values = 0
+        replyLength = 0
         duration = Microsoft.VisualBasic.Timer()
-        Do Until Values >= 98 Or (ptime > duration + 5)
-            Values = FrmMain.SerialPort1.BytesToRead()
+        Do Until replyLength >= 98 Or (ptime > duration + 5)
+            replyLength = FrmMain.SerialPort1.BytesToRead()
             ptime = Microsoft.VisualBasic.Timer()
         Loop
 
-        If Values >= 98 Then
-            Values = FrmMain.SerialPort1.BytesToRead
-            ReDim pakverify(Values)
+        If replyLength >= 98 Then
+            replyLength = FrmMain.SerialPort1.BytesToRead
+            ReDim pakverify(replyLength)
 
-            FrmMain.SerialPort1.Read(pakverify, 0, Values)
-            Call Flashing_Firmware.ReadPage(len2)
+            FrmMain.SerialPort1.Read(pakverify, 0, replyLength)
+            Call Flashing_Firmware.LogSentBlock(blockAddress)
             Echo = formattedHex(pakverify(97), 2)
             Echo = Echo & formattedHex(pakverify(98), 2)
 
@@ -1896,24 +1824,24 @@ Write_5:
             Else
                 verifycnt = verifycnt + 1
                 If verifycnt = 2 Then
-                    MsgBox("The flash failed to verify 2 times for location " & formattedHexint(len2, 2))
+                    MsgBox("The flash failed to verify 2 times for location " & formattedHexint(blockAddress, 2))
                     verifycnt = 0
                     WriteFlash = False
-                    GoTo c00
+                    GoTo Finish
                 End If
                 Thread.Sleep(20)
-                GoTo Write_5
+                GoTo RetryBlockZero
             End If
         Else
             verifycnt = verifycnt + 1
             If verifycnt = 2 Then
-                MsgBox("The flash failed to verify 2 times for location " & formattedHexint(len2, 2))
+                MsgBox("The flash failed to verify 2 times for location " & formattedHexint(blockAddress, 2))
                 verifycnt = 0
                 WriteFlash = False
-                GoTo c00
+                GoTo Finish
             End If
             Thread.Sleep(20)
-            GoTo Write_5
+            GoTo RetryBlockZero
 
         End If
 
@@ -1921,7 +1849,7 @@ Write_5:
         Call TuningComm.SendCommandToRadio("9", 0, Echo, 6)
 
 
-c00:
+Finish:
         FrmMain.ProgressBar1.Visible = False
         FrmMain.pnlStatus.Visible = False
         FrmMain.Cursor = Cursors.Default
@@ -1931,14 +1859,12 @@ c00:
     ''' Appends the block address and Echo3 (the sent bytes as decimal numbers separated by ";") to
     ''' FWEcho.txt, which WriteFlash deletes at the start of each run.
     ''' </summary>
-    Public Sub ReadPage(ByVal StructPtr As Integer)
-        Dim os As String
-        Dim fw As String
+    Public Sub LogSentBlock(ByVal blockAddress As Integer)
 
         Dim file As System.IO.StreamWriter
         file = My.Computer.FileSystem.OpenTextFileWriter(AppPath & "\" & "FWEcho.txt", True)
 
-        file.WriteLine(StructPtr)
+        file.WriteLine(blockAddress)
         file.WriteLine("Data Sent" + vbCrLf)
         file.WriteLine(Echo3 & vbCrLf)
 
