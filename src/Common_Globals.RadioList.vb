@@ -563,15 +563,15 @@ Partial Module Common_Globals
 	''' </summary>
 	Public Function SearchBy_Radio_Info(fwrev As Single, RadioType As Byte, ModelInfo As Integer) As Boolean
 		Dim I As Integer
-		Dim attempts As Integer
+		Dim matchCount As Integer
 		Dim bestdist, thisdist As Single
 
 		I = 0
-		attempts = 0
+		matchCount = 0
 		Do
-			' attempts stays 0 until the first accepted match and then counts every later match.
+			' matchCount stays 0 until the first accepted match and then counts every later match.
 			' It decides which branch handles each following slot.
-			Select Case attempts
+			Select Case matchCount
 				Case 0
 					If (RadioList(I).RadioType = RadioType) And (RadioList(I).ModelInfo = ModelInfo) Then
 						' A table entry below 32.5 is not accepted as the first match for a radio
@@ -584,7 +584,7 @@ Partial Module Common_Globals
 							' the entry is newer than the radio. For example, a radio reporting
 							' 32.5 against slot 10 (32.51 as Single) gives about 0.01.
 							bestdist = RadioList(I).fwrev - fwrev
-							attempts = 1
+							matchCount = 1
 							SearchResult = I
 						End If
 					End If
@@ -592,7 +592,7 @@ Partial Module Common_Globals
 				' branch only selects anything if duplicate pairs are added.
 				Case Else
 					If (RadioList(I).RadioType = RadioType) And (RadioList(I).ModelInfo = ModelInfo) Then
-						attempts = attempts + 1
+						matchCount = matchCount + 1
 						thisdist = RadioList(I).fwrev - fwrev
 						' While the best entry is at or above the radio's level, a closer entry at
 						' or above replaces it, and any entry below the radio's level takes over
@@ -621,9 +621,9 @@ Partial Module Common_Globals
 			End Select
 			I = I + 1
 		Loop Until I > RadioListSize
-		' attempts converts to Boolean here, and any nonzero count is True. It is 0 only when no
+		' matchCount converts to Boolean here, and any nonzero count is True. It is 0 only when no
 		' slot matched, or when every match was skipped by the 32.5 check.
-		If attempts Then
+		If matchCount Then
 			Return (True)
 		Else
 			' The error box is shown here, so callers only need to act on the False result.
@@ -638,12 +638,12 @@ Partial Module Common_Globals
 	''' an Object holding the Boolean.
 	''' </summary>
 	Public Function SearchBy_File_Info(fwrev As Single, RadioType As Byte, Name As String)
-		Dim I, attempts As Integer
+		Dim I, matchCount As Integer
 		Dim thisdist, bestdist As Single
-		attempts = 0
+		matchCount = 0
 		I = 0
 		Do
-			Select Case attempts
+			Select Case matchCount
 				Case 0
 					' Only the table name is trimmed. Name is compared exactly as passed, so
 					' trailing spaces on it prevent a match. Names repeat across the families
@@ -655,13 +655,13 @@ Partial Module Common_Globals
 							' Positive when the table entry is newer than the file's level. For
 							' example, a file at 56.5 against slot 12 (56.5) gives 0.
 							bestdist = RadioList(I).fwrev - fwrev
-							attempts = 1
+							matchCount = 1
 							SearchResult = I
 						End If
 					End If
 				Case Else
 					If ((RTrim(RadioList(I).Name) = Name) And (RadioList(I).RadioType = RadioType)) Then
-						attempts = attempts + 1
+						matchCount = matchCount + 1
 						thisdist = RadioList(I).fwrev - fwrev
 						If (bestdist >= 0) Then
 							If (thisdist >= 0) Then
@@ -684,9 +684,9 @@ Partial Module Common_Globals
 			End Select
 			I = I + 1
 		Loop Until I > RadioListSize
-		' Nonzero attempts means at least one slot was accepted. On failure SearchResult keeps its
+		' Nonzero matchCount means at least one slot was accepted. On failure SearchResult keeps its
 		' previous value, so callers must check the return value before using it.
-		If attempts Then
+		If matchCount Then
 			Return (True)
 		Else
 			MsgBox("File Information not found in list of supported Radios", MsgBoxStyle.OkOnly Or MsgBoxStyle.Critical, "Radio Not Supported!")

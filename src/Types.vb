@@ -540,11 +540,11 @@ Module Types
     ' the same as in FingerEEPROM
 
     Public Function strToFreq(ByVal inFreq As String) As Long
-        Dim temp_VHF_Freq As Double
+        Dim freqHz As Double
         Dim Narrowchan As Long
         Dim Widechan As Long
-        Dim Div1 As Long
-        Dim Div2 As Long
+        Dim narrowOffsetHz As Long
+        Dim wideOffsetHz As Long
         strToFreq = 0
         ' Val returns 0 for empty or non-numeric text, so those inputs also give 0.
         If Val(inFreq) = 0 Then
@@ -552,26 +552,27 @@ Module Types
         End If
         ' On VHF the wide step is 2.5 kHz. Otherwise it is 6.25 kHz. Narrow is 3.125 kHz on both.
         If VHFmodel Then
-            temp_VHF_Freq = Val(inFreq) * 1000000.0#
+            freqHz = Val(inFreq) * 1000000.0#
 
             ' Narrowchan and Widechan become the nearest channel numbers on each grid.
-            Narrowchan = (temp_VHF_Freq + 1562.5) \ 3125 'add half a step
-            Widechan = (temp_VHF_Freq + 1250) \ 2500 'add half a step
+            Narrowchan = (freqHz + 1562.5) \ 3125 'add half a step
+            Widechan = (freqHz + 1250) \ 2500 'add half a step
 
 
-            ' Div1 and Div2 are the distance in Hz from the nearest grid point. They are Long, so
-            ' floating-point error under half a hertz rounds to 0 and still counts as on-grid.
-            Div1 = Math.Abs(temp_VHF_Freq - (Narrowchan * 3125))
-            Div2 = Math.Abs(temp_VHF_Freq - (Widechan * 2500))
+            ' narrowOffsetHz and wideOffsetHz are the distance in Hz from the nearest grid point. They
+            ' are Long, so floating-point error under half a hertz rounds to 0 and still counts as
+            ' on-grid.
+            narrowOffsetHz = Math.Abs(freqHz - (Narrowchan * 3125))
+            wideOffsetHz = Math.Abs(freqHz - (Widechan * 2500))
             ' Wide is tested first. A frequency on both grids is stored as wide, e.g. 150.0125 MHz
             ' (a multiple of 12.5 kHz).
-            If Div2 = 0 Then  'wide mode
+            If wideOffsetHz = 0 Then  'wide mode
                 ' Example: 150.000 * 400 = 60000, and 60000 - 47616 = 12384. The result must stay
                 ' in 1..32767 so that freqToStr neither drops it nor reads it as narrow, which
                 ' limits VHF wide to about 119.04 to 200.96 MHz.
                 strToFreq = CInt(inFreq * 400) - 47616
             Else
-                If Div1 = 0 Then 'narrow mode
+                If narrowOffsetHz = 0 Then 'narrow mode
                     ' Example: 150.003125 * 320 = 48001, and 48001 - 30000 = 18001, then the flag
                     ' is set. The offset must fit in 15 bits, which limits VHF narrow to 93.75 to
                     ' about 196.15 MHz.
@@ -581,19 +582,19 @@ Module Types
         Else
 
 
-            temp_VHF_Freq = Val(inFreq) * 1000000.0#
+            freqHz = Val(inFreq) * 1000000.0#
 
-            Narrowchan = (temp_VHF_Freq + 1562.5) \ 3125 'add half a step
-            Widechan = (temp_VHF_Freq + 3125) \ 6250 'add half a step
+            Narrowchan = (freqHz + 1562.5) \ 3125 'add half a step
+            Widechan = (freqHz + 3125) \ 6250 'add half a step
 
-            Div1 = Math.Abs(temp_VHF_Freq - (Narrowchan * 3125))
-            Div2 = Math.Abs(temp_VHF_Freq - (Widechan * 6250))
-            If Div2 = 0 Then  'wide mode
+            narrowOffsetHz = Math.Abs(freqHz - (Narrowchan * 3125))
+            wideOffsetHz = Math.Abs(freqHz - (Widechan * 6250))
+            If wideOffsetHz = 0 Then  'wide mode
                 ' Example: 450.000 * 160 = 72000, and 72000 - 47616 = 24384. The result must stay
                 ' in 1..32767, giving about 297.6 to 502.39 MHz.
                 strToFreq = CInt(inFreq * 160) - 47616
             Else
-                If Div1 = 0 Then 'narrow mode
+                If narrowOffsetHz = 0 Then 'narrow mode
                     ' Example: 450.003125 * 320 = 144001, and 144001 - 125000 = 19001, then the
                     ' flag is set. This limits UHF narrow to 390.625 to about 493.02 MHz.
                     strToFreq = (CInt(inFreq * 320) - 125000) Or &H8000
@@ -609,17 +610,17 @@ Module Types
     ''' be wide. Zero or negative input gives "".
     ''' </summary>
     Public Function freqToStrRange(ByVal inFreq As Long) As String
-        Dim temp_conv As Double
+        Dim freqMHz As Double
         If inFreq <= 0 Then
             freqToStrRange = ""
             Exit Function
         End If
         If VHFmodel Then
-            temp_conv = (inFreq + 47616) * 0.0025
+            freqMHz = (inFreq + 47616) * 0.0025
         Else
-            temp_conv = (inFreq + 47616) * 0.00625
+            freqMHz = (inFreq + 47616) * 0.00625
         End If
-        freqToStrRange = FormatNumber(temp_conv, 6)
+        freqToStrRange = FormatNumber(freqMHz, 6)
     End Function
 
 
@@ -627,9 +628,9 @@ Module Types
     ''' Reverses strToFreq. Zero or negative input, including strToFreq's off-grid result, gives "".
     ''' </summary>
     Public Function freqToStr(ByVal inFreq As Long) As String
-        Dim temp_conv As Double
+        Dim freqMHz As Double
         Dim narrow As Boolean
-        Dim temp_long As Double
+        Dim freqCode As Double
 
         narrow = False
         freqToStr = ""
@@ -640,25 +641,25 @@ Module Types
         ' as narrow.
         narrow = IIf((inFreq And &H8000) <> 0, True, False) ' is it narrow?
         If narrow = True Then
-            temp_long = inFreq And &H7FFF
+            freqCode = inFreq And &H7FFF
         Else
-            temp_long = inFreq
+            freqCode = inFreq
         End If
         If VHFmodel Then
             If narrow = True Then 'Narrow
                 ' Example: (18001 + 30000) * 0.003125 = 150.003125.
-                temp_conv = (temp_long + 30000) * 0.003125
+                freqMHz = (freqCode + 30000) * 0.003125
             Else 'Wide
-                temp_conv = (temp_long + 47616) * 0.0025
+                freqMHz = (freqCode + 47616) * 0.0025
             End If
         Else
             If narrow = True Then 'Narrow
-                temp_conv = (temp_long + 125000) * 0.003125
+                freqMHz = (freqCode + 125000) * 0.003125
             Else 'Wide
-                temp_conv = (temp_long + 47616) * 0.00625
+                freqMHz = (freqCode + 47616) * 0.00625
             End If
         End If
-        freqToStr = FormatNumber(temp_conv, 6)
+        freqToStr = FormatNumber(freqMHz, 6)
     End Function
 
 
@@ -699,15 +700,15 @@ Module Types
     ''' ChanStruct's rows (0 to 10 after Initialize).
     ''' </summary>
     Public Function ChkTableFreq(ByVal Index As Integer) As Integer
-        Dim TblFreq As String = ""
+        Dim channelTag As String = ""
         Dim i As Integer
-        Dim Str3 As String = ""
-        Dim Str2 As String = ""
+        Dim channelNumber As String = ""
+        Dim bcdChannelText As String = ""
         ' Each BCD byte is converted and formatted as two digits, e.g. &H12 and &H34 give "1234".
-        Str2 = Format(BcdToBin(RadioData.ChanStruct(Index, 0)), "00") & Format(BcdToBin(RadioData.ChanStruct(Index, 1)), "00")
+        bcdChannelText = Format(BcdToBin(RadioData.ChanStruct(Index, 0)), "00") & Format(BcdToBin(RadioData.ChanStruct(Index, 1)), "00")
         If VHFmodel Then
             For i = 0 To (VHF_Freq_Table.Count - 1)
-                If Val(Str2) = VHF_Freq_Table(i) Then
+                If Val(bcdChannelText) = VHF_Freq_Table(i) Then
                     Exit For
                 End If
             Next
@@ -719,7 +720,7 @@ Module Types
             End If
         Else
             For i = 0 To (UHF_Freq_Table.Count - 1)
-                If Val(Str2) = UHF_Freq_Table(i) Then
+                If Val(bcdChannelText) = UHF_Freq_Table(i) Then
                     Exit For
                 End If
             Next
@@ -730,12 +731,12 @@ Module Types
         End If
         ' TblNumb is set from the FreqTable and BWTable entries at the matched index, or at index
         ' 0 when nothing matched.
-        TblNumb = FrmMain.dot_star_tag(RadioData.FreqTable(Val(i)), RadioData.BWTable(Val(i)), Str3, TblFreq)
-        TblNumb = Str3 & TblFreq
+        TblNumb = FrmMain.dot_star_tag(RadioData.FreqTable(Val(i)), RadioData.BWTable(Val(i)), channelNumber, channelTag)
+        TblNumb = channelNumber & channelTag
 
         If VHFmodel Then
             For i = 0 To (VHF_Freq_Table.Count - 1)
-                If Val(Str2) = VHF_Freq_Table(i) Then
+                If Val(bcdChannelText) = VHF_Freq_Table(i) Then
                     Exit For
                 End If
             Next
@@ -745,7 +746,7 @@ Module Types
             End If
         Else
             For i = 0 To (UHF_Freq_Table.Count - 1)
-                If Val(Str2) = UHF_Freq_Table(i) Then
+                If Val(bcdChannelText) = UHF_Freq_Table(i) Then
                     Exit For
                 End If
             Next
@@ -789,12 +790,12 @@ Module Types
     End Function
 
     Public Function TableFreqStrOLD(ByRef Index As Integer) As String
-        Dim Kindex As Byte
+        Dim tableIndex As Byte
         Dim CurrFreq As String
         ' Byte 1 holds a 1-based BCD table number. &H00 makes the subtraction -1, and CByte then
         ' throws.
-        Kindex = CByte(BcdToBin(RadioData.ChanStruct(Index, 1)) - 1)
-        CurrFreq = FormatFreq(RadioData.FreqTable((Kindex)))
+        tableIndex = CByte(BcdToBin(RadioData.ChanStruct(Index, 1)) - 1)
+        CurrFreq = FormatFreq(RadioData.FreqTable((tableIndex)))
         Return CurrFreq
     End Function
 
