@@ -21,7 +21,7 @@ Partial Module Common_Globals
 		RadioList(0).ProcType = JM32
 		RadioList(0).Compand = RadioCompand
 		RadioList(0).MemMapId = 50
-		RadioList(0).FamilyType = &H20S
+		RadioList(0).FamilyType = &H20
 		' Taken from RadioListSize (27), so this value changes if the list is resized. Other
 		' entries use fixed counts of 2, 7, 22, 113 or 114.
 		RadioList(0).NFreqTable = RadioListSize
@@ -43,7 +43,7 @@ Partial Module Common_Globals
 		RadioList(1).ProcType = JM32
 		RadioList(1).Compand = RadioCompand
 		RadioList(1).MemMapId = 50
-		RadioList(1).FamilyType = &H20S
+		RadioList(1).FamilyType = &H20
 		RadioList(1).NFreqTable = RadioListSize
 		RadioList(1).EepromBytes = 1024
 		RadioList(1).DTMF_Enc = True
@@ -64,7 +64,7 @@ Partial Module Common_Globals
 		RadioList(2).ProcType = JM32
 		RadioList(2).Compand = RadioCompand
 		RadioList(2).MemMapId = 50
-		RadioList(2).FamilyType = &H20S
+		RadioList(2).FamilyType = &H20
 		RadioList(2).NFreqTable = 7
 		RadioList(2).EepromBytes = 1024
 		RadioList(2).DTMF_Enc = True
@@ -84,7 +84,7 @@ Partial Module Common_Globals
 		RadioList(3).ProcType = JM32
 		RadioList(3).Compand = RadioCompand
 		RadioList(3).MemMapId = 50
-		RadioList(3).FamilyType = &H20S
+		RadioList(3).FamilyType = &H20
 		RadioList(3).NFreqTable = 7
 		RadioList(3).EepromBytes = 1024
 		RadioList(3).DTMF_Enc = True
@@ -104,7 +104,7 @@ Partial Module Common_Globals
 		RadioList(4).ProcType = JM32
 		RadioList(4).Compand = RadioCompand
 		RadioList(4).MemMapId = 50
-		RadioList(4).FamilyType = &H20S
+		RadioList(4).FamilyType = &H20
 		RadioList(4).NFreqTable = 2
 		RadioList(4).EepromBytes = 1024
 		RadioList(4).DTMF_Enc = True
@@ -124,7 +124,7 @@ Partial Module Common_Globals
 		RadioList(5).ProcType = JM32
 		RadioList(5).Compand = RadioCompand
 		RadioList(5).MemMapId = 50
-		RadioList(5).FamilyType = &H20S
+		RadioList(5).FamilyType = &H20
 		RadioList(5).NFreqTable = 2
 		RadioList(5).EepromBytes = 1024
 		RadioList(5).DTMF_Enc = True
@@ -144,7 +144,7 @@ Partial Module Common_Globals
 		RadioList(6).ProcType = JM32
 		RadioList(6).Compand = RadioCompand
 		RadioList(6).MemMapId = 50
-		RadioList(6).FamilyType = &H20S
+		RadioList(6).FamilyType = &H20
 		RadioList(6).NFreqTable = 114
 		RadioList(6).EepromBytes = 1024
 		RadioList(6).DTMF_Enc = True
@@ -164,7 +164,7 @@ Partial Module Common_Globals
 		RadioList(8).ProcType = JM32
 		RadioList(8).Compand = RadioCompand
 		RadioList(8).MemMapId = 50
-		RadioList(8).FamilyType = &H20S
+		RadioList(8).FamilyType = &H20
 		RadioList(8).NFreqTable = 2
 		RadioList(8).EepromBytes = 1024
 		RadioList(8).DTMF_Enc = True
@@ -184,7 +184,7 @@ Partial Module Common_Globals
 		RadioList(7).ProcType = JM32
 		RadioList(7).Compand = RadioCompand
 		RadioList(7).MemMapId = 50
-		RadioList(7).FamilyType = &H20S
+		RadioList(7).FamilyType = &H20
 		RadioList(7).NFreqTable = 114
 		RadioList(7).EepromBytes = 1024
 		RadioList(7).DTMF_Enc = True
@@ -204,7 +204,7 @@ Partial Module Common_Globals
 		RadioList(9).ProcType = JM32
 		RadioList(9).Compand = RadioCompand
 		RadioList(9).MemMapId = 50
-		RadioList(9).FamilyType = &H20S
+		RadioList(9).FamilyType = &H20
 		RadioList(9).NFreqTable = 2
 		RadioList(9).EepromBytes = 1024
 		RadioList(9).DTMF_Enc = True
@@ -224,7 +224,7 @@ Partial Module Common_Globals
 		RadioList(10).ProcType = JM32
 		RadioList(10).Compand = RadioCompand
 		RadioList(10).MemMapId = 50
-		RadioList(10).FamilyType = &H20S
+		RadioList(10).FamilyType = &H20
 		RadioList(10).NFreqTable = 22
 		RadioList(10).EepromBytes = 1024
 		RadioList(10).DTMF_Enc = True
@@ -244,7 +244,7 @@ Partial Module Common_Globals
 		RadioList(11).ProcType = JM32
 		RadioList(11).Compand = RadioCompand
 		RadioList(11).MemMapId = 50
-		RadioList(11).FamilyType = &H20S
+		RadioList(11).FamilyType = &H20
 		RadioList(11).NFreqTable = 22
 		RadioList(11).EepromBytes = 1024
 		RadioList(11).DTMF_Enc = True
@@ -264,7 +264,7 @@ Partial Module Common_Globals
 		RadioList(12).ProcType = CY8C6
 		RadioList(12).Compand = RadioCompand
 		RadioList(12).MemMapId = 50
-		RadioList(12).FamilyType = &H20S
+		RadioList(12).FamilyType = &H20
 		RadioList(12).NFreqTable = RadioListSize
 		RadioList(12).EepromBytes = 1024
 		RadioList(12).DTMF_Enc = True
@@ -284,7 +284,7 @@ Partial Module Common_Globals
 		RadioList(13).ProcType = CY8C6
 		RadioList(13).Compand = RadioCompand
 		RadioList(13).MemMapId = 50
-		RadioList(13).FamilyType = &H20S
+		RadioList(13).FamilyType = &H20
 		RadioList(13).NFreqTable = RadioListSize
 		RadioList(13).EepromBytes = 1024
 		RadioList(13).DTMF_Enc = True
@@ -305,7 +305,7 @@ Partial Module Common_Globals
 		RadioList(14).ProcType = CY8C6
 		RadioList(14).Compand = RadioCompand
 		RadioList(14).MemMapId = 50
-		RadioList(14).FamilyType = &H20S
+		RadioList(14).FamilyType = &H20
 		RadioList(14).NFreqTable = 7
 		RadioList(14).EepromBytes = 1024
 		RadioList(14).DTMF_Enc = True
@@ -325,7 +325,7 @@ Partial Module Common_Globals
 		RadioList(15).ProcType = CY8C6
 		RadioList(15).Compand = RadioCompand
 		RadioList(15).MemMapId = 50
-		RadioList(15).FamilyType = &H20S
+		RadioList(15).FamilyType = &H20
 		RadioList(15).NFreqTable = 7
 		RadioList(15).EepromBytes = 1024
 		RadioList(15).DTMF_Enc = True
@@ -345,7 +345,7 @@ Partial Module Common_Globals
 		RadioList(16).ProcType = CY8C6
 		RadioList(16).Compand = RadioCompand
 		RadioList(16).MemMapId = 50
-		RadioList(16).FamilyType = &H20S
+		RadioList(16).FamilyType = &H20
 		RadioList(16).NFreqTable = 2
 		RadioList(16).EepromBytes = 1024
 		RadioList(16).DTMF_Enc = True
@@ -365,7 +365,7 @@ Partial Module Common_Globals
 		RadioList(17).ProcType = CY8C6
 		RadioList(17).Compand = RadioCompand
 		RadioList(17).MemMapId = 50
-		RadioList(17).FamilyType = &H20S
+		RadioList(17).FamilyType = &H20
 		RadioList(17).NFreqTable = 2
 		RadioList(17).EepromBytes = 1024
 		RadioList(17).DTMF_Enc = True
@@ -385,7 +385,7 @@ Partial Module Common_Globals
 		RadioList(18).ProcType = CY8C6
 		RadioList(18).Compand = RadioCompand
 		RadioList(18).MemMapId = 50
-		RadioList(18).FamilyType = &H20S
+		RadioList(18).FamilyType = &H20
 		RadioList(18).NFreqTable = 113
 		RadioList(18).EepromBytes = 1024
 		RadioList(18).DTMF_Enc = True
@@ -405,7 +405,7 @@ Partial Module Common_Globals
 		RadioList(20).ProcType = CY8C6
 		RadioList(20).Compand = RadioCompand
 		RadioList(20).MemMapId = 50
-		RadioList(20).FamilyType = &H20S
+		RadioList(20).FamilyType = &H20
 		RadioList(20).NFreqTable = 2
 		RadioList(20).EepromBytes = 1024
 		RadioList(20).DTMF_Enc = True
@@ -425,7 +425,7 @@ Partial Module Common_Globals
 		RadioList(19).ProcType = CY8C6
 		RadioList(19).Compand = RadioCompand
 		RadioList(19).MemMapId = 50
-		RadioList(19).FamilyType = &H20S
+		RadioList(19).FamilyType = &H20
 		RadioList(19).NFreqTable = 113
 		RadioList(19).EepromBytes = 1024
 		RadioList(19).DTMF_Enc = True
@@ -445,7 +445,7 @@ Partial Module Common_Globals
 		RadioList(21).ProcType = CY8C6
 		RadioList(21).Compand = RadioCompand
 		RadioList(21).MemMapId = 50
-		RadioList(21).FamilyType = &H20S
+		RadioList(21).FamilyType = &H20
 		RadioList(21).NFreqTable = 2
 		RadioList(21).EepromBytes = 1024
 		RadioList(21).DTMF_Enc = True
@@ -465,7 +465,7 @@ Partial Module Common_Globals
 		RadioList(22).ProcType = CY8C6
 		RadioList(22).Compand = RadioCompand
 		RadioList(22).MemMapId = 50
-		RadioList(22).FamilyType = &H20S
+		RadioList(22).FamilyType = &H20
 		RadioList(22).NFreqTable = 22
 		RadioList(22).EepromBytes = 1024
 		RadioList(22).DTMF_Enc = True
@@ -485,7 +485,7 @@ Partial Module Common_Globals
 		RadioList(23).ProcType = CY8C6
 		RadioList(23).Compand = RadioCompand
 		RadioList(23).MemMapId = 50
-		RadioList(23).FamilyType = &H20S
+		RadioList(23).FamilyType = &H20
 		RadioList(23).NFreqTable = 22
 		RadioList(23).EepromBytes = 1024
 		RadioList(23).DTMF_Enc = True
@@ -505,7 +505,7 @@ Partial Module Common_Globals
 		RadioList(24).ProcType = CY8C6
 		RadioList(24).Compand = RadioCompand
 		RadioList(24).MemMapId = 50
-		RadioList(24).FamilyType = &H20S
+		RadioList(24).FamilyType = &H20
 		RadioList(24).NFreqTable = RadioListSize
 		RadioList(24).EepromBytes = 1024
 		RadioList(24).DTMF_Enc = True
@@ -525,7 +525,7 @@ Partial Module Common_Globals
 		RadioList(26).ProcType = CY8C6
 		RadioList(26).Compand = RadioCompand
 		RadioList(26).MemMapId = 50
-		RadioList(26).FamilyType = &H20S
+		RadioList(26).FamilyType = &H20
 		RadioList(26).NFreqTable = 7
 		RadioList(26).EepromBytes = 1024
 		RadioList(26).DTMF_Enc = True
@@ -545,7 +545,7 @@ Partial Module Common_Globals
 		RadioList(25).ProcType = CY8C6
 		RadioList(25).Compand = RadioCompand
 		RadioList(25).MemMapId = 50
-		RadioList(25).FamilyType = &H20S
+		RadioList(25).FamilyType = &H20
 		RadioList(25).NFreqTable = 113
 		RadioList(25).EepromBytes = 1024
 		RadioList(25).DTMF_Enc = True

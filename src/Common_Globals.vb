@@ -117,11 +117,7 @@ Public SourceRadio2 As Types.Radio2DataStructure
 	''' codes with type &amp;H38, so RadioType is what separates the two families in both searches.
 	''' </summary>
 	Public Const QUARINOR151_B_RTYPE As Integer = &H20
-	''' <summary>
-	''' The S suffix makes this a Short literal, which widens to the Integer 128. Matching compares
-	''' Integer values, so the suffix has no effect on it.
-	''' </summary>
-	Public Const QUARINOR151_B_MODEL As Integer = &H80S
+	Public Const QUARINOR151_B_MODEL As Integer = &H80
 
 	Public Const QUARINOR152_B_STR As String = "QUARINOR-152           VHF Quick Assist"
 	Public Const QUARINOR152_B_FWREV As Double = 32.5
@@ -130,7 +126,7 @@ Public SourceRadio2 As Types.Radio2DataStructure
 	Public Const QUARINOR152_B As Integer = 1
 	Public Const QUARINOR152_B_I As Integer = 1
 	Public Const QUARINOR152_B_RTYPE As Integer = &H20
-	Public Const QUARINOR152_B_MODEL As Integer = &H84S
+	Public Const QUARINOR152_B_MODEL As Integer = &H84
 
 	Public Const QUARINOR151M_B_STR As String = "QUARINOR-151M     MURS VHF Quick Assist"
 	Public Const QUARINOR151M_B_FWREV As Double = 32.5
@@ -143,7 +139,7 @@ Public SourceRadio2 As Types.Radio2DataStructure
 	Public Const QUARINOR151M_B As Integer = 2
 	Public Const QUARINOR151M_B_I As Integer = 2
 	Public Const QUARINOR151M_B_RTYPE As Integer = &H20
-	Public Const QUARINOR151M_B_MODEL As Integer = &HE0S
+	Public Const QUARINOR151M_B_MODEL As Integer = &HE0
 
 	Public Const QUARINOR152M_B_STR As String = "QUARINOR-152M     MURS VHF Quick Assist"
 	Public Const QUARINOR152M_B_FWREV As Double = 32.5
@@ -152,7 +148,7 @@ Public SourceRadio2 As Types.Radio2DataStructure
 	Public Const QUARINOR152M_B As Integer = 3
 	Public Const QUARINOR152M_B_I As Integer = 3
 	Public Const QUARINOR152M_B_RTYPE As Integer = &H20
-	Public Const QUARINOR152M_B_MODEL As Integer = &HE4S
+	Public Const QUARINOR152M_B_MODEL As Integer = &HE4
 
 	Public Const QUARINOR151_CA_B_STR As String = "QUARINOR-151-CANADA     VHF Quick Assist"
 	Public Const QUARINOR151_CA_B_FWREV As Double = 32.5
@@ -161,7 +157,7 @@ Public SourceRadio2 As Types.Radio2DataStructure
 	Public Const QUARINOR151_CA_B As Integer = 4
 	Public Const QUARINOR151_CA_B_I As Integer = 4
 	Public Const QUARINOR151_CA_B_RTYPE As Integer = &H20
-	Public Const QUARINOR151_CA_B_MODEL As Integer = &HC0S
+	Public Const QUARINOR151_CA_B_MODEL As Integer = &HC0
 
 	Public Const QUARINOR152_CA_B_STR As String = "QUARINOR-152-CANADA     VHF Quick Assist"
 	Public Const QUARINOR152_CA_B_FWREV As Double = 32.5
@@ -170,7 +166,7 @@ Public SourceRadio2 As Types.Radio2DataStructure
 	Public Const QUARINOR152_CA_B As Integer = 5
 	Public Const QUARINOR152_CA_B_I As Integer = 5
 	Public Const QUARINOR152_CA_B_RTYPE As Integer = &H20
-	Public Const QUARINOR152_CA_B_MODEL As Integer = &HC4S
+	Public Const QUARINOR152_CA_B_MODEL As Integer = &HC4
 
 
 	Public Const QUARINOR451_B_STR As String = "QUARINOR-451           UHF Quick Assist"
@@ -180,7 +176,7 @@ Public SourceRadio2 As Types.Radio2DataStructure
 	Public Const QUARINOR451_B As Integer = 6
 	Public Const QUARINOR451_B_I As Integer = 6
 	Public Const QUARINOR451_B_RTYPE As Integer = &H20
-	Public Const QUARINOR451_B_MODEL As Integer = &H81S
+	Public Const QUARINOR451_B_MODEL As Integer = &H81
 
 	Public Const QUARINOR452_B_STR As String = "QUARINOR-452           UHF Quick Assist"
 	Public Const QUARINOR452_B_FWREV As Double = 32.5
@@ -189,7 +185,7 @@ Public SourceRadio2 As Types.Radio2DataStructure
 	Public Const QUARINOR452_B As Integer = 7
 	Public Const QUARINOR452_B_I As Integer = 7
 	Public Const QUARINOR452_B_RTYPE As Integer = &H20
-	Public Const QUARINOR452_B_MODEL As Integer = &H85S
+	Public Const QUARINOR452_B_MODEL As Integer = &H85
 
 	Public Const QUARINOR451_CA_B_STR As String = "QUARINOR-451-CANADA      UHF Quick Assist"
 	Public Const QUARINOR451_CA_B_FWREV As Double = 32.5
@@ -198,7 +194,7 @@ Public SourceRadio2 As Types.Radio2DataStructure
 	Public Const QUARINOR451_CA_B As Integer = 8
 	Public Const QUARINOR451_CA_B_I As Integer = 8
 	Public Const QUARINOR451_CA_B_RTYPE As Integer = &H20
-	Public Const QUARINOR451_CA_B_MODEL As Integer = &HC1S
+	Public Const QUARINOR451_CA_B_MODEL As Integer = &HC1
 
 
 	Public Const QUARINOR452_CA_B_STR As String = "QUARINOR-452-CANADA      UHF Quick Assist"
@@ -208,7 +204,7 @@ Public SourceRadio2 As Types.Radio2DataStructure
 	Public Const QUARINOR452_CA_B As Integer = 9
 	Public Const QUARINOR452_CA_B_I As Integer = 9
 	Public Const QUARINOR452_CA_B_RTYPE As Integer = &H20
-	Public Const QUARINOR452_CA_B_MODEL As Integer = &HC5S
+	Public Const QUARINOR452_CA_B_MODEL As Integer = &HC5
 
 	Public Const QUARINOR451_CA_GMRS_B_STR As String = "QUARINOR-451-CANADA-GMRS    UHF Quick Assist"
 	''' <summary>
@@ -222,7 +218,7 @@ Public SourceRadio2 As Types.Radio2DataStructure
 	Public Const QUARINOR451_CA_GMRS_B As Integer = 10
 	Public Const QUARINOR451_CA_GMRS_B_I As Integer = 10
 	Public Const QUARINOR451_CA_GMRS_B_RTYPE As Integer = &H20
-	Public Const QUARINOR451_CA_GMRS_B_MODEL As Integer = &HA1S
+	Public Const QUARINOR451_CA_GMRS_B_MODEL As Integer = &HA1
 
 	Public Const QUARINOR451_ETSI_STR As String = "QUARINOR-451-ETSI    UHF Quick Assist"
 	Public Const QUARINOR451_ETSI_FWREV As Double = 32.51
@@ -231,7 +227,7 @@ Public SourceRadio2 As Types.Radio2DataStructure
 	Public Const QUARINOR451_ETSI As Integer = 11
 	Public Const QUARINOR451_ETSI_I As Integer = 11
 	Public Const QUARINOR451_ETSI_RTYPE As Integer = &H20
-	Public Const QUARINOR451_ETSI_MODEL As Integer = &H91S
+	Public Const QUARINOR451_ETSI_MODEL As Integer = &H91
 
 	''' <summary>
 	''' Second family, slots 12 to 26, at firmware 56.5. Within each family every (RadioType,
@@ -245,7 +241,7 @@ Public SourceRadio2 As Types.Radio2DataStructure
 	Public Const QUARINOR151_C As Integer = 12
 	Public Const QUARINOR151_C_I As Integer = 12
 	Public Const QUARINOR151_C_RTYPE As Integer = &H38
-	Public Const QUARINOR151_C_MODEL As Integer = &H80S
+	Public Const QUARINOR151_C_MODEL As Integer = &H80
 
 	Public Const QUARINOR152_C_STR As String = "QUARINOR-152           VHF Quick Assist"
 	Public Const QUARINOR152_C_FWREV As Double = 56.5
@@ -254,7 +250,7 @@ Public SourceRadio2 As Types.Radio2DataStructure
 	Public Const QUARINOR152_C As Integer = 13
 	Public Const QUARINOR152_C_I As Integer = 13
 	Public Const QUARINOR152_C_RTYPE As Integer = &H38
-	Public Const QUARINOR152_C_MODEL As Integer = &H84S
+	Public Const QUARINOR152_C_MODEL As Integer = &H84
 
 	Public Const QUARINOR151M_C_STR As String = "QUARINOR-151M     MURS VHF Quick Assist"
 	Public Const QUARINOR151M_C_FWREV As Double = 56.5
@@ -263,7 +259,7 @@ Public SourceRadio2 As Types.Radio2DataStructure
 	Public Const QUARINOR151M_C As Integer = 14
 	Public Const QUARINOR151M_C_I As Integer = 14
 	Public Const QUARINOR151M_C_RTYPE As Integer = &H38
-	Public Const QUARINOR151M_C_MODEL As Integer = &HE0S
+	Public Const QUARINOR151M_C_MODEL As Integer = &HE0
 
 	Public Const QUARINOR152M_C_STR As String = "QUARINOR-152M     MURS VHF Quick Assist"
 	Public Const QUARINOR152M_C_FWREV As Double = 56.5
@@ -272,7 +268,7 @@ Public SourceRadio2 As Types.Radio2DataStructure
 	Public Const QUARINOR152M_C As Integer = 15
 	Public Const QUARINOR152M_C_I As Integer = 15
 	Public Const QUARINOR152M_C_RTYPE As Integer = &H38
-	Public Const QUARINOR152M_C_MODEL As Integer = &HE4S
+	Public Const QUARINOR152M_C_MODEL As Integer = &HE4
 
 	Public Const QUARINOR151_CA_C_STR As String = "QUARINOR-151-CANADA     VHF Quick Assist"
 	Public Const QUARINOR151_CA_C_FWREV As Double = 56.5
@@ -281,7 +277,7 @@ Public SourceRadio2 As Types.Radio2DataStructure
 	Public Const QUARINOR151_CA_C As Integer = 16
 	Public Const QUARINOR151_CA_C_I As Integer = 16
 	Public Const QUARINOR151_CA_C_RTYPE As Integer = &H38
-	Public Const QUARINOR151_CA_C_MODEL As Integer = &HC0S
+	Public Const QUARINOR151_CA_C_MODEL As Integer = &HC0
 
 	Public Const QUARINOR152_CA_C_STR As String = "QUARINOR-152-CANADA     VHF Quick Assist"
 	Public Const QUARINOR152_CA_C_FWREV As Double = 56.5
@@ -290,7 +286,7 @@ Public SourceRadio2 As Types.Radio2DataStructure
 	Public Const QUARINOR152_CA_C As Integer = 17
 	Public Const QUARINOR152_CA_C_I As Integer = 17
 	Public Const QUARINOR152_CA_C_RTYPE As Integer = &H38
-	Public Const QUARINOR152_CA_C_MODEL As Integer = &HC4S
+	Public Const QUARINOR152_CA_C_MODEL As Integer = &HC4
 
 
 	Public Const QUARINOR451_C_STR As String = "QUARINOR-451           UHF Quick Assist"
@@ -300,7 +296,7 @@ Public SourceRadio2 As Types.Radio2DataStructure
 	Public Const QUARINOR451_C As Integer = 18
 	Public Const QUARINOR451_C_I As Integer = 18
 	Public Const QUARINOR451_C_RTYPE As Integer = &H38
-	Public Const QUARINOR451_C_MODEL As Integer = &H81S
+	Public Const QUARINOR451_C_MODEL As Integer = &H81
 
 	Public Const QUARINOR452_C_STR As String = "QUARINOR-452           UHF Quick Assist"
 	Public Const QUARINOR452_C_FWREV As Double = 56.5
@@ -309,7 +305,7 @@ Public SourceRadio2 As Types.Radio2DataStructure
 	Public Const QUARINOR452_C As Integer = 19
 	Public Const QUARINOR452_C_I As Integer = 19
 	Public Const QUARINOR452_C_RTYPE As Integer = &H38
-	Public Const QUARINOR452_C_MODEL As Integer = &H85S
+	Public Const QUARINOR452_C_MODEL As Integer = &H85
 
 	Public Const QUARINOR451_CA_C_STR As String = "QUARINOR-451-CANADA      UHF Quick Assist"
 	Public Const QUARINOR451_CA_C_FWREV As Double = 56.5
@@ -318,7 +314,7 @@ Public SourceRadio2 As Types.Radio2DataStructure
 	Public Const QUARINOR451_CA_C As Integer = 20
 	Public Const QUARINOR451_CA_C_I As Integer = 20
 	Public Const QUARINOR451_CA_C_RTYPE As Integer = &H38
-	Public Const QUARINOR451_CA_C_MODEL As Integer = &HC1S
+	Public Const QUARINOR451_CA_C_MODEL As Integer = &HC1
 
 
 	Public Const QUARINOR452_CA_C_STR As String = "QUARINOR-452-CANADA      UHF Quick Assist"
@@ -328,7 +324,7 @@ Public SourceRadio2 As Types.Radio2DataStructure
 	Public Const QUARINOR452_CA_C As Integer = 21
 	Public Const QUARINOR452_CA_C_I As Integer = 21
 	Public Const QUARINOR452_CA_C_RTYPE As Integer = &H38
-	Public Const QUARINOR452_CA_C_MODEL As Integer = &HC5S
+	Public Const QUARINOR452_CA_C_MODEL As Integer = &HC5
 
 	Public Const QUARINOR451_CA_GMRS_C_STR As String = "QUARINOR-451-CANADA-GMRS    UHF Quick Assist"
 	Public Const QUARINOR451_CA_GMRS_C_FWREV As Double = 56.5
@@ -337,7 +333,7 @@ Public SourceRadio2 As Types.Radio2DataStructure
 	Public Const QUARINOR451_CA_GMRS_C As Integer = 22
 	Public Const QUARINOR451_CA_GMRS_C_I As Integer = 22
 	Public Const QUARINOR451_CA_GMRS_C_RTYPE As Integer = &H38
-	Public Const QUARINOR451_CA_GMRS_C_MODEL As Integer = &HA1S
+	Public Const QUARINOR451_CA_GMRS_C_MODEL As Integer = &HA1
 
 	Public Const QUARINOR451_ETSI_C_STR As String = "QUARINOR-451-ETSI    UHF Quick Assist"
 	Public Const QUARINOR451_ETSI_C_FWREV As Double = 56.5
@@ -346,7 +342,7 @@ Public SourceRadio2 As Types.Radio2DataStructure
 	Public Const QUARINOR451_ETSI_C As Integer = 23
 	Public Const QUARINOR451_ETSI_C_I As Integer = 23
 	Public Const QUARINOR451_ETSI_C_RTYPE As Integer = &H38
-	Public Const QUARINOR451_ETSI_C_MODEL As Integer = &H91S
+	Public Const QUARINOR451_ETSI_C_MODEL As Integer = &H91
 
 	''' <summary>
 	''' The three mini models use model codes &amp;H88, &amp;HE8 and &amp;H89, which the first
@@ -359,7 +355,7 @@ Public SourceRadio2 As Types.Radio2DataStructure
 	Public Const QUARINOR121_Mini As Integer = 24
 	Public Const QUARINOR121_Mini_I As Integer = 24
 	Public Const QUARINOR121_Mini_RTYPE As Integer = &H38
-	Public Const QUARINOR121_Mini_MODEL As Integer = &H88S
+	Public Const QUARINOR121_Mini_MODEL As Integer = &H88
 
 	Public Const QUARINOR121M_Mini_STR As String = "QUARINOR-121M-MINI-3           VHF Quick Assist"
 	Public Const QUARINOR121M_Mini_FWREV As Double = 56.5
@@ -372,7 +368,7 @@ Public SourceRadio2 As Types.Radio2DataStructure
 	Public Const QUARINOR121M_Mini As Integer = 26
 	Public Const QUARINOR121M_Mini_I As Integer = 26
 	Public Const QUARINOR121M_Mini_RTYPE As Integer = &H38
-	Public Const QUARINOR121M_Mini_MODEL As Integer = &HE8S
+	Public Const QUARINOR121M_Mini_MODEL As Integer = &HE8
 
 	Public Const QUARINOR421_Mini_STR As String = "QUARINOR-421-MINI-3           UHF Quick Assist"
 	Public Const QUARINOR421_Mini_FWREV As Double = 56.5
@@ -381,7 +377,7 @@ Public SourceRadio2 As Types.Radio2DataStructure
 	Public Const QUARINOR421_Mini As Integer = 25
 	Public Const QUARINOR421_Mini_I As Integer = 25
 	Public Const QUARINOR421_Mini_RTYPE As Integer = &H38
-	Public Const QUARINOR421_Mini_MODEL As Integer = &H89S
+	Public Const QUARINOR421_Mini_MODEL As Integer = &H89
 
 
 	''' <summary>

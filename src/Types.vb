@@ -639,7 +639,7 @@ Module Types
         End If
         ' Bit 15 picks the narrow formula. A wide value at or above &H8000 would therefore decode
         ' as narrow.
-        narrow = IIf((inFreq And &H8000) <> 0, True, False) ' is it narrow?
+        narrow = (inFreq And &H8000) <> 0 ' is it narrow?
         If narrow = True Then
             freqCode = inFreq And &H7FFF
         Else
@@ -686,12 +686,12 @@ Module Types
 
     ' convert binary coded decimal to binary!
     Public Function BcdToBin(ByVal x As Byte) As Byte
-        BcdToBin = CByte(CInt(x \ 16) * 10 + (x Mod 16))
+        BcdToBin = CByte((x \ 16) * 10 + (x Mod 16))
     End Function
 
     ' convert binary to binary coded decimal 
     Public Function BinToBcd(ByVal x As Byte) As Byte
-        BinToBcd = CByte(CInt(x \ 10) * 16 + (x Mod 10))
+        BinToBcd = CByte((x \ 10) * 16 + (x Mod 10))
     End Function
 
     ''' <summary>
@@ -731,7 +731,7 @@ Module Types
         End If
         ' TblNumb is set from the FreqTable and BWTable entries at the matched index, or at index
         ' 0 when nothing matched.
-        TblNumb = FrmMain.dot_star_tag(RadioData.FreqTable(Val(i)), RadioData.BWTable(Val(i)), channelNumber, channelTag)
+        TblNumb = FrmMain.dot_star_tag(RadioData.FreqTable(i), RadioData.BWTable(i), channelNumber, channelTag)
         TblNumb = channelNumber & channelTag
 
         If VHFmodel Then
@@ -763,11 +763,10 @@ Module Types
     ''' box when the value is absent from the active table.
     ''' </summary>
     Public Function TableFreqStr(ByVal Index As Integer) As Integer
-        Dim TblFreq As String = ""
         Dim i As Integer
         If VHFmodel Then
             For i = 0 To (VHF_Freq_Table.Count - 1)
-                If Val(Index) = VHF_Freq_Table(i) Then
+                If Index = VHF_Freq_Table(i) Then
                     Exit For
                 End If
             Next
@@ -777,7 +776,7 @@ Module Types
             End If
         Else
             For i = 0 To (UHF_Freq_Table.Count - 1)
-                If Val(Index) = UHF_Freq_Table(i) Then
+                If Index = UHF_Freq_Table(i) Then
                     Exit For
                 End If
             Next
@@ -791,12 +790,10 @@ Module Types
 
     Public Function TableFreqStrOLD(ByRef Index As Integer) As String
         Dim tableIndex As Byte
-        Dim CurrFreq As String
         ' Byte 1 holds a 1-based BCD table number. &H00 makes the subtraction -1, and CByte then
         ' throws.
         tableIndex = CByte(BcdToBin(RadioData.ChanStruct(Index, 1)) - 1)
-        CurrFreq = FormatFreq(RadioData.FreqTable((tableIndex)))
-        Return CurrFreq
+        Return FormatFreq(RadioData.FreqTable(tableIndex))
     End Function
 
     ''' <summary>
