@@ -1,15 +1,10 @@
 Imports FENMERIA.Globals
 Imports FENMERIA.Types
-Imports FENMERIA.Utility
 Imports FENMERIA.DiskLayer
-Imports FENMERIA.Main
-Imports FENMERIA.Align
 Imports System.math
 
 Partial Public Class FrmMain
     Inherits System.Windows.Forms.Form
-
-    'Required by the Windows Form Designer
 
 #Region "Main Form"
     ''' <summary>
@@ -113,7 +108,7 @@ Partial Public Class FrmMain
                     ' The position in the list minus one is the code. Digits map to 0 to 9, "*" to
                     ' 10, "#" to 11 and A to D to 12 to 15. So "12#" stores 1,2,11, starting at
                     ' slot 11.
-                    RadioData.DTMFCodeTable.DTMFData(Indx, k + 10) = InStr("0123456789*#ABCD", Mid$(rtbDTMF_1cl_2.Text, k, 1)) - 1   'For all other id numbers
+                    RadioData.DTMFCodeTable.DTMFData(Indx, k + 10) = InStr(DTMFstr, Mid$(rtbDTMF_1cl_2.Text, k, 1)) - 1   'For all other id numbers
                 Next
             End If
         Else 'DTMF buttons have not been pressed, blank all DTMF ANI code data for this channel
@@ -204,7 +199,7 @@ Partial Public Class FrmMain
 
         'Can't escalate to later transmission than max number of close messages out
         If (RadioData.MessageRepeatData.EscMsgOn(Indx) > 1) _
-                AndAlso ((CInt(RadioData.MessageRepeatData.RepeatMsg(Indx, 0)) + 1) _
+                AndAlso ((RadioData.MessageRepeatData.RepeatMsg(Indx, 0) + 1) _
                 < RadioData.MessageRepeatData.EscMsgOn(Indx)) Then
             MsgBox("The Esclate message cannot be greater than the Number of message transmissions.", , "Form System Error")
             Return False
@@ -213,7 +208,7 @@ Partial Public Class FrmMain
         'end Messages and Repeaters
         ' #### Escalate tone
         If EscalatePlus Then
-            RadioData.UserPrefs.EnEscalateChan = IIf(chkEscalateEn.Checked = True, True, False)
+            RadioData.UserPrefs.EnEscalateChan = chkEscalateEn.Checked
 
             ' The blank check applies only when escalation is enabled.
             If (chkEscalateEn.Checked AndAlso (cmbTxFrqTable1_3.Text = "")) Then
@@ -293,7 +288,7 @@ Partial Public Class FrmMain
                     RadioData.DTMFCodeTable.DTMFLen(Indx, 0) = rtbDTMF_ESC.TextLength
                     'Translate the DTMF ANI code from ASCII number to encoded id to be sent to EEProm
                     For k = 1 To rtbDTMF_ESC.TextLength
-                        RadioData.DTMFCodeTable.DTMFData(Indx, k) = InStr("0123456789*#ABCD", Mid(rtbDTMF_ESC.Text, k, 1)) - 1     'For all other id numbers
+                        RadioData.DTMFCodeTable.DTMFData(Indx, k) = InStr(DTMFstr, Mid(rtbDTMF_ESC.Text, k, 1)) - 1     'For all other id numbers
                     Next
                 End If
             Else 'DTMF buttons have not been pressed, blank all DTMF ANI code data for this channel
@@ -385,12 +380,12 @@ Warn:   'Catch invalid input data. See last line of Function.
     End Sub
 
     Private Sub tsmradioFirmware_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles tsmUpgradeFirmware.Click
-        Dim I As Integer
-        Dim j As Byte
-        Dim k As Single
+        Dim MapId As Integer
+        Dim RType As Byte
+        Dim Rev As Single
 
         ' If no radio answers, the cursor is reset and nothing is loaded or enabled.
-        If ListenForModel(j, ModelName, k, I) = False Then
+        If ListenForModel(RType, ModelName, Rev, MapId) = False Then
             Beep()
             MsgBox("Radio is not detected!", vbCritical, "No Radio!")
             Cursor = Cursors.Default
@@ -477,7 +472,7 @@ Warn:   'Catch invalid input data. See last line of Function.
 
         'init 
         cmdSelect_Click(cmdFreq, New System.EventArgs)
-        NowTuning = 1   '1=Rx, 2=Tx
+        NowTuning = 1   '1 = frequency adjust, 2 = digital frequency adjust
     End Sub
 
     'Define tips for the main screen's fields, after the model is known

@@ -20,11 +20,6 @@ Partial Public Class FrmMain
         ' The manual is expected next to the executable. If it is missing, the user sees the full
         ' path that was searched.
         If (System.IO.File.Exists(Filename) = True) Then
-            Dim ProcessHelpInfo As New ProcessStartInfo()
-            ProcessHelpInfo.Verb = "Open"
-            ProcessHelpInfo.WindowStyle = ProcessWindowStyle.Normal
-            ProcessHelpInfo.UseShellExecute = True
-
             ' This opens the PDF through the shell's default handler for the file type. Mono's shell
             ' open fails on Unix, so there the desktop's opener xdg-open is started with it.
             If Environment.OSVersion.Platform = PlatformID.Unix Then
@@ -72,13 +67,10 @@ Partial Public Class FrmMain
         If ExpandedModel Then
 
             'Add general input data to radio data
-            Dim bRetVal As Boolean = CommitMainFormData()
-
             ' Preview and print run only when the form data commits, so the output matches the
             ' current entries.
-            If (bRetVal) Then
+            If CommitMainFormData() Then
 
-                'New code
                 Print_Preview(sender, e)
 
             End If
@@ -104,10 +96,7 @@ Partial Public Class FrmMain
         If ExpandedModel Then
 
             'Add general input data to radio data
-            Dim bRetVal As Boolean = CommitMainFormData()
-
-            If (bRetVal) Then
-                'New code
+            If CommitMainFormData() Then
                 file_Print(sender, e)
             End If
         End If
@@ -224,19 +213,18 @@ Partial Public Class FrmMain
     End Sub
 
     Public Function ComitData() As Boolean
-        ' Despite the name, True means success. The result is False only when the radio options
-        ' fail to commit.
-        Dim bError As Boolean = True
+        ' The result is False only when the radio options fail to commit.
+        Dim bOK As Boolean = True
 
         If Not ComitRadioOpt() Then
-            bError = False
+            bOK = False
         End If
 
-        Return bError
+        Return bOK
     End Function
 
     Public Function ComitInputData() As Boolean
-        Dim bError As Boolean
+        Dim bOK As Boolean
 
         'Transmitter: frequency, subchannel, and tone 
         Dim X As Byte
@@ -324,7 +312,7 @@ Partial Public Class FrmMain
         If cmbTimeBetweenMsgCL1.SelectedIndex = 0 And cmbTimeBetweenMsgOP1.SelectedIndex = 0 Then
             MsgBox("Error saving form data...Time between transmissions, can not both be set to ""No Message"".", vbOKOnly, "Form System Error")
 
-            bError = False
+            bOK = False
         Else
             RadioData.MessageRepeatData.TimeBetweenMsg(X, 4) = cmbTimeBetweenMsgCL1.SelectedIndex
             RadioData.MessageRepeatData.TimeBetweenMsg(X, 5) = cmbTimeBetweenMsgOP1.SelectedIndex
@@ -452,8 +440,8 @@ Partial Public Class FrmMain
                 ' data slots.
                 If rtbDTMF_1op.TextLength = 0 And rtbDTMF_1cl.TextLength = 0 Then
                     MsgBox("Error saving form data...There is nothing in the boxes for DTMF." & vbCrLf & "Type in the DTMF code or select ""None"".", vbOKCancel, "Form System Error")
-                    bError = False
-                    Return bError
+                    bOK = False
+                    Return bOK
                 Else
                     'Data field for  Alarm Input: open; clear all values
                     If rtbDTMF_1op.TextLength = 0 Then
@@ -467,7 +455,7 @@ Partial Public Class FrmMain
                             ' Each key becomes its 0-based position in "0123456789*#ABCD". For
                             ' example, '0' is 0, '*' is 10, '#' is 11 and 'D' is 15. A character
                             ' not in the list gives -1.
-                            RadioData.DTMFCodeTable.DTMFData(X, J) = InStr("0123456789*#ABCD", Mid(rtbDTMF_1op.Text, J, 1)) - 1
+                            RadioData.DTMFCodeTable.DTMFData(X, J) = InStr(DTMFstr, Mid(rtbDTMF_1op.Text, J, 1)) - 1
                         Next
                     End If
 
@@ -480,7 +468,7 @@ Partial Public Class FrmMain
                     Else
                         RadioData.DTMFCodeTable.DTMFLen(X, 1) = rtbDTMF_1cl.TextLength
                         For J = 1 To rtbDTMF_1cl.TextLength
-                            RadioData.DTMFCodeTable.DTMFData(X, J + 10) = InStr("0123456789*#ABCD", Mid(rtbDTMF_1cl.Text, J, 1)) - 1
+                            RadioData.DTMFCodeTable.DTMFData(X, J + 10) = InStr(DTMFstr, Mid(rtbDTMF_1cl.Text, J, 1)) - 1
                         Next
                     End If
 
@@ -506,9 +494,9 @@ Partial Public Class FrmMain
                     (rtbSelcall_1cl.TextLength > 0 And rtbSelcall_1cl.TextLength < 3) Then
 
                     MsgBox("Error saving form data...Input ID Code must have 3 to 7 characters.", vbOKCancel, "Form System Error")
-                    bError = False
+                    bOK = False
 
-                    Return bError
+                    Return bOK
 
                 Else
                     'Data field for  Alarm Input: open; clear all values
@@ -592,13 +580,13 @@ Partial Public Class FrmMain
             End If
 
 
-            ' This is reached only when every check above passed. bError starts False, so any path
+            ' This is reached only when every check above passed. bOK starts False, so any path
             ' that skips this returns False.
-            bError = True
+            bOK = True
 
         End If
 
-        Return bError
+        Return bOK
     End Function
     Public Function ComitRadioOpt() As Boolean
         ' Any runtime error in the assignments below jumps to the handler, which shows a message

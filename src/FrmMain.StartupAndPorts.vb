@@ -19,11 +19,8 @@ Partial Public Class FrmMain
     ''' Start app
     ''' </summary>
     Public Function StartDoc(ByRef DocName As String) As Integer
-        Dim hwnd, ret As Integer
-        hwnd = GetDesktopWindow
         ' The desktop window is the owner. Per Win32, a result above 32 means the document opened.
-        ret = ShellExecute(hwnd, "Open", DocName, "", "", SW_SHOWNORMAL)
-        Return ret
+        Return ShellExecute(GetDesktopWindow, "Open", DocName, "", "", SW_SHOWNORMAL)
     End Function
 
     ''' <summary>
@@ -177,8 +174,8 @@ Partial Public Class FrmMain
     Public Function ReadRadio() As Boolean
 
         Dim ProductName As String
-        Dim LCD_Color As Single
-        Dim ComPort As Byte
+        Dim Rev As Single
+        Dim RType As Byte
 
         ' ReadRadio returns False only when the port is not connected. An unrecognized model or a
         ' failed data read still returns True.
@@ -190,7 +187,7 @@ Partial Public Class FrmMain
 
         ProductName = ""
         ' The rest runs only when a model answers and is recognized.
-        If ListenForModel(ComPort, ProductName, LCD_Color, MemMapId) And Not ProductName = "Unrecognized" Then
+        If ListenForModel(RType, ProductName, Rev, MemMapId) And Not ProductName = "Unrecognized" Then
 
             ModelProperties()
             Load_Tool_Tips()
@@ -275,11 +272,10 @@ Partial Public Class FrmMain
     End Sub
 
     Private Sub CheckOsVersion()
-        Dim os, _64bit As String
+        Dim os As String
         Dim Ver As Double
 
         os = Environment.OSVersion.ToString()
-        _64bit = Environment.Is64BitOperatingSystem.ToString
 
         ' In a string such as "Microsoft Windows NT 6.1.7601", the +3 skips "NT " and four
         ' characters "6.1." give 6.1. Versions below 5.1 leave CurrentOsVersion unchanged.
@@ -307,9 +303,6 @@ Partial Public Class FrmMain
 
     Public Sub FrmMain_Load(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) _
                             Handles MyBase.Load
-        Dim ExceptionStr As String = ""
-        Dim ExpModelIndex As Integer
-        Dim dirInfo As System.IO.DirectoryInfo
         Dim args() As String = System.Environment.GetCommandLineArgs
         Dim iParam, i As Integer
         Dim sParam As String
@@ -348,7 +341,6 @@ Partial Public Class FrmMain
 
         CheckForIllegalCrossThreadCalls = False
 
-        ExpModelIndex = 5
         RadioData.UserPrefs.ChnlLim = 4
 
         pnlStatus.Visible = False
@@ -364,7 +356,7 @@ Partial Public Class FrmMain
 
         Try
             If Not Directory.Exists(AppPath) Then
-                dirInfo = Directory.CreateDirectory(AppPath)
+                Directory.CreateDirectory(AppPath)
             End If
         Finally
         End Try
@@ -391,11 +383,11 @@ Partial Public Class FrmMain
 
     End Sub
     Public Sub StartThread()
-        Dim MyThread As New DetectUSB
+        Dim Detector As New DetectUSB
 
-        AddHandler MyThread.FoundUSB, AddressOf FoundUSBEventHandler
+        AddHandler Detector.FoundUSB, AddressOf FoundUSBEventHandler
 
-        Thread = New System.Threading.Thread(AddressOf MyThread.FindPorts)
+        Thread = New System.Threading.Thread(AddressOf Detector.FindPorts)
         Thread.Start()
 
     End Sub
@@ -458,9 +450,7 @@ Partial Public Class FrmMain
     End Function
     Public Function IsComPortAvailable(portNum As Integer) As Boolean
         On Error Resume Next
-        Dim FileNum As Integer
         IsComPortAvailable = False
-        FileNum = FreeFile()
         ' Probing leaves SerialPort1.PortName set to the last port tried. Any open error is
         ' swallowed and reported as False.
         SerialPort1.PortName = ("COM" & portNum)
@@ -475,7 +465,6 @@ Partial Public Class FrmMain
 
     Public Function OpenINI(ByVal sender As Object) As Boolean
         Dim FileNum As Integer
-        Dim Dummy As IniDataStructure
 
         ' OpenINI always returns True. Without ports, no file is read.
         OpenINI = True

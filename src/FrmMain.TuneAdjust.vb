@@ -165,7 +165,7 @@ Partial Public Class FrmMain
     Private Sub hsbAdjust_Scroll(ByVal sender As Object, ByVal e As System.Windows.Forms.ScrollEventArgs) Handles _hsbAdjust_7.Scroll, _hsbAdjust_5.Scroll, _hsbAdjust_4.Scroll, _hsbAdjust_1.Scroll, _hsbAdjust_3.Scroll
         'Scroll bar has scrolled, change data value on screen.
         Dim SendString As String
-        Static mlngScrollCount As Byte = 0
+        Static ScrollCount As Byte = 0
         'static added to avoid skipping 2 values sent to rx.
         'static varible will never be set to 0 if not static.
         If Not InProcess Then
@@ -262,11 +262,11 @@ Partial Public Class FrmMain
             ' but only every second one reaches the radio. WinForms raises Scroll for the change
             ' and again for EndScroll, so one arrow click gives two events with the same value and
             ' one send. During a thumb drag, alternate intermediate values are not sent.
-            If mlngScrollCount = 0 Then
-                mlngScrollCount = mlngScrollCount + 1
+            If ScrollCount = 0 Then
+                ScrollCount = ScrollCount + 1
                 SendDatatoRadio(SendString)
             Else
-                mlngScrollCount = 0
+                ScrollCount = 0
             End If
 
             InProcess = False
@@ -276,12 +276,10 @@ Partial Public Class FrmMain
 
     Private Sub TuneFreq()
         Dim SendString As String
-        Dim ByteValue As Byte
-        Dim length As Integer
 
         ' The sequence is radio init, transmit on, the *16 command, then the starting level. Later
         ' scroll changes send only the level.
-        SendString = "*16"
+        SendString = cmd_Adj_RF_Freq
         ' Only the frequency adjustment sets the range. Each option sets NowTuning and OldValue
         ' from its own box.
         If _OptSelect_1.Checked = True Then
@@ -294,12 +292,10 @@ Partial Public Class FrmMain
             OldValue = Val(rtbDigFreqAdj.Text)
         End If
 
-        ByteValue = 4
-        SendInitRadio(ByteValue)
+        SendInitRadio(4)
 
         ActivateRadioTx()
-        length = 6
-        SendCommandToRadio(SendString, length, Echo, 2)
+        SendCommandToRadio(SendString, 6, Echo, 2)
 
         _cmdSave_1.Enabled = True
         cmdCancel_1.Enabled = True
@@ -341,8 +337,6 @@ Partial Public Class FrmMain
 
     Private Sub TuneTone()
         Dim SendString As String
-        Dim ByteValue As Byte
-        Dim length As Integer
 
         ' Both options are disabled and only the checked one is re-enabled, so the choice cannot
         ' change while tuning. Cancel re-enables both.
@@ -374,18 +368,15 @@ Partial Public Class FrmMain
             Exit Sub
         End If
         If NowTuning = 4 Then
-            ByteValue = 3
-            SendInitRadio(ByteValue)
+            SendInitRadio(3)
         Else
-            ByteValue = 4
-            SendInitRadio(ByteValue)
+            SendInitRadio(4)
         End If
 
         ActivateRadioTx()
 
         SendString = "*14"
-        length = 6
-        SendCommandToRadio(SendString, length, Echo, 1)
+        SendCommandToRadio(SendString, 6, Echo, 1)
 
         _cmdSave_3.Enabled = True
         cmdCancel_3.Enabled = True
@@ -415,7 +406,6 @@ Partial Public Class FrmMain
     Private Sub TuneVoice()
         Dim SendString As String
         Dim command As String
-        Dim VarLength As Integer
 
         _OptSelect_10.Enabled = False
         _OptSelect_11.Enabled = False
@@ -479,30 +469,23 @@ Partial Public Class FrmMain
             Exit Sub
         End If
 
-        Dim ByteValue As Byte
-
         ' The init byte is 3 for options 10 and 11 and 4 for all others.
         If (NowTuning = 10) Or (NowTuning = 11) Then
-            ByteValue = 3
-            SendInitRadio(ByteValue)
+            SendInitRadio(3)
         Else
-            ByteValue = 4
-            SendInitRadio(ByteValue)
+            SendInitRadio(4)
         End If
 
         ActivateRadioTx()
-        command = "*621"
-        VarLength = 6
-        SendCommandToRadio(command, VarLength, Echo, 2)
+        command = cmd_En_2K_Tone
+        SendCommandToRadio(command, 6, Echo, 2)
 
         ' Only the two digital deviation options get the extra *53 command before *13.
         If (NowTuning = 14) Or (NowTuning = 15) Then
             command = "*53"
-            VarLength = 6
-            SendCommandToRadio(command, VarLength, Echo, 1)
+            SendCommandToRadio(command, 6, Echo, 1)
         End If
-        VarLength = 6
-        SendCommandToRadio(SendString, VarLength, Echo, 2)
+        SendCommandToRadio(SendString, 6, Echo, 2)
 
         _cmdSave_4.Enabled = True
         cmdCancel_4.Enabled = True

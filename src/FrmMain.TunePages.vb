@@ -12,13 +12,12 @@ Partial Public Class FrmMain
     ''' indent and font set just before it, so formatting must be set before the text it applies to.
     ''' </summary>
     Private Sub Load_rtb_Helps()
-        Dim theFont, FontName As Drawing.Font
+        Dim BoxFont As Drawing.Font
 
         With rtbFreqHlp
             .Clear()
             .SelectionIndent = 0
             .SelectionHangingIndent = 0
-            theFont = .SelectionFont
             .SelectedText = vbCr & "This radio was factory aligned for frequency and should require no adjustment. If adjustment is made make sure your equipment is calibrated." & vbCr & vbCr
             .SelectionIndent = 0
             .SelectionHangingIndent = 0
@@ -41,7 +40,7 @@ Partial Public Class FrmMain
             .Clear()
             .SelectionIndent = 0
             .SelectionHangingIndent = 0
-            FontName = .SelectionFont
+            BoxFont = .SelectionFont
             .SelectedText = vbCr & "This radio was factory aligned for Tone Deviation and should require NO adjustment." & vbCr & vbCr
             .SelectedText = "Adjustments to Tone Deviation should be performed in advance of Voice Deviation." & vbCr & vbCr
             .SelectedText = "A unique value is stored for both narrow band and wide band operations. Note: Wide band is not available for all models." & vbCr & vbCr
@@ -64,7 +63,7 @@ Partial Public Class FrmMain
             .Clear()
             .SelectionIndent = 0
             .SelectionHangingIndent = 0
-            FontName = .SelectionFont
+            BoxFont = .SelectionFont
             .SelectedText = vbCr & "This radio was factory aligned for Voice Deviation and should require NO adjustment." & vbCr & vbCr
             .SelectedText = "A unique Voice Deviation value is stored for each of the Tone Signaling formats in both narrow and wide band operation. Note: Wide band is not available for all models." & vbCr & vbCr
             .SelectedText = "Voice Deviation adjustments are made with the associated Tone signals applied, therefore, adjustments to Tone Deviation should always be performed in advance of Voice Deviation." & vbCr & vbCr
@@ -81,16 +80,15 @@ Partial Public Class FrmMain
             .SelectionHangingIndent = 0
             ' The note is bold, using the font family and size captured from the box. The next
             ' line restores regular style so that later text is not bold.
-            .SelectionFont = New Drawing.Font(FontName.FontFamily, FontName.Size, Drawing.FontStyle.Bold)
+            .SelectionFont = New Drawing.Font(BoxFont.FontFamily, BoxFont.Size, Drawing.FontStyle.Bold)
             .SelectedText = "NOTE: The resulting deviation measured by your test receiver will be the combined Voice and Tone. Be sure the test receiver does not filter low frequency tones when adjusting Voice Deviation." & vbCr
-            .SelectionFont = New Drawing.Font(FontName.FontFamily, FontName.Size, Drawing.FontStyle.Regular)
+            .SelectionFont = New Drawing.Font(BoxFont.FontFamily, BoxFont.Size, Drawing.FontStyle.Regular)
             .SelectionStart = 0
         End With
 
         With rtbDTMFDevHelp
             .Clear()
             .SelectionIndent = .SelectionHangingIndent = 0
-            theFont = .SelectionFont
             .SelectionIndent = 0
             .SelectionHangingIndent = 0
             .SelectedText = vbCr & "This radio was factory aligned for DTMF Deviation and should require NO adjustment." & vbCr & vbCr
@@ -122,7 +120,7 @@ Partial Public Class FrmMain
             .Clear()
             .SelectionIndent = 0
             .SelectionHangingIndent = 0
-            FontName = rtbPowerHelp.SelectionFont
+            BoxFont = rtbPowerHelp.SelectionFont
             .SelectedText = vbCr & "This radio was factory aligned for Transmitter power and should require NO adjustment." & vbCr & vbCr
             .SelectedText = "Factory adjustment allows for:" & vbCr
             .SelectionIndent = 14
@@ -135,9 +133,9 @@ Partial Public Class FrmMain
             .SelectedText = "Any change from the factory values could result in no power at low battery voltage, radical differences in power across the frequency band, or excessively high transmitter current drain on your battery." & vbCr & vbCr
             ' The warning is bold and regular style is restored afterwards. The font is captured
             ' from rtbPowerHelp, the box being filled.
-            .SelectionFont = New Drawing.Font(FontName.FontFamily, FontName.Size, Drawing.FontStyle.Bold)
+            .SelectionFont = New Drawing.Font(BoxFont.FontFamily, BoxFont.Size, Drawing.FontStyle.Bold)
             .SelectedText = "IT IS STRONGLY RECOMMENDED THAT YOU DO NOT ADJUST TX POWER ON THIS RADIO!" & vbCr & vbCr
-            .SelectionFont = New Drawing.Font(FontName.FontFamily, FontName.Size, Drawing.FontStyle.Regular)
+            .SelectionFont = New Drawing.Font(BoxFont.FontFamily, BoxFont.Size, Drawing.FontStyle.Regular)
             .SelectedText = "To adjust power output of this radio:" & vbCr
             .SelectionIndent = 14
             .SelectionHangingIndent = 16
@@ -364,15 +362,12 @@ Partial Public Class FrmMain
     Private Function LoadPowerData() As Boolean
 
         'Loads all variables used in data entry.
-        Dim PWRValue As Single
         ' loading is True only while the controls below are filled. It is cleared only by reaching
         ' the end of this function.
         loading = True
         ' As in the other load functions, True is returned only by reaching the end. No shown step
         ' returns False early.
         LoadPowerData = False
-        'Radio
-        PWRValue = IIf(VHFmodel, 4800, 3200)
         'Disable frame
         _cmdSave_5.Enabled = False
         cmdCancel_5.Enabled = False
@@ -536,10 +531,8 @@ Partial Public Class FrmMain
              _cmdSave_4.Click, _cmdSave_5.Click, _cmdSave_7.Click
 
 
-        Dim ReadCMD As String
         'DMR saving turns transmitter off
         DeactivateRadioTx()
-        Dim CommandLength As Integer
         Select Case AlignActiveFrame
             Case Is = "Frequency"
                 ' Commit runs before ProgramFrequencyData, so the committed values are the ones
@@ -612,10 +605,8 @@ Partial Public Class FrmMain
                 'All or nothing check
                 Sleep(10)
                 ' This command is sent only after all timing checks pass, and before
-                ' CommitDTMFData and ProgramMiscData. The 4 is passed as the command length.
-                ReadCMD = "*828A00"
-                CommandLength = 4
-                SendCommandToRadio(ReadCMD, CommandLength, GLOBALS.Echo, DebugLevels.Redundant)
+                ' CommitDTMFData and ProgramMiscData. The 4 is passed as the echo count.
+                SendCommandToRadio("*828A00", 4, GLOBALS.Echo, DebugLevels.Redundant)
                 CommitDTMFData()
 
                 'Updates DTMF related data in the radio.
