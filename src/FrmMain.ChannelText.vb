@@ -6,15 +6,15 @@ Partial Public Class FrmMain
 
     Public Function MakeConvString(ByRef Index As Short) As ArrayList
         Dim TbStr As String
-        Dim t1 As String, t2 As String
+        Dim TableChan As String, TableTag As String
         Dim i As Short
         Dim tempVal As Byte
         Dim tempStr As String = ""
         Dim dqcVal As Integer
         Dim freqstr As String = ""
         TbStr = ""
-        t1 = ""
-        t2 = ""
+        TableChan = ""
+        TableTag = ""
         ''****************CONVENTIONAL CHANNEL******************
         On Error Resume Next
         ' On Error Resume Next is in force from here on, so a failing step is skipped and the
@@ -97,9 +97,9 @@ Partial Public Class FrmMain
             ' FreqTable and BWTable are indexed with the same i as the VHF or UHF table, so their
             ' entries must stay in the same order.
             tempStr = FormatFreq(RadioData.FreqTable(i))
-            TblNumb = dot_star_tag((RadioData.FreqTable(i)), RadioData.BWTable(i), t1, t2)
-            ' TblNumb ends up as t1 & t2, and the value returned by dot_star_tag is replaced.
-            TblNumb = t1 & t2
+            TblNumb = dot_star_tag(RadioData.FreqTable(i), RadioData.BWTable(i), TableChan, TableTag)
+            ' TblNumb ends up as TableChan & TableTag, and the value returned by dot_star_tag is replaced.
+            TblNumb = TableChan & TableTag
 
             dqcVal = (RadioData.ChanStruct(Index, 4) And &H81) * 256 + RadioData.ChanStruct(Index, 5)
             If dqcVal > 32767 Then
@@ -144,18 +144,18 @@ Partial Public Class FrmMain
             tempStr = "Unit "
             For i = 0 To RadioData.DecodeInfo(Index).DTMFSellDecode_NumDigits - 1
                 ' DTMF digit values 0–15 map to 0–9, A–D, * and #.
-                tempStr = tempStr & Mid("0123456789ABCD*#", RadioData.DecodeInfo(Index).DTMFSellDecodeData(i) + 1, 1)
+                tempStr = tempStr & Mid(DTMFstr2, RadioData.DecodeInfo(Index).DTMFSellDecodeData(i) + 1, 1)
             Next i
             If RadioData.DecodeInfo(Index).GroupCall = True Then
                 tempStr = tempStr & vbCrLf & "Group "
                 For i = 0 To RadioData.DecodeInfo(Index).DTMF_Group_NumDigits - 1
-                    tempStr = tempStr & Mid("0123456789ABCD*#", RadioData.DecodeInfo(Index).DTMF_Group_Data(i) + 1, 1)
+                    tempStr = tempStr & Mid(DTMFstr2, RadioData.DecodeInfo(Index).DTMF_Group_Data(i) + 1, 1)
                 Next i
             End If
             If RadioData.DecodeInfo(Index).AllCall = True Then
                 tempStr = tempStr & vbCrLf & "All "
                 For i = 0 To RadioData.DecodeInfo(Index).DTMF_All_NumDigits - 1
-                    tempStr = tempStr & Mid("0123456789ABCD*#", RadioData.DecodeInfo(Index).DTMF_All_Data(i) + 1, 1)
+                    tempStr = tempStr & Mid(DTMFstr2, RadioData.DecodeInfo(Index).DTMF_All_Data(i) + 1, 1)
                 Next i
             End If
         ElseIf (RadioData.ChanStruct(Index, 4) And &H10) = &H10 Then
@@ -209,7 +209,7 @@ Partial Public Class FrmMain
             MakeConvString.Add("DTMF")
             tempStr = "Unit "
             For i = 0 To RadioData.EncodeInfo(Index).DTMF_Sel_NumDigits - 1
-                tempStr = tempStr & Mid("0123456789ABCD*#", RadioData.EncodeInfo(Index).DTMFSellData(i) + 1, 1)
+                tempStr = tempStr & Mid(DTMFstr2, RadioData.EncodeInfo(Index).DTMFSellData(i) + 1, 1)
             Next i
         ElseIf (RadioData.ChanStruct(Index, 6) And &H10) = &H10 Then
             MakeConvString.Add("2-Tone")
@@ -241,19 +241,19 @@ Partial Public Class FrmMain
     ''' 5", and an empty list gives "".
     ''' </summary>
     Public Function MakeConvScanString() As String
-        Dim TxFreqStr As String
+        Dim ScanListStr As String
         Dim i As Short
 
-        TxFreqStr = ""
+        ScanListStr = ""
         If RadioData.ScanInfo.ListLen <> 0 Then
             For i = 0 To RadioData.ScanInfo.ListLen - 1
-                TxFreqStr = TxFreqStr & (RadioData.ScanInfo.List(i) + 1) & ", "
+                ScanListStr = ScanListStr & (RadioData.ScanInfo.List(i) + 1) & ", "
             Next i
             ' This drops the trailing ", " left by the loop.
-            TxFreqStr = Strings.Left(TxFreqStr, Len(TxFreqStr) - 2)
+            ScanListStr = Strings.Left(ScanListStr, Len(ScanListStr) - 2)
         End If
 
-        MakeConvScanString = TxFreqStr
+        MakeConvScanString = ScanListStr
     End Function
 
     ''' <summary>
@@ -276,7 +276,7 @@ Partial Public Class FrmMain
             tsmProgrammerHelp.PerformClick()
         ElseIf e.Alt And e.KeyValue = Keys.F4 Then
             Me.Close()
-        ElseIf e.Control And e.KeyValue = Keys.Shift And e.KeyValue = 9 And tsmEdit.Enabled = False Then
+        ElseIf e.Control And e.KeyValue = Keys.Shift And e.KeyValue = Keys.Tab And tsmEdit.Enabled = False Then
             Call tsmTerminalMode_Click(tsmTerminalMode, New System.EventArgs())
         ElseIf e.Control And e.Shift And e.KeyCode = Keys.Tab Then
             e.Handled = True

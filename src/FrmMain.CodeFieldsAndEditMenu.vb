@@ -2,41 +2,18 @@ Imports System.Threading
 Imports System.Security
 Imports Microsoft.Win32
 Imports System.Management
-Imports FENMERIA.Tuning
-Imports FENMERIA.Common
 Imports FENMERIA.Comm
 Imports FENMERIA.Types
-Imports FENMERIA.Types.CM340Data
 Imports FENMERIA.TuningComm
-Imports FENMERIA.Types.RadioData
-Imports FENMERIA.Types.Tune
-Imports FENMERIA.Types.ID
-Imports FENMERIA.Types.Selcall
-Imports FENMERIA.Types.UserPrefs
-Imports FENMERIA.Types.Scan.BankData
-Imports FENMERIA.Common.ChannelSwitchPoint
-Imports FENMERIA.Types.Strings
-Imports FENMERIA.GPS
-Imports FENMERIA.Types.Global
-Imports FENMERIA.SerialPort
-Imports FENMERIA.Radio
 
 Partial Public Class FrmMain
     Inherits System.Windows.Forms.Form
-
-#Region " Power-Up/Initialization, Channel Switch "
-
-
-#End Region
-#Region " Power Up/Init, Channel Switch "
-
-#End Region
 
 #Region " Code Plug "
 
     Private Sub rtbCustID_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles rtbCustID.KeyPress
         ' Escape clears the key so nothing is inserted, then puts back the text saved on Enter.
-        If e.KeyChar = Chr(27) Then
+        If e.KeyChar = ChrW(Keys.Escape) Then
             e.KeyChar = vbNullChar
             rtbCustID.Text = OldValue
             rtbCustID.SelectAll()
@@ -62,10 +39,6 @@ Partial Public Class FrmMain
 
 #End Region
 
-#Region " Read Radio "
-
-#End Region
-
 #Region " Receive "
 
     Private Sub rtbHyst1_Enter(ByVal sender As Object, ByVal e As System.EventArgs) Handles rtbHyst1.Enter
@@ -77,7 +50,7 @@ Partial Public Class FrmMain
         ' Escape and Enter is swallowed by setting it to vbNullChar.
         If InStr("0123456789.", e.KeyChar) > 0 Then
         ElseIf e.KeyChar = vbBack Then
-        ElseIf e.KeyChar = Chr(27) Then
+        ElseIf e.KeyChar = ChrW(Keys.Escape) Then
             e.KeyChar = vbNullChar
             rtbHyst1.Text = OldValue
             ' Resetting the text can lose the centring, so alignment is set again after each
@@ -122,7 +95,7 @@ Partial Public Class FrmMain
             ' The entry is in milliseconds and the radio stores it in 1/32-second steps. Example:
             ' 500 ms gives 16 steps and shows 500 again, while 100 ms gives 3.2, rounds to 3 and
             ' shows Int(93.75) = 93.
-            Duration = CInt(CDbl(rtbIDDuration.Text) / 1000 * 32)
+            Duration = CDbl(rtbIDDuration.Text) / 1000 * 32
 
             ' The step count must fit in one byte, so anything above 255 steps is replaced with
             ' the text "8000".
@@ -168,7 +141,7 @@ Partial Public Class FrmMain
         If InStr("0123456789", e.KeyChar) > 0 Then
             Sender.SelectionAlignment = HorizontalAlignment.Center
         ElseIf e.KeyChar = vbBack Then
-        ElseIf e.KeyChar = Chr(27) Then
+        ElseIf e.KeyChar = ChrW(Keys.Escape) Then
             e.KeyChar = vbNullChar
             Sender.Text = OldValue
             Sender.SelectionAlignment = HorizontalAlignment.Center
@@ -213,13 +186,13 @@ Partial Public Class FrmMain
         ' comes from the button's AccessibleDescription, so the designer value must match the
         ' radio's message slot.
         SendCommandToRadio("????", 0, Echo, 6)
-        SendCommandToRadio("*61" & sender.AccessibleDescription, 1, Echo, 6)
+        SendCommandToRadio(cmd_Play_Msg & sender.AccessibleDescription, 1, Echo, 6)
         Me.Cursor = Cursors.Default
     End Sub
 
     Private Sub cmdPlayClosed1_2_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdPlayClosed1_2.Click
         SendCommandToRadio("????", 0, Echo, 6)
-        SendCommandToRadio("*61" & sender.AccessibleDescription, 1, Echo, 6)
+        SendCommandToRadio(cmd_Play_Msg & sender.AccessibleDescription, 1, Echo, 6)
         Me.Cursor = Cursors.Default
     End Sub
 
@@ -229,13 +202,13 @@ Partial Public Class FrmMain
             MsgBox("The ""Low battery fail alarm enable"" must be checked on the main form to enable the message.", MsgBoxStyle.OkOnly, "Warning")
         End If
         SendCommandToRadio("????", 0, Echo, 6)
-        SendCommandToRadio("*61" & sender.AccessibleDescription, 1, Echo, 6)
+        SendCommandToRadio(cmd_Play_Msg & sender.AccessibleDescription, 1, Echo, 6)
         Me.Cursor = Cursors.Default
     End Sub
 
     Private Sub cmd_PlayEscalateMsg_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmd_PlayEscalateMsg.Click
         SendCommandToRadio("????", 0, Echo, 6)
-        SendCommandToRadio("*61" & sender.AccessibleDescription, 1, Echo, 6)
+        SendCommandToRadio(cmd_Play_Msg & sender.AccessibleDescription, 1, Echo, 6)
         Me.Cursor = Cursors.Default
     End Sub
 
@@ -257,11 +230,11 @@ Partial Public Class FrmMain
     Private Sub rtbDTMF_1op_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles rtbDTMF_1op.KeyPress
         ' Accepts the DTMF keypad set. Lowercase a to d are turned into capitals so stored digits
         ' are always uppercase.
-        If InStr("0123456789*#ABCD", e.KeyChar) > 0 Then
+        If InStr(DTMFstr, e.KeyChar) > 0 Then
         ElseIf e.KeyChar >= "a"c And e.KeyChar <= "d"c Then
             e.KeyChar = UCase(e.KeyChar)
         ElseIf e.KeyChar = vbBack Then
-        ElseIf e.KeyChar = Chr(27) Then
+        ElseIf e.KeyChar = ChrW(Keys.Escape) Then
             e.KeyChar = vbNullChar
             rtbDTMF_1op.Text = OldValue
             rtbDTMF_1op.SelectionAlignment = HorizontalAlignment.Center
@@ -279,11 +252,11 @@ Partial Public Class FrmMain
     End Sub
 
     Private Sub rtbDTMF_1cl_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles rtbDTMF_1cl.KeyPress
-        If InStr("0123456789*#ABCD", e.KeyChar) > 0 Then
+        If InStr(DTMFstr, e.KeyChar) > 0 Then
         ElseIf e.KeyChar >= "a"c And e.KeyChar <= "d"c Then
             e.KeyChar = UCase(e.KeyChar)
         ElseIf e.KeyChar = vbBack Then
-        ElseIf e.KeyChar = Chr(27) Then
+        ElseIf e.KeyChar = ChrW(Keys.Escape) Then
             e.KeyChar = vbNullChar
             rtbDTMF_1cl.Text = OldValue
             rtbDTMF_1cl.SelectionAlignment = HorizontalAlignment.Center
@@ -301,11 +274,11 @@ Partial Public Class FrmMain
     End Sub
 
     Private Sub rtbDTMF_1cl_2_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles rtbDTMF_1cl_2.KeyPress
-        If InStr("0123456789*#ABCD", e.KeyChar) > 0 Then
+        If InStr(DTMFstr, e.KeyChar) > 0 Then
         ElseIf e.KeyChar >= "a"c And e.KeyChar <= "d"c Then
             e.KeyChar = UCase(e.KeyChar)
         ElseIf e.KeyChar = vbBack Then
-        ElseIf e.KeyChar = Chr(27) Then
+        ElseIf e.KeyChar = ChrW(Keys.Escape) Then
             e.KeyChar = vbNullChar
             rtbDTMF_1cl_2.Text = OldValue
             rtbDTMF_1cl_2.SelectionAlignment = HorizontalAlignment.Center
@@ -323,11 +296,11 @@ Partial Public Class FrmMain
     End Sub
 
     Private Sub rtbDTMF_ESC_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles rtbDTMF_ESC.KeyPress
-        If InStr("0123456789*#ABCD", e.KeyChar) > 0 Then
+        If InStr(DTMFstr, e.KeyChar) > 0 Then
         ElseIf e.KeyChar >= "a"c And e.KeyChar <= "d"c Then
             e.KeyChar = UCase(e.KeyChar)
         ElseIf e.KeyChar = vbBack Then
-        ElseIf e.KeyChar = Chr(27) Then
+        ElseIf e.KeyChar = ChrW(Keys.Escape) Then
             e.KeyChar = vbNullChar
             rtbDTMF_ESC.Text = OldValue
             rtbDTMF_ESC.SelectionAlignment = HorizontalAlignment.Center
@@ -348,7 +321,7 @@ Partial Public Class FrmMain
         ' Selcall digits are numeric only; letters and symbols are swallowed.
         If InStr("0123456789", e.KeyChar) > 0 Then
         ElseIf e.KeyChar = vbBack Then
-        ElseIf e.KeyChar = Chr(27) Then
+        ElseIf e.KeyChar = ChrW(Keys.Escape) Then
             e.KeyChar = vbNullChar
             rtbSelcall_1op.Text = OldValue
             rtbSelcall_1op.SelectionAlignment = HorizontalAlignment.Center
@@ -368,7 +341,7 @@ Partial Public Class FrmMain
     Private Sub rtbSelcall_1cl_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles rtbSelcall_1cl.KeyPress
         If InStr("0123456789", e.KeyChar) > 0 Then
         ElseIf e.KeyChar = vbBack Then
-        ElseIf e.KeyChar = Chr(27) Then
+        ElseIf e.KeyChar = ChrW(Keys.Escape) Then
             e.KeyChar = vbNullChar
             rtbSelcall_1cl.Text = OldValue
             rtbSelcall_1cl.SelectionAlignment = HorizontalAlignment.Center
@@ -388,7 +361,7 @@ Partial Public Class FrmMain
     Private Sub rtbSelcall_1cl_2_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles rtbSelcall_1cl_2.KeyPress
         If InStr("0123456789", e.KeyChar) > 0 Then
         ElseIf e.KeyChar = vbBack Then
-        ElseIf e.KeyChar = Chr(27) Then
+        ElseIf e.KeyChar = ChrW(Keys.Escape) Then
             e.KeyChar = vbNullChar
             rtbSelcall_1cl_2.Text = OldValue
             rtbSelcall_1cl_2.SelectionAlignment = HorizontalAlignment.Center
@@ -408,7 +381,7 @@ Partial Public Class FrmMain
     Private Sub rtbSelcall_ESC_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles rtbSelcall_ESC.KeyPress
         If InStr("0123456789", e.KeyChar) > 0 Then
         ElseIf e.KeyChar = vbBack Then
-        ElseIf e.KeyChar = Chr(27) Then
+        ElseIf e.KeyChar = ChrW(Keys.Escape) Then
             e.KeyChar = vbNullChar
             rtbSelcall_ESC.Text = OldValue
             rtbSelcall_ESC.SelectionAlignment = HorizontalAlignment.Center
@@ -423,7 +396,7 @@ Partial Public Class FrmMain
     Private Sub cmbTxScc1_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmbTxScc1.SelectedIndexChanged
         ' Only entries from index 52 upward enable the polarity box. For lower entries it is
         ' cleared as well as disabled, so a stale polarity is not kept.
-        If cmbTxScc1.SelectedIndex > 51 Then
+        If cmbTxScc1.SelectedIndex > LAST_CTCSS_QC_CODE Then
             chkQCEncodePol1.Enabled = True
         Else
             chkQCEncodePol1.Checked = False
@@ -432,7 +405,7 @@ Partial Public Class FrmMain
     End Sub
 
     Private Sub cmbTxScc1_2_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmbTxScc1_2.SelectedIndexChanged
-        If cmbTxScc1_2.SelectedIndex > 51 Then
+        If cmbTxScc1_2.SelectedIndex > LAST_CTCSS_QC_CODE Then
             chkQCEncodePol1_2.Enabled = True
         Else
             chkQCEncodePol1_2.Checked = False
@@ -441,7 +414,7 @@ Partial Public Class FrmMain
     End Sub
 
     Private Sub cmbTxScc1_3_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmbTxScc1_3.SelectedIndexChanged
-        If cmbTxScc1_3.SelectedIndex > 51 Then
+        If cmbTxScc1_3.SelectedIndex > LAST_CTCSS_QC_CODE Then
             chkQCEncodePol1_3.Enabled = True
         Else
             chkQCEncodePol1_3.Checked = False
@@ -467,10 +440,6 @@ Partial Public Class FrmMain
 
     Private Sub cmdPower_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdPower.Click
     End Sub
-
-#End Region
-
-#Region " Selcall "
 
 #End Region
 
@@ -529,8 +498,8 @@ Partial Public Class FrmMain
     Private Sub tsmTuneRaido_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles tsmTuneRaido.Click
 
         Dim NewModel As String = ""
-        Dim f As Single
-        Dim rt As Byte
+        Dim NewFwRev As Single
+        Dim NewRadioType As Byte
 
 
         ' The Checked state of this menu item records which screen is showing: checked means the
@@ -555,7 +524,7 @@ Partial Public Class FrmMain
             DisableMenus()             ' disable menu's from going again ,so we can avoid more than one time clicking .
             ' Menus are already disabled here, so a second click cannot start another search while
             ' this one is waiting for a radio.
-            If Not (ListenForModel(rt, NewModel, f, MemMapId)) Then ' Try and find a radio, will also look for proper firmware version
+            If Not (ListenForModel(NewRadioType, NewModel, NewFwRev, MemMapId)) Then ' Try and find a radio, will also look for proper firmware version
                 Beep()
                 MsgBox("Radio is not detected or is busy! Please wait" & vbCrLf & _
                     "before trying again.", MsgBoxStyle.Critical, "No Radio!")
@@ -572,7 +541,7 @@ Partial Public Class FrmMain
             End If
             ' If the radio now attached differs from the one loaded, in model or type, it is read
             ' again so the programming data matches it before tuning starts.
-            If (ModelName <> NewModel) Or (RadioType <> rt) Then
+            If (ModelName <> NewModel) Or (RadioType <> NewRadioType) Then
                 ReadRadio()
             End If
             Sleep(255)

@@ -1,7 +1,5 @@
 Imports System.IO.Ports
 Imports System.Management
-Imports FENMERIA.Pcps
-Imports FENMERIA.Usb_Hid
 
 
 

@@ -49,7 +49,7 @@ Partial Public Class FrmMain
 
         ' A synthetic Enter key makes leaving the field finish the entry the same way pressing
         ' Enter does.
-        EnterFreq(New System.Windows.Forms.KeyPressEventArgs(ChrW(13)), sender)
+        EnterFreq(New System.Windows.Forms.KeyPressEventArgs(ChrW(Keys.Return)), sender)
 
         'Center Text 
         sender.SelectionAlignment = HorizontalAlignment.Center
@@ -281,13 +281,11 @@ Partial Public Class FrmMain
 
     Private Function DQCCodeFromIndex(ByVal Index As Integer, ByVal cmbRxScc As ComboBox) As Long
         'Added function because of bug in VB, can't do bit shift when indexing array
-        Dim ThisCode As String
         ' The item at Index ends in the three octal digits of its code, read as an octal literal,
         ' as the commits read them. "DQC 023" gives "&O023", which is 19, so the result is
         ' 32768 + 19 = 32787.
-        ThisCode = "&O" & Trim(Strings.Right(cmbRxScc.Items(Index), 3))
         ' 32768 sets bit 15 above the octal code.
-        DQCCodeFromIndex = 32768 + CLng(ThisCode)
+        DQCCodeFromIndex = 32768 + CLng("&O" & Trim(Strings.Right(cmbRxScc.Items(Index), 3)))
     End Function
 
     Private Sub rbDTMF1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles rbDTMF1.Click

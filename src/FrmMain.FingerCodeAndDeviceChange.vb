@@ -1,8 +1,6 @@
 Partial Public Class FrmMain
     Inherits System.Windows.Forms.Form
 
-    Private a As Short
-
     Private Sub rtbFinger_KeyPress(ByVal sender As System.Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles rtbFinger.KeyPress
 
         ' Lower case is converted first so the A-Z branch below keeps the letter.
@@ -12,7 +10,7 @@ Partial Public Class FrmMain
 
         If e.KeyChar = vbBack Then
             'Let the keypress propagate if it's a backspace
-        ElseIf e.KeyChar = Chr(27) Then 'escape key
+        ElseIf e.KeyChar = ChrW(Keys.Escape) Then
             e.KeyChar = ""
             rtbFinger.Text = OldValueFinger
             ' Replacing the text drops its paragraph formatting, so the centering is set again.

@@ -262,7 +262,6 @@ Partial Public Class FrmMain
     ''' will not match the slot from Init_Freq_Table.
     ''' </summary>
     Function dot_star_tag(ByVal frequency As Double, ByVal bw As Byte, Optional ByRef dst_Tble As String = "", Optional ByRef dst_Tag As String = "") As String
-        Dim tempString As String
         Dim dst As String
         ' loc stays 0 when no branch matches, including the 0 left in unfilled table slots, and
         ' the result then starts with "00". dst_Tag is written only in branches that have a name.
@@ -736,9 +735,7 @@ Partial Public Class FrmMain
         ' The "00" format pads to at least two digits but does not cut longer numbers. Channels
         ' 100 to 122 give three digits, so the prefix width is not fixed on expanded UHF models.
         dst_Tble = Format(loc, "00")
-        tempString = Format(loc, "00") + dst
-
-        Return tempString
+        Return Format(loc, "00") + dst
     End Function
 
 #End Region

@@ -2,7 +2,6 @@ Option Explicit On
 
 Imports System.Threading.Thread
 Imports System.Threading
-Imports FENMERIA.Common_Forms
 Imports FENMERIA.Globals
 Imports FENMERIA.Types
 
@@ -14,11 +13,9 @@ Partial Public Class FrmMain
 
         Dim Model As String
         Dim Version As Single
-        Dim RevBuf As Single
         Dim RadioVersion As Byte
-        Dim BufLen As Integer
 
-        Dim TempBuf As Short
+        Dim RadioMemMapId As Short
 
         Dim ModelOK As Boolean
 
@@ -50,10 +47,8 @@ Partial Public Class FrmMain
         'If Now Verify that we have a radio....
         Model = ""
         Version = 0
-        RevBuf = fwrev
 
-        TempBuf = CShort(BufLen)
-        If ListenForModel(RadioVersion, Model, Version, TempBuf) = False Then
+        If ListenForModel(RadioVersion, Model, Version, RadioMemMapId) = False Then
             Beep()
             MsgBox("Radio is not detected!", vbCritical, "No Radio!")
             Me.Show()
@@ -62,7 +57,6 @@ Partial Public Class FrmMain
             pnlStatus.Refresh()
             Exit Sub
         End If
-        BufLen = CInt(TempBuf)
 
         ModelOK = True ' Assume we are ok....
         If Model = ModelName = True Then ' Check model name
@@ -99,7 +93,6 @@ Partial Public Class FrmMain
 
         ' Now Change the power back because we just want to read/write here
         Model = ""
-        RevBuf = fwrev
 
         DisableMenus()
 
@@ -115,11 +108,9 @@ Partial Public Class FrmMain
         pnlStatus.Visible = True
         pnlStatus.Refresh()
 
-        ProgramRadio(RadioData, RadioVersion, Model, Version, BufLen)
+        ProgramRadio(RadioData, RadioVersion, Model, Version, RadioMemMapId)
 
-        Dim StrBuf As String = "*00"
-        Dim Index As Integer = 0
-        SendCommandToRadio(StrBuf, Index, Echo, 6)
+        SendCommandToRadio("*00", 0, Echo, 6)
 
         Me.Cursor = Cursors.Default
         pnlStatus.SendToBack()
@@ -145,7 +136,7 @@ Partial Public Class FrmMain
             FileName = OpenFileDialog1.FileName
 
             ' Now get the filename with path from the text box and open the file
-            FileNum = CShort(FreeFile())
+            FileNum = FreeFile()
             FileOpen(FileNum, FileName, OpenMode.Binary, OpenAccess.Read)
             Try
                 FileGet(FileNum, SourceRadio2)      ' Get the file 
@@ -225,7 +216,7 @@ Partial Public Class FrmMain
         If SaveFileDialog1.ShowDialog() = DialogResult.OK Then
             FileName = SaveFileDialog1.FileName
 
-            FileNum = CShort(FreeFile())
+            FileNum = FreeFile()
             DestRadio.FileID = "RRCP5"
             For Cnt = 0 To 12
                 DestRadio.Future(Cnt) = 0
@@ -305,7 +296,7 @@ Partial Public Class FrmMain
     End Sub
     Private Sub cmbTxFrqTable1_Enter(ByVal sender As Object, ByVal e As EventArgs) Handles cmbTxFrqTable1.Enter
         If cmbTxFrqTable1.SelectedIndex < 0 Then Exit Sub
-        freqset = CByte(cmbTxFrqTable1.SelectedIndex)
+        freqset = cmbTxFrqTable1.SelectedIndex
     End Sub
     Private Sub cmbTxFrqTable1_SelectedIndexChanged(ByVal sender As Object, ByVal e As EventArgs) Handles cmbTxFrqTable1.SelectedIndexChanged
         If loading = True Then Exit Sub
@@ -325,11 +316,11 @@ Partial Public Class FrmMain
     End Sub
     Private Sub cmbTxFrqTable1_Leave(ByVal sender As Object, ByVal e As EventArgs) Handles cmbTxFrqTable1.Leave
         If cmbTxFrqTable1.SelectedIndex < 0 Then Exit Sub
-        freqset = CByte(cmbTxFrqTable1.SelectedIndex)
+        freqset = cmbTxFrqTable1.SelectedIndex
     End Sub
     Private Sub cmbTxFrqTable1_2_Enter(ByVal sender As Object, ByVal e As EventArgs) Handles cmbTxFrqTable1_2.Enter
         If cmbTxFrqTable1_2.SelectedIndex < 0 Then Exit Sub
-        freqset = CByte(cmbTxFrqTable1_2.SelectedIndex)
+        freqset = cmbTxFrqTable1_2.SelectedIndex
     End Sub
     Private Sub cmbTxFrqTable1_2_SelectedIndexChanged(ByVal sender As Object, ByVal e As EventArgs) Handles cmbTxFrqTable1_2.SelectedIndexChanged
         If loading = True Then
@@ -346,19 +337,19 @@ Partial Public Class FrmMain
             rtbTxFreq1_2.Text = FormatFreq(RadioData.FreqTable(cmbTxFrqTable1_2.SelectedIndex - 1))
             rtbTxFreq1_2.SelectionAlignment = HorizontalAlignment.Center   ' Center select with channel number
             ' Wideband follows the table entry: checked when its BWTable entry is False (wide)
-            chkWidebandINPUT_2.Checked = CBool(IIf((RadioData.BWTable(cmbTxFrqTable1_2.SelectedIndex - 1) = False), True, False))
+            chkWidebandINPUT_2.Checked = (RadioData.BWTable(cmbTxFrqTable1_2.SelectedIndex - 1) = False)
             chkWidebandINPUT_2.Enabled = False
         End If
     End Sub
     Private Sub cmbTxFrqTable1_2_Leave(ByVal sender As Object, ByVal e As EventArgs) Handles cmbTxFrqTable1_2.Leave
         If cmbTxFrqTable1_2.SelectedIndex < 0 Then Exit Sub
-        freqset = CByte(cmbTxFrqTable1_2.SelectedIndex)
+        freqset = cmbTxFrqTable1_2.SelectedIndex
     End Sub
 #End Region
 
 #Region "rtbEnterFreq_old"
     Sub EnterFreq_old(ByRef e As System.Windows.Forms.KeyPressEventArgs, ByRef sender As RichTextBox)
-        Static FirstToken As Short
+        Static CaretPos As Short
 
         Select Case e.KeyChar
             Case CChar(vbBack) 'the BackSpace key
@@ -373,13 +364,13 @@ Partial Public Class FrmMain
                 ' To do that imbed period at 4th selection, then increment the selection
                 ' pointer so number goes after the period, OK is it will accept a number
                 ' as it acts like its "pushed" after.
-                FirstToken = CShort(sender.SelectionStart)
-                If FirstToken = 3 And InStr(1, sender.Text, ".", CompareMethod.Text) = 0 Then
+                CaretPos = sender.SelectionStart
+                If CaretPos = 3 And InStr(1, sender.Text, ".", CompareMethod.Text) = 0 Then
                     ' Insert the period here when you reach the third slot as a character
-                    sender.Text = Microsoft.VisualBasic.Left(sender.Text, FirstToken) + "." + Microsoft.VisualBasic.Right(sender.Text, Len(sender.Text) - FirstToken)
+                    sender.Text = Microsoft.VisualBasic.Left(sender.Text, CaretPos) + "." + Microsoft.VisualBasic.Right(sender.Text, Len(sender.Text) - CaretPos)
                     sender.SelectionAlignment = HorizontalAlignment.Center   ' Force Center
-                    FirstToken = FirstToken + 1 ' Push in the selection pointer and length
-                    sender.SelectionStart = FirstToken
+                    CaretPos = CaretPos + 1 ' Push in the selection pointer and length
+                    sender.SelectionStart = CaretPos
                     If sender.SelectionLength > 0 Then sender.SelectionLength = sender.SelectionLength - 1
                 End If
                 If Not Char.IsDigit(e.KeyChar) Then e.Handled = True ' Now allow number entry
@@ -390,14 +381,14 @@ Partial Public Class FrmMain
         If IsNumeric(CurString) = True Then
             Dim freq As Double
             Dim chIndex As Long
-            Dim nearestMHz As Long
+            Dim nearestStep As Long
             Dim offset As Long
 
             If VHFmodel = True Then
-                freq = CDbl(Val(CurString) * 1000000)
+                freq = Val(CurString) * 1000000
                 chIndex = CLng(freq + 3125 / 2) \ 3125
-                nearestMHz = CLng(freq + 2500 / 2) \ 2500
-                offset = CLng(Math.Abs(freq - nearestMHz * 2500))
+                nearestStep = CLng(freq + 2500 / 2) \ 2500
+                offset = CLng(Math.Abs(freq - nearestStep * 2500))
                 If offset = 0 Then
                     CurText.Text = Format$(Val(CurText.Text), "###.000000")
                 Else
@@ -407,10 +398,10 @@ Partial Public Class FrmMain
                     Exit Sub
                 End If
             Else
-                freq = CDbl(Val(CurString) * 1000000)
+                freq = Val(CurString) * 1000000
                 chIndex = CLng(freq + 3125 / 2) \ 3125
-                nearestMHz = CLng(freq + 6250 / 2) \ 6250
-                offset = CLng(Math.Abs(freq - nearestMHz * 6250))
+                nearestStep = CLng(freq + 6250 / 2) \ 6250
+                offset = CLng(Math.Abs(freq - nearestStep * 6250))
                 If offset = 0 Then
                     CurText.Text = Format$(Val(CurText.Text), "###.000000")
                 Else
@@ -447,7 +438,7 @@ Partial Public Class FrmMain
             Dim freq As Double
 
             If VHFmodel = True Then
-                freq = CDbl(Val(Current) * 1000000)
+                freq = Val(Current) * 1000000
 
                 If freq Mod 2500 = 0 Then       ' This validates for VHF here
                     sender.Text = Format$(Val(sender.Text), "###.000000")
@@ -463,7 +454,7 @@ Partial Public Class FrmMain
                     Exit Sub
                 End If
             Else
-                freq = CDbl(Val(Current) * 1000000)
+                freq = Val(Current) * 1000000
                 If freq Mod 3125 = 0 Then
 
                     sender.Text = Format$(Val(sender.Text), "###.000000")
@@ -492,7 +483,7 @@ Partial Public Class FrmMain
 
     End Sub
     Sub EnterFreq(ByRef e As System.Windows.Forms.KeyPressEventArgs, ByRef sender As RichTextBox)
-        Static SecondToken As Short
+        Static CaretPos As Short
         ' Quite a bit of setup for this, if a gotfocus event is in the list....
         Select Case e.KeyChar
             Case CChar(vbBack) 'the BackSpace key
@@ -503,7 +494,7 @@ Partial Public Class FrmMain
             Case "." ' Had to test for period first
                 If InStr(1, sender.Text, ".", CompareMethod.Text) Then
                     e.KeyChar = ChrW(0) ' Only one period allowed.
-                    e.Handled = True ' Added Here....
+                    e.Handled = True
                 End If
             Case Else
                 ' Do your own validation here. This just allows numbers current selection start
@@ -511,13 +502,13 @@ Partial Public Class FrmMain
                 ' To do that imbed period at 4th selection, then increment the selection
                 ' pointer so number goes after the period, OK is it will accept a number
                 ' as it acts like its "pushed" after.
-                SecondToken = CShort(sender.SelectionStart)
-                If SecondToken = 3 And InStr(1, sender.Text, ".", CompareMethod.Text) = 0 Then
+                CaretPos = sender.SelectionStart
+                If CaretPos = 3 And InStr(1, sender.Text, ".", CompareMethod.Text) = 0 Then
                     ' Insert the period here when you reach the third slot as a character
-                    sender.Text = Microsoft.VisualBasic.Left(sender.Text, SecondToken) + "." + Microsoft.VisualBasic.Right(sender.Text, Len(sender.Text) - SecondToken)
+                    sender.Text = Microsoft.VisualBasic.Left(sender.Text, CaretPos) + "." + Microsoft.VisualBasic.Right(sender.Text, Len(sender.Text) - CaretPos)
                     sender.SelectionAlignment = HorizontalAlignment.Center ' Centers select with Channel number display
-                    SecondToken = SecondToken + 1 ' Push in the selection pointer and length
-                    sender.SelectionStart = SecondToken
+                    CaretPos = CaretPos + 1 ' Push in the selection pointer and length
+                    sender.SelectionStart = CaretPos
                     If sender.SelectionLength > 0 Then sender.SelectionLength = sender.SelectionLength - 1
                 End If
                 If Not Char.IsDigit(e.KeyChar) Then e.Handled = True ' Now allow number entry
@@ -549,7 +540,7 @@ Partial Public Class FrmMain
         If MURS = True Then Exit Sub ' Because this isn't used for MURS
         If e.KeyChar = CChar(" ") Then
             e.KeyChar = ChrW(0) ' Kill the space character
-        ElseIf e.KeyChar = CChar(Chr(Keys.Escape)) Then
+        ElseIf e.KeyChar = Chr(Keys.Escape) Then
             rtbTxFreq1.Text = OldValue
             rtbTxFreq1.Select(0, rtbTxFreq1.Text.Length) ' Select Channel Number with Tx
         Else

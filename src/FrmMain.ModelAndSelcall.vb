@@ -4,7 +4,7 @@ Option Explicit On
 Partial Public Class FrmMain
     Inherits System.Windows.Forms.Form
 
-#Region " xx "
+#Region " Model and Selcall "
 
     ''' <summary>
     ''' Copies the properties of RadioList(SearchResult) into the model globals, so SearchResult
@@ -13,7 +13,7 @@ Partial Public Class FrmMain
     Sub ModelProperties()
 
         ' Band 0 means VHF; any other band value takes the UHF branch below.
-        VHFmodel = IIf(RadioList(SearchResult).Band = 0, True, False)
+        VHFmodel = (RadioList(SearchResult).Band = VHF_BAND)
         RadioType = RadioList(SearchResult).RadioType
         ' Trailing spaces are trimmed so the exact name matches in the Select blocks below work.
         ModelName = RTrim(RadioList(SearchResult).DefNamePref)
@@ -131,8 +131,6 @@ Partial Public Class FrmMain
         'needs saved and add it to radio.js of RadioData.
         'Therefore, when save is pressed, we have all the 
         'data we need to complete the operation
-
-        Dim Ctr As Byte = 0
 
         RadioData.UserPrefs.EECust = RTrim(rtbCustID.Text)
 

@@ -1,11 +1,6 @@
 Partial Public Class FrmMain
   Inherits System.Windows.Forms.Form
 
-#Region "Declarations"
-  Private d As System.Windows.Forms.OpenFileDialog
-
-#End Region
-
 #Region "Tuning"
   ''' <summary>
   ''' Starts tuning for the checked audio option. Codes 30 and 31 key the radio and send a live
@@ -211,9 +206,7 @@ Partial Public Class FrmMain
 
     TuningComm.SendInitRadio(4)
     TuningComm.ActivateRadioTx()
-    Dim txt As String = "*17"
-    Dim TxByteCnt As Integer = 6
-    TuningComm.SendCommandToRadio(txt, TxByteCnt, Echo, 2)
+    TuningComm.SendCommandToRadio("*17", 6, Echo, 2)
 
     _cmdTune_5.Enabled = False
     _cmdSave_5.Enabled = True
@@ -233,8 +226,7 @@ Partial Public Class FrmMain
       End Select
     End If
 
-    Dim HexValue As String = TuningComm.formattedHex(CByte(_hsbAdjust_5.Value), 2)
-    TuningComm.SendDatatoRadio(HexValue)
+    TuningComm.SendDatatoRadio(TuningComm.formattedHex(CByte(_hsbAdjust_5.Value), 2))
 
     _hsbAdjust_5.Enabled = True
 
@@ -245,7 +237,7 @@ Partial Public Class FrmMain
   ''' </summary>
   Private Sub TuneModBalance()
 
-    Dim TuningString As String = "*24"
+    Dim TuningString As String = cmd_Adj_Bal
 
     ' NowTuning is set to 3 only when rbAlignBal is checked. Otherwise it keeps its previous
     ' value, and that value picks the branches below.
@@ -255,8 +247,7 @@ Partial Public Class FrmMain
     End If
     TuningComm.SendInitRadio(4)
     TuningComm.ActivateRadioTx()
-    Dim TxByteCnt As Integer = 6
-    TuningComm.SendCommandToRadio(TuningString, TxByteCnt, Echo, 2)
+    TuningComm.SendCommandToRadio(TuningString, 6, Echo, 2)
 
     _cmdSave_2.Enabled = True
     cmdCancel_2.Enabled = True
@@ -296,16 +287,13 @@ Partial Public Class FrmMain
 
 #Region "COMMIT Data to Internal databases"
   Private Function CommitFreqData() As Boolean
-    Dim CommitFreqDataRetVal As Boolean = False
     ' Val reads non-numeric text as 0 instead of throwing, unlike the CByte conversions in the
     ' other commit routines. A value above 255 still makes CByte throw.
     currAlignmentData.FREF1 = CByte(Val(rtbFreqAdj.Text))
-    CommitFreqDataRetVal = True
-    Return CommitFreqDataRetVal
+    Return True
   End Function
 
   Private Function CommitVoiceData() As Boolean
-    Dim CommitVoiceDataRetVal As Boolean = False
     ' CByte throws on text that is empty, non-numeric or outside 0..255, so a failed commit shows
     ' up as an exception. The function returns True whenever it returns.
     currAlignmentData.WVDEV = CByte(rtbVoiceWB.Text)
@@ -313,30 +301,22 @@ Partial Public Class FrmMain
     currAlignmentData.NVQCDEV = CByte(rtbVoiceQCNB.Text)
     currAlignmentData.WVQCDEV = CByte(rtbVoiceQCWB.Text)
 
-    CommitVoiceDataRetVal = True
-    Return CommitVoiceDataRetVal
+    Return True
   End Function
 
   Private Function CommitToneData() As Boolean
-    Dim CommitToneDataRetVal As Boolean = False
     currAlignmentData.WQCDEV = CByte(rtbQCDevWB.Text)
     currAlignmentData.NQCDEV = CByte(rtbQCDevNB.Text)
-    CommitToneDataRetVal = True
-    Return CommitToneDataRetVal
+    Return True
   End Function
 
   Private Function CommitPowerData() As Boolean
-    Dim CommitPowerDataRetVal As Boolean = False
-
     currAlignmentData.PWRL = CByte(rtbLowPwr.Text)
 
-    CommitPowerDataRetVal = True
-    Return CommitPowerDataRetVal
+    Return True
   End Function
 
   Private Function CommitDTMFData() As Boolean
-
-    Dim CommitDTMFDataRetVal As Boolean = False
 
     ' Both deviation boxes must hold whole-byte text, or CByte throws before any timing value is
     ' committed.
@@ -394,8 +374,7 @@ Partial Public Class FrmMain
       RadioData.DTMFCodeTable.DtmfOff = CByte(Val(rtbDTMFOffTime.Text) / 1000 * 32) 'ms - > unit
     End If
 
-    CommitDTMFDataRetVal = True
-    Return CommitDTMFDataRetVal
+    Return True
 
   End Function
 
@@ -453,34 +432,34 @@ Partial Public Class FrmMain
     ' reaches the radio. DTMF timing held in RadioData.DTMFCodeTable is not part of this write.
     Dim TxIEStr As String
     'Program the Eeprom
-    TxIEStr = "*02" & formattedHexint(&HC0, 4) & formattedHex(currAlignmentData.FREF1, 2) & vbCr
+    TxIEStr = cmd_Write & formattedHexint(&HC0, 4) & formattedHex(currAlignmentData.FREF1, 2) & vbCr
     Call TuningComm.SendCommandToRadio(TxIEStr, 4, Globals.Echo, 6)
 
-    TxIEStr = "*02" & formattedHexint(&HC1, 4) & formattedHex(currAlignmentData.WVDEV, 2) & vbCr
+    TxIEStr = cmd_Write & formattedHexint(&HC1, 4) & formattedHex(currAlignmentData.WVDEV, 2) & vbCr
     Call TuningComm.SendCommandToRadio(TxIEStr, 4, Globals.Echo, 6)
-    TxIEStr = "*02" & formattedHexint(&HC2, 4) & formattedHex(currAlignmentData.NVDEV, 2) & vbCr
+    TxIEStr = cmd_Write & formattedHexint(&HC2, 4) & formattedHex(currAlignmentData.NVDEV, 2) & vbCr
     Call TuningComm.SendCommandToRadio(TxIEStr, 4, Globals.Echo, 6)
-    TxIEStr = "*02" & formattedHexint(&HC3, 4) & formattedHex(currAlignmentData.NVQCDEV, 2) & vbCr
-    Call TuningComm.SendCommandToRadio(TxIEStr, 4, Globals.Echo, 6)
-
-    TxIEStr = "*02" & formattedHexint(&HC4, 4) & formattedHex(currAlignmentData.WQCDEV, 2) & vbCr
-    Call TuningComm.SendCommandToRadio(TxIEStr, 4, Globals.Echo, 6)
-    TxIEStr = "*02" & formattedHexint(&HC5, 4) & formattedHex(currAlignmentData.NQCDEV, 2) & vbCr
+    TxIEStr = cmd_Write & formattedHexint(&HC3, 4) & formattedHex(currAlignmentData.NVQCDEV, 2) & vbCr
     Call TuningComm.SendCommandToRadio(TxIEStr, 4, Globals.Echo, 6)
 
-    TxIEStr = "*02" & formattedHexint(&HCA, 4) & formattedHex(currAlignmentData.PWRL, 2) & vbCr
+    TxIEStr = cmd_Write & formattedHexint(&HC4, 4) & formattedHex(currAlignmentData.WQCDEV, 2) & vbCr
     Call TuningComm.SendCommandToRadio(TxIEStr, 4, Globals.Echo, 6)
-    TxIEStr = "*02" & formattedHexint(&HCB, 4) & formattedHex(currAlignmentData.PWRLSLP1, 2) & vbCr
-    Call TuningComm.SendCommandToRadio(TxIEStr, 4, Globals.Echo, 6)
-    TxIEStr = "*02" & formattedHexint(&HCC, 4) & formattedHex(currAlignmentData.PWRLSLP2, 2) & vbCr
+    TxIEStr = cmd_Write & formattedHexint(&HC5, 4) & formattedHex(currAlignmentData.NQCDEV, 2) & vbCr
     Call TuningComm.SendCommandToRadio(TxIEStr, 4, Globals.Echo, 6)
 
-    TxIEStr = "*02" & formattedHexint(&HD1, 4) & formattedHex(currAlignmentData.WDTMFDEV, 2) & vbCr
+    TxIEStr = cmd_Write & formattedHexint(&HCA, 4) & formattedHex(currAlignmentData.PWRL, 2) & vbCr
     Call TuningComm.SendCommandToRadio(TxIEStr, 4, Globals.Echo, 6)
-    TxIEStr = "*02" & formattedHexint(&HD2, 4) & formattedHex(currAlignmentData.NDTMFDEV, 2) & vbCr
+    TxIEStr = cmd_Write & formattedHexint(&HCB, 4) & formattedHex(currAlignmentData.PWRLSLP1, 2) & vbCr
+    Call TuningComm.SendCommandToRadio(TxIEStr, 4, Globals.Echo, 6)
+    TxIEStr = cmd_Write & formattedHexint(&HCC, 4) & formattedHex(currAlignmentData.PWRLSLP2, 2) & vbCr
     Call TuningComm.SendCommandToRadio(TxIEStr, 4, Globals.Echo, 6)
 
-    TxIEStr = "*02" & formattedHexint(&HD8, 4) & formattedHex(currAlignmentData.WVQCDEV, 2) & vbCr
+    TxIEStr = cmd_Write & formattedHexint(&HD1, 4) & formattedHex(currAlignmentData.WDTMFDEV, 2) & vbCr
+    Call TuningComm.SendCommandToRadio(TxIEStr, 4, Globals.Echo, 6)
+    TxIEStr = cmd_Write & formattedHexint(&HD2, 4) & formattedHex(currAlignmentData.NDTMFDEV, 2) & vbCr
+    Call TuningComm.SendCommandToRadio(TxIEStr, 4, Globals.Echo, 6)
+
+    TxIEStr = cmd_Write & formattedHexint(&HD8, 4) & formattedHex(currAlignmentData.WVQCDEV, 2) & vbCr
     Call TuningComm.SendCommandToRadio(TxIEStr, 4, Globals.Echo, 6)
   End Sub
 #End Region
@@ -531,8 +510,6 @@ Partial Public Class FrmMain
   ''' Always returns True.
   ''' </summary>
   Public Function LoadMainFormData() As Boolean
-    Dim LoadMainFormDataRetVal As Boolean = False
-    Dim ExitNow As Boolean = False
     Reading = True
 
     Reading = False
@@ -540,8 +517,7 @@ Partial Public Class FrmMain
     EnableMenus()
 
     Me.Refresh()
-    LoadMainFormDataRetVal = True
-    Return LoadMainFormDataRetVal
+    Return True
   End Function
 
   ''' <summary>
@@ -641,7 +617,7 @@ Partial Public Class FrmMain
     Dim k As Integer
     DTMFCodeStr = ""
     For k = First To First + N - 1
-      DTMFCodeStr = DTMFCodeStr & Mid("0123456789*#ABCD", RadioData.DTMFCodeTable.DTMFData(Indx, k) + 1, 1)
+      DTMFCodeStr = DTMFCodeStr & Mid(DTMFstr, RadioData.DTMFCodeTable.DTMFData(Indx, k) + 1, 1)
     Next
   End Function
 
