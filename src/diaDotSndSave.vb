@@ -12,13 +12,12 @@ Public Class diaDotSndSave
 
     ''' <summary>
     ''' Each button's AccessibleDescription is its message code: 0 all, 1 reset, 2 assist, 3 low
-    ''' battery, 4 escalate. It is appended to "*97" and picks the address and packet size, so
+    ''' battery, 4 escalate. It is appended to "*97" and picks the reply length and wait time, so
     ''' editing it in the designer changes what is read.
     ''' </summary>
-    Private Sub cmdVoiceAlrt_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdAll.Click, cmd_Escalate.Click, cmdSaveResetMesg.Click, cmdLowBatt.Click, cmdSaveVoiceAlrt.Click
-        Dim inAdr As Long
-        Dim inAudCmd As String
-        Dim inPacketSize As Integer
+    Private Sub cmdSave_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdAll.Click, cmd_Escalate.Click, cmdSaveResetMesg.Click, cmdLowBatt.Click, cmdSaveVoiceAlrt.Click
+        Dim replyLength As Long
+        Dim waitSeconds As Integer
         Audio_File_Name = SaveAudioFileName()
         ' An empty name ends here before the cursor, status panel or radio are touched.
         If Audio_File_Name = "" Then Exit Sub
@@ -26,36 +25,35 @@ Public Class diaDotSndSave
         UpdateAudioStatusBarText("Reading Radio", "Reading Audio Data from Radio...")
         SetStatusBar()
         Refresh()
-        inAudCmd = "*97" & sender.AccessibleDescription
-        ' A code with no matching Case leaves address and packet size at 0, and they are still
+        ' A code with no matching Case leaves reply length and wait time at 0, and they are still
         ' sent.
         ' Each count is the message's bytes and the 5 bytes around them (its echo, checksum and
         ' CR LF), the lengths ProgramAudio takes back.
         Select Case sender.AccessibleDescription
             Case "0"
-                inAdr = 524293
-                inPacketSize = 75
+                replyLength = 524293
+                waitSeconds = 75
             Case "1"
-                inAdr = 196613
-                inPacketSize = 30
+                replyLength = 196613
+                waitSeconds = 30
             Case "2"
-                inAdr = 196613
-                inPacketSize = 30
+                replyLength = 196613
+                waitSeconds = 30
             Case "3"
-                inAdr = 65541
-                inPacketSize = 10
+                replyLength = 65541
+                waitSeconds = 10
             Case "4"
-                inAdr = 65541
-                inPacketSize = 10
+                replyLength = 65541
+                waitSeconds = 10
             Case "5"
-                inAdr = 65541
-                inPacketSize = 10
+                replyLength = 65541
+                waitSeconds = 10
             Case "6"
-                inAdr = 65541
-                inPacketSize = 10
+                replyLength = 65541
+                waitSeconds = 10
         End Select
         _diaDotSndSave = True
-        SendAudioCommandToRadio("*97" & sender.AccessibleDescription, inAdr, Echo, inPacketSize)
+        SendAudioCommandToRadio(cmd_Read_Flash & sender.AccessibleDescription, replyLength, Echo, waitSeconds)
         SaveAudioFile()
         ResetStatusBar()
         _diaDotSndSave = False

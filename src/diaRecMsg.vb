@@ -14,7 +14,7 @@ Public Class diaRecMsg
         If RecordMicStarted And Connected Then
             ' must close downloadMic files (command of "0")
             Call SendChar("0", 0, 1, Echo)
-            MsgBox("Cancel was pressed without pushing the Program button on the board. No message was recorded.", 16, "NO MESSAGE RECORDED!")
+            MsgBox("Cancel was pressed without pushing the Program button on the board. No message was recorded.", MsgBoxStyle.Critical, "NO MESSAGE RECORDED!")
         End If
         DialogResult = Windows.Forms.DialogResult.Cancel
         Me.Close()
@@ -47,8 +47,7 @@ Public Class diaRecMsg
             pnlMic.BringToFront()
             RecordMicStarted = True
             Echo = ""
-            Dim CommandToSend As String = "*601" + MsgNumber
-            Call SendCommandToRadio(CommandToSend, 0, Echo, 6)
+            Call SendCommandToRadio("*601" + MsgNumber, 0, Echo, 6)
             ' go ahead and program 
             FENMERIA.FrmMain.SerialPort1.DiscardInBuffer()
             FENMERIA.FrmMain.SerialPort1.DiscardOutBuffer()
@@ -79,8 +78,7 @@ Public Class diaRecMsg
         Cancel_Button.Visible = False
         Me.Refresh()
         Cursor = Cursors.WaitCursor
-        Dim CommandToSend As String = "*600" + MsgNumber
-        Call SendCommandToRadio(CommandToSend, 1, Echo, 6)
+        Call SendCommandToRadio("*600" + MsgNumber, 1, Echo, 6)
         ' Go into immediate mode, recording until program button is pushed
 
         ' Load the .wav file into memory
@@ -89,7 +87,7 @@ Public Class diaRecMsg
         ' indicate the program button is being pushed. The program HAS to know the program button is being pushed. 
         ' This is determined if Ltc2630LowEn (frmMain.Serialport1.RtsEnable = True)
         ' THus, to get program started, the process of loading the .wav file begins, the radio operator is informed to press the program button
-        ' after the command of SendCommandToRadio(CommandToSend, 1, Echo, 6) which puts the board in immediate mode.
+        ' after the command of SendCommandToRadio("*600" + MsgNumber, 1, Echo, 6) which puts the board in immediate mode.
 
         ' go ahead and program 
         RecordErrorTimer = 0
@@ -102,7 +100,7 @@ Public Class diaRecMsg
         Loop Until Rdy2Rec = True Or RecordErrorTimer > 400 Or Not Timer1.Enabled
         If RecordErrorTimer > 400 Then
             Timer1.Stop()
-            MsgBox("Message Record Error! No message has been recorded. Please power down the radio and return to the main form. Click OK to continue.", 16, "Message Record Error!")
+            MsgBox("Message Record Error! No message has been recorded. Please power down the radio and return to the main form. Click OK to continue.", MsgBoxStyle.Critical, "Message Record Error!")
             Me.Close()
             Return
         End If
@@ -180,10 +178,9 @@ Public Class diaRecMsg
 
         End If
     End Sub
-    Private Sub cmdRecordMic_Click_1(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdRecordMic.Click
+    Private Sub cmdRecordMic_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdRecordMic.Click
         Timer1.Enabled = True
-        Dim CommandToSend As String = "*601" + MessageNumb
-        Call SendCommandToRadio(CommandToSend, 6, Echo, 1)
+        Call SendCommandToRadio("*601" + MessageNumb, 6, Echo, 1)
         FrmMain.Cursor = Cursors.Default
         Close()
     End Sub

@@ -78,10 +78,8 @@ Error_Handler:
         ' Set before ProgramAudio so the box below has text when it returns False.
         msgtext = "No message was programmed."
         msgtitle = "NO MESSAGE PROGRAMMED!"
-        Dim msgstr As String = "????"
-        Dim msgnum As Integer = 0
 
-        SendCommandToRadio(msgstr, msgnum, Echo, 6)
+        SendCommandToRadio("????", 0, Echo, 6)
         If rbSnd.Checked Then
             If ProgramAudio(sender, GetAudioFileName()) Then
                 ResetStatusBar()
@@ -102,18 +100,13 @@ Error_Handler:
     cmdSenDetOffPlay.Click, _
     cmdLowBattPlay.Click
 
-        Dim PlayBackMsg As String = "????"
-        Dim msgnum As Integer = 0
-
-        ' Every playback first sends "????" with msgnum 0, then the "*61" command with msgnum 1.
-        SendCommandToRadio(PlayBackMsg, msgnum, Echo, 6)
+        ' Every playback first sends "????" with NumEcho 0, then the "*61" command with NumEcho 1.
+        SendCommandToRadio("????", 0, Echo, 6)
 
         ' The button's AccessibleDescription, set in the designer, picks the message: Assist "2",
         ' Reset "1", Low Battery "3", Escalate "4". Reset Play sends "*611". Changing a
         ' description changes which message plays.
-        PlayBackMsg = "*61" & sender.AccessibleDescription
-        msgnum = 1
-        SendCommandToRadio(PlayBackMsg, msgnum, Echo, 6)
+        SendCommandToRadio(cmd_Play_Msg & sender.AccessibleDescription, 1, Echo, 6)
         FrmMain.Cursor = Cursors.Default
     End Sub
 
