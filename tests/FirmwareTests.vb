@@ -1,6 +1,6 @@
 Imports System.IO
 
-''' <summary>Job 12, Upgrade Firmware, against the radio stand-in (RadioLink).</summary>
+''' <summary>Upgrade Firmware, against the radio stand-in (RadioLink).</summary>
 Public Class FirmwareTests
     Private Shared ReadOnly Srec As String = Path.GetFullPath(Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "../../../firmware.srec"))
 

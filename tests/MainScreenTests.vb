@@ -1,5 +1,5 @@
 ''' <summary>
-''' Job 14 and the loading of the main screen (issue 4): the screen loaded as Read Radio loads it,
+''' The loading of the main screen: the screen loaded as Read Radio loads it,
 ''' committed again, saved and opened through the File menu, and typed into.
 ''' </summary>
 Public Class MainScreenTests
@@ -19,7 +19,7 @@ Public Class MainScreenTests
 
     ''' <summary>What Read Radio does once the radio has answered *07 and *08 (FrmMain.ReadRadio).</summary>
     Private Shared Function Read(m As Byte(), Optional model As String = "QUARINOR-151") As FrmMain
-        IO.File.WriteAllText("devices.txt", "USB\VID_0425&PID_041C\0001" & vbTab & "USB Serial Port (COM3)" & vbLf)
+        IO.File.WriteAllText("devices.txt", RadioLink.Line & vbLf)
         Dim form = AfterRead.Loaded(Sub(b) Array.Copy(m, b, 1024), model)
         form.gbMain_2.Visible = True
         form.tsmFileSave.Enabled = True

@@ -1,5 +1,5 @@
 Public Class ProgramIdTests
-    Private Shared Function Radio() As FrmMain
+    Private Shared Function LoadedForm() As FrmMain
         Return AfterRead.Loaded(Sub(b)
                                     b(81) = &H12 : b(82) = &H34 : b(83) = &H50
                                     b(86) = 12384 \ 256 : b(87) = 12384 Mod 256     ' 150 MHz
@@ -14,7 +14,7 @@ Public Class ProgramIdTests
     <Fact>
     Public Sub ShowsTheRadioAndOkKeepsTheEditedIdForProgramming()
         Ui.Run(Sub()
-                   Dim form = Radio()
+                   Dim form = LoadedForm()
                    form.tsmProgramID.PerformClick()
                    Assert.True(form.gbProgID.Visible)
                    Assert.Equal("Case Serial Number: CASE000042", form.lblSERIALN.Text)
@@ -40,7 +40,7 @@ Public Class ProgramIdTests
     <Fact>
     Public Sub CancelRestoresTheId()
         Ui.Run(Sub()
-                   Dim form = Radio()
+                   Dim form = LoadedForm()
                    form.tsmProgramID.PerformClick()
                    form.rtbFinger.Focus()
                    form.rtbFinger.Text = "QQQ"

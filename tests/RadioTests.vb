@@ -1,5 +1,5 @@
 ''' <summary>
-''' Jobs 1 to 3 against the radio stand-in (RadioLink): connecting with -ar, Read Radio and Program
+''' Against the radio stand-in (RadioLink): connecting with -ar, Read Radio and Program
 ''' Radio, and the menus around them.
 ''' </summary>
 Public Class RadioTests

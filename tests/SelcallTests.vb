@@ -1,6 +1,6 @@
 Public Class SelcallTests
     ''' <summary>Table tones 1000, 1050, ... Hz, factory tones 600, 700, ... Hz; delay 10 and duration 3 ticks.</summary>
-    Private Shared Function Radio() As FrmMain
+    Private Shared Function LoadedForm() As FrmMain
         Return AfterRead.Loaded(Sub(b)
                                     b(327) = 10 : b(328) = 3
                                     For i = 0 To 14
@@ -10,7 +10,7 @@ Public Class SelcallTests
                                 End Sub)
     End Function
 
-    Private Shared Sub Type(ByVal box As RichTextBox, ByVal text As String, ByVal nextBox As Control)
+    Private Shared Sub EnterText(ByVal box As RichTextBox, ByVal text As String, ByVal nextBox As Control)
         box.Focus()
         box.Text = text
         nextBox.Focus()
@@ -19,12 +19,12 @@ Public Class SelcallTests
     <Fact>
     Public Sub OkStoresTheEditedTableForProgramming()
         Ui.Run(Sub()
-                   Dim form = Radio()
+                   Dim form = LoadedForm()
                    form.tsmSelcallFrequencyTablle.PerformClick()
                    Assert.True(form.gbSelcall.Visible)
                    Assert.Equal({"1000", "1450", "1700", "312", "93"}, {form.rtbIDCode0.Text, form.rtbIDCode9.Text, form.rtbIDCodeE.Text, form.rtbIDDelay.Text, form.rtbIDDuration.Text})
-                   Type(form.rtbIDCode0, "1500", form.rtbIDDelay)
-                   Type(form.rtbIDDelay, "1000", form.OK_Button)
+                   EnterText(form.rtbIDCode0, "1500", form.rtbIDDelay)
+                   EnterText(form.rtbIDDelay, "1000", form.OK_Button)
                    form.OK_Button.PerformClick()
                    Assert.False(form.gbSelcall.Visible)
                    ExpRadioDataToOutbuf(RadioData, RadioType, ModelName, fwrev, MemMapId)
@@ -36,10 +36,10 @@ Public Class SelcallTests
     <Fact>
     Public Sub CancelRestoresTheTable()
         Ui.Run(Sub()
-                   Dim form = Radio()
+                   Dim form = LoadedForm()
                    form.tsmSelcallFrequencyTablle.PerformClick()
-                   Type(form.rtbIDCode3, "2000", form.rtbIDDuration)
-                   Type(form.rtbIDDuration, "500", form.Cancel_Button)
+                   EnterText(form.rtbIDCode3, "2000", form.rtbIDDuration)
+                   EnterText(form.rtbIDDuration, "500", form.Cancel_Button)
                    form.Cancel_Button.PerformClick()
                    Assert.Equal({"1150", "93"}, {form.rtbIDCode3.Text, form.rtbIDDuration.Text})
                    Assert.Equal({1150.0F, 3.0F}, {RadioData.IDCodeTable.IDCODE(3), CSng(RadioData.IDCodeTable.IDDuration)})
@@ -50,7 +50,7 @@ Public Class SelcallTests
     <Fact>
     Public Sub ResetLoadsTheFactoryTable()
         Ui.Run(Sub()
-                   Dim form = Radio()
+                   Dim form = LoadedForm()
                    form.tsmSelcallFrequencyTablle.PerformClick()
                    form.cmdResetSelCall.PerformClick()
                    form.OK_Button.PerformClick()
@@ -64,9 +64,9 @@ Public Class SelcallTests
     <InlineData("449")>
     Public Sub AToneOutside450To2110HzIsRefused(ByVal tone As String)
         Ui.Run(Sub()
-                   Dim form = Radio()
+                   Dim form = LoadedForm()
                    form.tsmSelcallFrequencyTablle.PerformClick()
-                   Dim said = Ui.Answering(DialogResult.OK, Sub() Type(form.rtbIDCode5, tone, form.rtbIDCode6))
+                   Dim said = Ui.Answering(DialogResult.OK, Sub() EnterText(form.rtbIDCode5, tone, form.rtbIDCode6))
                    Assert.Equal({"Out of Range!: Value must be between 450 and 2110"}, said)
                    Assert.Equal("1250", form.rtbIDCode5.Text)
                    form.Cancel_Button.PerformClick()
@@ -80,9 +80,9 @@ Public Class SelcallTests
     <InlineData("100", "93", 3)>
     Public Sub TheDelayIsShownAndStoredInWholeTicks(ByVal typed As String, ByVal shown As String, ByVal ticks As Byte)
         Ui.Run(Sub()
-                   Dim form = Radio()
+                   Dim form = LoadedForm()
                    form.tsmSelcallFrequencyTablle.PerformClick()
-                   Type(form.rtbIDDelay, typed, form.OK_Button)
+                   EnterText(form.rtbIDDelay, typed, form.OK_Button)
                    Assert.Equal(shown, form.rtbIDDelay.Text)
                    form.OK_Button.PerformClick()
                    Assert.Equal(ticks, RadioData.IDCodeTable.IDDelay)

@@ -2,7 +2,7 @@ Public Class StartTests
     <Fact>
     Public Sub StartsConnectedWhenTheRadioIsInTheDeviceList()
         Ui.Run(Sub()
-                   IO.File.WriteAllText("devices.txt", "USB\VID_0425&PID_041C\0001" & vbTab & "USB Serial Port (COM3)" & vbLf)
+                   IO.File.WriteAllText("devices.txt", RadioLink.Line & vbLf)
                    Dim form = Ui.Program()
                    Assert.StartsWith("FENMERIA ver: ", form.Text)
                    Assert.True(Ui.WaitFor(Function() form.lblComStatus.Text = "Connected"))

@@ -1,5 +1,5 @@
 ''' <summary>
-''' Job 10, Edit > Tune Radio, against the radio stand-in (RadioLink): each test reads the radio,
+''' Edit > Tune Radio, against the radio stand-in (RadioLink): each test reads the radio,
 ''' opens the tune screen and leaves it with Exit.
 ''' </summary>
 Public Class TuneTests

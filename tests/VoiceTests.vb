@@ -1,7 +1,7 @@
 Imports System.IO
 
 ''' <summary>
-''' Job 13, voice messages, against the radio stand-in: a main screen Record button opens Custom
+''' Voice messages, against the radio stand-in: a main screen Record button opens Custom
 ''' Messages, where a .wav file is played into the radio, and .snd files are saved and uploaded.
 ''' </summary>
 Public Class VoiceTests
