@@ -208,8 +208,7 @@ Module Radio
         ElseIf cmd = "*06" Then
             Send("66" & rev & CRLF)
         ElseIf cmd = "*08" Then
-            Dim reply = Latin1.GetBytes("88").Concat(memory).Concat({CByte(Sum(memory))}).Concat(Latin1.GetBytes(CRLF)).ToArray()
-            Send(reply)
+            Send(Latin1.GetBytes("88").Concat(memory).Concat({CByte(Sum(memory))}).Concat(Latin1.GetBytes(CRLF)).ToArray())
             Note("memory read")
         ElseIf cmd = "*00" Then
             ' Back to normal mode: answers with the count of bytes written since and the memory's sum.
