@@ -627,7 +627,7 @@ RETRY:
         ' Tx_Display bit
         ' Automatic state change back to normal-on message enable bit
 
-        RadioData.UserPrefs.SupressMsg = IIf((inbuf(134) And &H80) <> 0, 1, 0)
+        RadioData.UserPrefs.SuppressMsg = IIf((inbuf(134) And &H80) <> 0, 1, 0)
         RadioData.UserPrefs.PS_Time = IIf((inbuf(134) And &H40) <> 0, 1, 0)
         RadioData.UserPrefs.AppPwrBattMsg = IIf((inbuf(134) And &H20) <> 0, 1, 0)
 
@@ -929,7 +929,7 @@ ID_2Tone_Scale_Error:
         'Use bit it is parked so it will read as a "0" when you bring it into
         'a programmer. If you do not do this you will create zombie radios!
 
-        RadioData.UserPrefs.SupressMsg = IIf((inbuf(134) And &H80) <> 0, 1, 0)
+        RadioData.UserPrefs.SuppressMsg = IIf((inbuf(134) And &H80) <> 0, 1, 0)
         RadioData.UserPrefs.PS_Time = IIf((inbuf(134) And &H40) <> 0, 1, 0)
         RadioData.UserPrefs.AppPwrBattMsg = IIf((inbuf(134) And &H20) <> 0, 1, 0)
         ' Bit &H04 is EnEscalateChan here, where the non-expanded reader uses it for
@@ -937,7 +937,7 @@ ID_2Tone_Scale_Error:
         RadioData.UserPrefs.EnEscalateChan = IIf((inbuf(134) And 4) <> 0, 1, 0)
         'Reversed logic: a 1 NOT 0 in this bit means DISABLED
         'This is to ensure legacy NG radios are disabled by this function in their factory state
-        ' PTTProgEn keeps the bit as ExpRadioDataToOutbuf writes it; ComitExpandData3 inverts it.
+        ' PTTProgEn keeps the bit as ExpRadioDataToOutbuf writes it; CommitExpandedData inverts it.
         RadioData.UserPrefs.PTTProgEn = IIf((inbuf(134) And &H2) <> 0, 1, 0)
         RadioData.UserPrefs.LBFAFB = IIf((inbuf(134) And &H1) <> 0, 1, 0)
 
@@ -1169,7 +1169,7 @@ ID_2Tone_Scale_Error:
         'NOTE NOTE NOTE: The TX Disable Test Mode has been disabled in the firmware.
         'But not from this programmer. It must be set from the radio using
         'the "A" style commands (for now)
-        If RadioData.UserPrefs.SupressMsg Then outBuf(134) = outBuf(134) Or &H80
+        If RadioData.UserPrefs.SuppressMsg Then outBuf(134) = outBuf(134) Or &H80
         If RadioData.UserPrefs.PS_Time Then outBuf(134) = outBuf(134) Or &H40
         If RadioData.UserPrefs.AppPwrBattMsg Then outBuf(134) = outBuf(134) Or &H20
         If RadioData.UserPrefs.EnLocationMsg Then outBuf(134) = outBuf(134) Or &H4
@@ -1422,7 +1422,7 @@ ID_2Tone_Scale_Error:
         'NOTE NOTE NOTE: The TX Disable Test Mode has been disabled in the firmware.
         'But not from this programmer. It must be set from the radio using
         'the "A" style commands (for now)
-        If RadioData.UserPrefs.SupressMsg Then outBuf(134) = outBuf(134) Or &H80
+        If RadioData.UserPrefs.SuppressMsg Then outBuf(134) = outBuf(134) Or &H80
         If RadioData.UserPrefs.PS_Time Then outBuf(134) = outBuf(134) Or &H40
         If RadioData.UserPrefs.AppPwrBattMsg Then outBuf(134) = outBuf(134) Or &H20
         If RadioData.UserPrefs.EnEscalateChan Then outBuf(134) = outBuf(134) Or &H4
@@ -1738,7 +1738,7 @@ max_bytes:
                 PAccumLen = PAccumLen + TmpBufLen
                 progressValue = Int(PAccumLen / count * 100)
                 If progressValue > 100 Then progressValue = 100
-                If _diaDotSndSave Then
+                If SavingDotSnd Then
                     diaDotSndSave.ProgressBar1.Value = progressValue
                     diaDotSndSave.ProgressBar1.Refresh()
                 Else

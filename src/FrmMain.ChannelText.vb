@@ -122,10 +122,10 @@ Partial Public Class FrmMain
         If (RadioData.ChanStruct(Index, 4) And &H30) = &H30 Then
             MakeConvString.Add("Selcall")
             tempStr = "Unit "
-            For i = 0 To RadioData.DecodeInfo(Index).DTMFSellDecode_NumDigits - 1
+            For i = 0 To RadioData.DecodeInfo(Index).DTMFSelDecode_NumDigits - 1
                 ' Mid is 1-based, hence the +1. Selcall digits map to 0–9. A stored value of 10 or
                 ' more starts past the end and adds nothing.
-                tempStr = tempStr & Mid("0123456789", RadioData.DecodeInfo(Index).DTMFSellDecodeData(i) + 1, 1)
+                tempStr = tempStr & Mid("0123456789", RadioData.DecodeInfo(Index).DTMFSelDecodeData(i) + 1, 1)
             Next i
             If RadioData.DecodeInfo(Index).GroupCall = True Then
                 tempStr = tempStr & vbCrLf & "Group "
@@ -142,9 +142,9 @@ Partial Public Class FrmMain
         ElseIf (RadioData.ChanStruct(Index, 4) And &H20) = &H20 Then
             MakeConvString.Add("DTMF")
             tempStr = "Unit "
-            For i = 0 To RadioData.DecodeInfo(Index).DTMFSellDecode_NumDigits - 1
+            For i = 0 To RadioData.DecodeInfo(Index).DTMFSelDecode_NumDigits - 1
                 ' DTMF digit values 0–15 map to 0–9, A–D, * and #.
-                tempStr = tempStr & Mid(DTMFstr2, RadioData.DecodeInfo(Index).DTMFSellDecodeData(i) + 1, 1)
+                tempStr = tempStr & Mid(DTMFstr2, RadioData.DecodeInfo(Index).DTMFSelDecodeData(i) + 1, 1)
             Next i
             If RadioData.DecodeInfo(Index).GroupCall = True Then
                 tempStr = tempStr & vbCrLf & "Group "
@@ -203,13 +203,13 @@ Partial Public Class FrmMain
             MakeConvString.Add("Selcall")
             tempStr = "Unit "
             For i = 0 To RadioData.EncodeInfo(Index).DTMF_Sel_NumDigits - 1
-                tempStr = tempStr & Mid("0123456789", RadioData.EncodeInfo(Index).DTMFSellData(i) + 1, 1)
+                tempStr = tempStr & Mid("0123456789", RadioData.EncodeInfo(Index).DTMFSelData(i) + 1, 1)
             Next i
         ElseIf (RadioData.ChanStruct(Index, 6) And &H20) = &H20 Then
             MakeConvString.Add("DTMF")
             tempStr = "Unit "
             For i = 0 To RadioData.EncodeInfo(Index).DTMF_Sel_NumDigits - 1
-                tempStr = tempStr & Mid(DTMFstr2, RadioData.EncodeInfo(Index).DTMFSellData(i) + 1, 1)
+                tempStr = tempStr & Mid(DTMFstr2, RadioData.EncodeInfo(Index).DTMFSelData(i) + 1, 1)
             Next i
         ElseIf (RadioData.ChanStruct(Index, 6) And &H10) = &H10 Then
             MakeConvString.Add("2-Tone")
@@ -291,7 +291,7 @@ Partial Public Class FrmMain
         ElseIf lblComStatus.Text = "Connected" And (e.Control And e.KeyCode = Keys.U) Then
             ' The form is repainted before the firmware handler runs.
             Me.Refresh()
-            Call tsmradioFirmware_Click(sender, New System.EventArgs())
+            Call tsmUpgradeFirmware_Click(sender, New System.EventArgs())
         End If
     End Sub
 

@@ -11,12 +11,12 @@ Partial Public Class FrmMain
     ''' Copies the form into RadioData. Channel index 0 is always written, and index 1 only when
     ''' EscalatePlus. Returns False after showing a message when any check or conversion fails.
     ''' </summary>
-    Public Function ComitExpandData3() As Boolean
+    Public Function CommitExpandedData() As Boolean
 
         Dim Indx As Byte
         Dim Temp As String
         Dim JData As Long
-        ComitExpandData3 = True
+        CommitExpandedData = True
 
         ' Any runtime error jumps to Warn and returns False. Fields written before the failing
         ' step stay changed in RadioData.
@@ -379,7 +379,7 @@ Warn:   'Catch invalid input data. See last line of Function.
         ReadRadio()
     End Sub
 
-    Private Sub tsmradioFirmware_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles tsmUpgradeFirmware.Click
+    Private Sub tsmUpgradeFirmware_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles tsmUpgradeFirmware.Click
         Dim MapId As Integer
         Dim RType As Byte
         Dim Rev As Single

@@ -38,7 +38,7 @@ Partial Public Class FrmMain
     ''' <summary>
     ''' wParam codes sent with WM_DEVICECHANGE. They are listed by name, not in numeric order.
     ''' </summary>
-    Public Enum WM_DEVICECHANGE_WPPARAMS As Integer
+    Public Enum WM_DEVICECHANGE_WPARAMS As Integer
 
         DBT_CONFIGCHANGECANCELED = 25
         DBT_CONFIGCHANGED = 24

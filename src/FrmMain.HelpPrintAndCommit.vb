@@ -128,7 +128,7 @@ Partial Public Class FrmMain
             If C = 1 Then Lines.AddRange({"2nd Escalate Channel:", IIf(RadioData.UserPrefs.EnEscalateChan, "Yes", "No")})
             ' Byte 0 is zero for a table frequency, whose table value is in byte 1.
             If RadioData.ChanStruct(C, 0) = 0 Then
-                K = TableFreqStr(RadioData.ChanStruct(C, 1))
+                K = TableFreqIndex(RadioData.ChanStruct(C, 1))
                 Lines.AddRange({"Frequency Table #:", dot_star_tag(RadioData.FreqTable(K), RadioData.BWTable(K))})
             Else
                 Lines.AddRange({"Transmit Frequency:", freqToStr(RadioData.ChanStruct(C, 0) * 256 + RadioData.ChanStruct(C, 1)) & " MHz"})
@@ -212,18 +212,18 @@ Partial Public Class FrmMain
         End Select
     End Sub
 
-    Public Function ComitData() As Boolean
+    Public Function CommitData() As Boolean
         ' The result is False only when the radio options fail to commit.
         Dim bOK As Boolean = True
 
-        If Not ComitRadioOpt() Then
+        If Not CommitRadioOpt() Then
             bOK = False
         End If
 
         Return bOK
     End Function
 
-    Public Function ComitInputData() As Boolean
+    Public Function CommitInputData() As Boolean
         Dim bOK As Boolean
 
         'Transmitter: frequency, subchannel, and tone 
@@ -588,7 +588,7 @@ Partial Public Class FrmMain
 
         Return bOK
     End Function
-    Public Function ComitRadioOpt() As Boolean
+    Public Function CommitRadioOpt() As Boolean
         ' Any runtime error in the assignments below jumps to the handler, which shows a message
         ' and returns False.
         On Error GoTo CommitFormData
@@ -605,7 +605,7 @@ Partial Public Class FrmMain
 
 CommitFormData:
         ' check for any errors/exceptions here
-        ComitRadioOpt = False
+        CommitRadioOpt = False
         MsgBox("Error saving form data....Radio Options", vbOKOnly, "Form System Error")
 
     End Function

@@ -304,7 +304,7 @@ Partial Public Class FrmMain
     ''' Fills the alignment fields from currAlignmentData and the DTMF timing fields from RadioData,
     ''' and centres each one.
     ''' </summary>
-    Public Sub Load_Alingment_Data()
+    Public Sub Load_Alignment_Data()
 
         rtb_AlignFreq.Text = freqToStrRange(RadioData.ReadOnlys.ALGNFREQ)
         rtb_AlignFreq.SelectionAlignment = HorizontalAlignment.Center                                ' Center cell after filling.
@@ -365,13 +365,13 @@ Partial Public Class FrmMain
     ''' Puts the RestoreAlignmentData values back into the alignment fields, then calls
     ''' Program_Align.
     ''' </summary>
-    Public Sub Restore_Alingment_Data()
+    Public Sub Restore_Alignment_Data()
 
         rtb_AlignFreq.Text = freqToStrRange(RadioData.ReadOnlys.ALGNFREQ)
         rtb_AlignFreq.SelectionAlignment = HorizontalAlignment.Center                                ' Center cell after filling.
 
 
-        ' Same distance-from-255 conversion as in Load_Alingment_Data.
+        ' Same distance-from-255 conversion as in Load_Alignment_Data.
         rtbFreqAdj.Text = Math.Abs(RestoreAlignmentData.FREF1 - 255)
         rtbVoiceWB.Text = RestoreAlignmentData.WVDEV
         rtbVoiceNB.Text = RestoreAlignmentData.NVDEV

@@ -23,7 +23,7 @@ Partial Public Class FrmMain
         Me.Refresh() ' Allows the screen to redraw while processiong....
 
         If ExpandedModel = True Then
-            If ComitExpandData3() = False Then
+            If CommitExpandedData() = False Then
                 Beep()
                 MsgBox("Error saving form data...", MsgBoxStyle.OkCancel, "Form System Error")
                 Me.Show()
@@ -33,7 +33,7 @@ Partial Public Class FrmMain
                 Exit Sub
             End If
         Else
-            If ComitData() = False Then
+            If CommitData() = False Then
                 Beep()
                 MsgBox("Error saving form data...", MsgBoxStyle.OkCancel, "Form System Error")
                 Me.Show()
@@ -194,7 +194,7 @@ Partial Public Class FrmMain
         DisableMenus()
 
         ' Move all the screen data to RadioData
-        If ComitExpandData3() = False Then
+        If CommitExpandedData() = False Then
             Beep()
             MsgBox("Error saving form data...", MsgBoxStyle.OkCancel, "Form System Error")
             Me.Show()

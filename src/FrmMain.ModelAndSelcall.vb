@@ -123,7 +123,7 @@ Partial Public Class FrmMain
 
     ''' <summary>
     ''' The customer ID and the rest of the screen are copied into RadioData here; False when
-    ''' ComitExpandData3 refuses a field.
+    ''' CommitExpandedData refuses a field.
     ''' </summary>
     Public Function CommitMainFormData() As Boolean
 
@@ -136,7 +136,7 @@ Partial Public Class FrmMain
 
         OldValue = ""                       'Need a reset for completion.
 
-        Return ComitExpandData3()
+        Return CommitExpandedData()
     End Function
 
     Sub Load_Selcall_Data()

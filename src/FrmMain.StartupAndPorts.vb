@@ -42,7 +42,7 @@ Partial Public Class FrmMain
         ' ChanIndex 1 to 4 are inputs, 6 is the program ID and 7 is Selcall.
         If ChanIndex >= 1 And ChanIndex <= 4 Then
             ' The input panel is hidden only when the commit succeeds.
-            If ComitExpandData3() Then
+            If CommitExpandedData() Then
                 gbInput1.Visible = False
             End If
         ElseIf ChanIndex = 6 Then

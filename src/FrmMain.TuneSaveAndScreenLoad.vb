@@ -521,7 +521,7 @@ Partial Public Class FrmMain
   End Function
 
   ''' <summary>
-  ''' Fills the main screen from RadioData, the inverse of ComitExpandData3: channel index 0, and
+  ''' Fills the main screen from RadioData, the inverse of CommitExpandedData: channel index 0, and
   ''' index 1 when EscalatePlus. loading keeps the table handlers quiet. The QC/DQC combos are set
   ''' before their invert boxes and cmbEscMsgOn before chkEscalateEn, whose handlers clear them.
   ''' </summary>
@@ -532,7 +532,7 @@ Partial Public Class FrmMain
 
     ' A table channel has byte 0 = 0 and its table value in byte 1; a typed one its frequency code.
     If RadioData.ChanStruct(0, 0) = 0 Then
-      cmbTxFrqTable1_2.SelectedIndex = TableFreqStr(RadioData.ChanStruct(0, 1)) + 1
+      cmbTxFrqTable1_2.SelectedIndex = TableFreqIndex(RadioData.ChanStruct(0, 1)) + 1
       rtbTxFreq1_2.Text = FormatFreq(RadioData.FreqTable(cmbTxFrqTable1_2.SelectedIndex - 1))
       chkWidebandINPUT_2.Enabled = False
     Else
@@ -578,7 +578,7 @@ Partial Public Class FrmMain
 
     If EscalatePlus Then
       If RadioData.ChanStruct(1, 0) = 0 Then
-        cmbTxFrqTable1_3.SelectedIndex = TableFreqStr(RadioData.ChanStruct(1, 1)) + 1
+        cmbTxFrqTable1_3.SelectedIndex = TableFreqIndex(RadioData.ChanStruct(1, 1)) + 1
         rtbTxFreq1_3.Text = FormatFreq(RadioData.FreqTable(cmbTxFrqTable1_3.SelectedIndex - 1))
         chkWidebandINPUT_3.Checked = Not RadioData.BWTable(cmbTxFrqTable1_3.SelectedIndex - 1)
         chkWidebandINPUT_3.Enabled = False
@@ -664,7 +664,7 @@ Partial Public Class FrmMain
 
     Load_Selcall_Data()
 
-    Load_Alingment_Data()
+    Load_Alignment_Data()
   End Sub
 
 #End Region

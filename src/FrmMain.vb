@@ -98,9 +98,9 @@ Partial Public Class FrmMain
     Protected Overrides Sub WndProc(ByRef m As Message)
         If m.Msg = WM_DEVICECHANGE Then
             Select Case m.WParam.ToInt32()
-                Case WM_DEVICECHANGE_WPPARAMS.DBT_DEVICEREMOVECOMPLETE
+                Case WM_DEVICECHANGE_WPARAMS.DBT_DEVICEREMOVECOMPLETE
                     DisableMenusNoComm()
-                Case WM_DEVICECHANGE_WPPARAMS.DBT_DEVICEARRIVAL
+                Case WM_DEVICECHANGE_WPARAMS.DBT_DEVICEARRIVAL
                     StartThread()
             End Select
         End If

@@ -290,7 +290,7 @@ Module Globals
     Public Audio_File_Name As String
     Public MessageNumb As String
     Public AUD_Dnld_Time As Double
-    Public _diaDotSndSave As Boolean = False
+    Public SavingDotSnd As Boolean = False
     ''' <summary>
     ''' Each command is three characters: '*' followed by two digits.
     ''' </summary>

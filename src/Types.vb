@@ -163,8 +163,8 @@ Module Types
     Structure t_ANIEntry
         Dim NumDigits As Byte
         <VBFixedArray(9)> Dim ANIData() As Byte
-        Dim DTMFSellDecode_NumDigits As Byte
-        <VBFixedArray(7)> Dim DTMFSellDecodeData() As Byte
+        Dim DTMFSelDecode_NumDigits As Byte
+        <VBFixedArray(7)> Dim DTMFSelDecodeData() As Byte
         Dim DTMF_All_NumDigits As Byte
         <VBFixedArray(7)> Dim DTMF_All_Data() As Byte
         Dim DTMF_Group_NumDigits As Byte
@@ -173,7 +173,7 @@ Module Types
         <VBFixedArray(7)> Dim DTMF_Sec_Data() As Byte
         Public Sub Initialize()
             ReDim ANIData(0 To 9)
-            ReDim DTMFSellDecodeData(0 To 7)
+            ReDim DTMFSelDecodeData(0 To 7)
             ReDim DTMF_All_Data(0 To 7)
             ReDim DTMF_Group_Data(0 To 7)
             ReDim DTMF_Sec_Data(0 To 7)
@@ -184,7 +184,7 @@ Module Types
         Dim InbandDecodeMode As Byte ' LTR-EXT, DTMF, 2-Tone, 
         Dim TwoToneEnabled As Byte
 
-        Dim DTMFSellDecode_NumDigits As Byte
+        Dim DTMFSelDecode_NumDigits As Byte
         Dim AllCall As Boolean
         Dim GroupCall As Boolean
         Dim MonTrip As Boolean
@@ -204,7 +204,7 @@ Module Types
         Dim SQ_Chan_Sel As Boolean
         ' End 2-Tone
         ' DTMF
-        <VBFixedArray(7)> Dim DTMFSellDecodeData() As Byte
+        <VBFixedArray(7)> Dim DTMFSelDecodeData() As Byte
         Dim DTMF_All_NumDigits As Byte
 
         <VBFixedArray(7)> Dim DTMF_All_Data() As Byte
@@ -215,7 +215,7 @@ Module Types
         ' End DTMF
         Dim DecodeTableNumber As Byte
         Public Sub Initialize()
-            ReDim DTMFSellDecodeData(0 To 7)
+            ReDim DTMFSelDecodeData(0 To 7)
             ReDim DTMF_All_Data(0 To 7)
             ReDim DTMF_Group_Data(0 To 7)
         End Sub
@@ -286,9 +286,9 @@ Module Types
         Dim Duration2 As Byte
         Dim TwoToneTable As Byte
         Dim DTMF_Sel_NumDigits As Byte
-        <VBFixedArray(10)> Dim DTMFSellData() As Byte
+        <VBFixedArray(10)> Dim DTMFSelData() As Byte
         Public Sub Initialize()
-            ReDim DTMFSellData(0 To 10)
+            ReDim DTMFSelData(0 To 10)
         End Sub
     End Structure
     'DTMF
@@ -387,7 +387,7 @@ Module Types
         Dim Msg_Recorded2 As Byte
         Dim Msg_Recorded3 As Byte
         Dim Msg_Recorded4 As Byte
-        Dim SupressMsg As Boolean          ''9200
+        Dim SuppressMsg As Boolean          ''9200
         Dim PS_Time As Boolean
         Dim AppPwrBattMsg As Boolean
         Dim EnLocationMsg As Boolean
@@ -759,10 +759,10 @@ Module Types
     End Function
 
     ''' <summary>
-    ''' Returns the table position of the value Index, not a string. It returns 0 after a message
+    ''' Returns the table position of the value Index. It returns 0 after a message
     ''' box when the value is absent from the active table.
     ''' </summary>
-    Public Function TableFreqStr(ByVal Index As Integer) As Integer
+    Public Function TableFreqIndex(ByVal Index As Integer) As Integer
         Dim i As Integer
         If VHFmodel Then
             For i = 0 To (VHF_Freq_Table.Count - 1)

@@ -52,11 +52,11 @@ Public Class diaDotSndSave
                 replyLength = 65541
                 waitSeconds = 10
         End Select
-        _diaDotSndSave = True
+        SavingDotSnd = True
         SendAudioCommandToRadio(cmd_Read_Flash & sender.AccessibleDescription, replyLength, Echo, waitSeconds)
         SaveAudioFile()
         ResetStatusBar()
-        _diaDotSndSave = False
+        SavingDotSnd = False
         Me.Cursor = Cursors.Default
     End Sub
 

@@ -28,7 +28,7 @@ Public Class MainScreenTests
 
     ''' <summary>Commits the screen as File > Save does and checks it gives back memory m.</summary>
     Private Shared Sub AssertCommitsBack(form As FrmMain, m As Byte())
-        Assert.True(form.ComitExpandData3())
+        Assert.True(form.CommitExpandedData())
         Assert.True(ExpRadioDataToOutbuf(RadioData, RadioType, ModelName, fwrev, MemMapId))
         Dim written = DirectCast(outBuf.Clone(), Byte())
         written(95) = m(95) : written(96) = m(96)   ' the date of the save
