@@ -1549,7 +1549,6 @@ ID_2Tone_Scale_Error:
     ''' "12/31/79" and "yyyy/MM/dd" gives "79/12/31".
     ''' </summary>
     Public Function FrmtBasedate() As String
-        Dim DateSep As String
         Dim thisdatepat As String
         Dim elem As String
         Dim elemUCase As String
@@ -1856,7 +1855,6 @@ max_bytes:
         Dim acnt As Integer
         Dim programmed_properly As Boolean = True
         Dim locationName As Object
-        Dim message_offset As Integer
 
         ' sender is late-bound and must expose AccessibleName and AccessibleDescription. Any name
         ' other than those checked below skips the length check.

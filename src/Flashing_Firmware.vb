@@ -576,7 +576,7 @@ Module Flashing_Firmware
     ''' </summary>
     Public Sub ProcessFlash()
         'create Srec_image.txt
-        Dim I As Integer, LoopCnt As Integer, x As Integer
+        Dim I As Integer, LoopCnt As Integer
         Dim FileName As String
 
         FileName = AppPath & "\" & "Srec_image.txt"
