@@ -177,7 +177,7 @@ Partial Public Class FrmMain
             If cmbTxScc1_3.SelectedIndex < 0 Then cmbTxScc1_3.SelectedIndex = 0
 
             'enable wide band
-            chkWidebandINPUT_3.Checked = IIf(RadioData.BWTable(cmbTxFrqTable1_3.SelectedIndex - 1) = False, True, False)
+            chkWidebandINPUT_3.Checked = (RadioData.BWTable(cmbTxFrqTable1_3.SelectedIndex - 1) = False)
             ' Bandwidth comes from BWTable while a table entry is chosen. The box is checked when
             ' the entry is False and is locked.
             chkWidebandINPUT_3.Enabled = False
